@@ -1,0 +1,462 @@
+Module MPCSummaryGraphs
+    Dim TempFinishMinute, nchild As Integer
+    Dim TempFinishHour As Integer
+    Dim TSK As Microsoft.Office.Interop.MSProject.Task
+    Dim tempstartminute As Integer
+    Dim tempstarthour As Integer
+    Dim tempstart As String
+    Dim numberofchildren As Integer
+    Dim totalchildren As Integer
+    Dim ndays As Integer
+    Dim granularity As Integer
+    Dim nrow, childrows As Integer
+    Dim symboltype As Integer
+    Dim tagstring, symtext As String
+    Dim tag As String
+    Public currentcolor As Integer
+    Dim texttag As String
+    Dim realnumberofchildren As Integer
+    Dim symtextposnew As Integer
+    Dim uniqueidstring As String
+    Dim symtag As String
+    Dim currentsymbol As Integer
+    ''' <summary>
+    ''' Returns a date 20 days past the latest symbol date on the row. With no symbols, or if
+    ''' reading the chart throws, it returns ProjectStartDate or whatever was reached before the
+    ''' error.
+    ''' </summary>
+    Public Function Getrowlastdate(ByVal rownumber As Integer, ByVal ObjMilestones As Object) As Date
+        Dim tempdate2, lastdate As Date
+        Dim numsymbols, isymbol As Integer
+        lastdate = ProjectStartDate
+        Try
+            numsymbols = SmartStringToInt(ObjMilestones.getnumberofsymbolsinline(rownumber), 1)
+            If numsymbols > 0 Then
+                For isymbol = 1 To numsymbols
+                    tempdate2 = ObjMilestones.getsymbolproperty(rownumber, isymbol, "date")
+                    ' DateDiff below zero means tempdate2 is after lastdate. Later symbols are
+                    ' compared with the padded value, so symbols on 1 and 10 March give 21 March,
+                    ' because 10 March is not after 21 March.
+                    If DateDiff("d", tempdate2, lastdate) < 0 Then
+                        lastdate = tempdate2
+                        lastdate = DateAdd("d", 20, tempdate2)
+                    End If
+                Next
+
+            End If
+        Catch ex As Exception
+        End Try
+        Return lastdate
+    End Function
+    ''' <summary>
+    ''' Turns a 1-based level into the 0-based verticallevel, so 1 becomes 0 and 11 becomes 10.
+    ''' Values outside 1 to 11, such as 0 or 12, are written unchanged.
+    ''' </summary>
+    Sub Setsymbollevel(ByVal milesrow As Integer, ByVal symbolcount As Integer, ByVal symbollevel As Integer, ByVal ObjProject As Microsoft.Office.Interop.MSProject.Project, ByVal ObjMilestones As Object)
+        Select Case symbollevel
+            Case 1
+                symbollevel = 0
+            Case 2
+                symbollevel = 1
+            Case 3
+                symbollevel = 2
+            Case 4
+                symbollevel = 3
+            Case 5
+                symbollevel = 4
+            Case 6
+                symbollevel = 5
+            Case 7
+                symbollevel = 6
+            Case 8
+                symbollevel = 7
+            Case 9
+                symbollevel = 8
+            Case 10
+                symbollevel = 9
+            Case 11
+                symbollevel = 10
+        End Select
+        ObjMilestones.Setsymbolproperty(milesrow, symbolcount, "verticallevel", symbollevel)
+
+    End Sub
+    ''' <summary>
+    ''' Sets every symbol to size 0.7, then the global symbol size to 0.5. It also derives
+    ''' LinesPerPage from the schedule height and the row height.
+    ''' </summary>
+    Public Sub Dosymbolsizeslppanddates(ByRef rowheight As Double, ByVal ObjProject As Microsoft.Office.Interop.MSProject.Project, ByVal ObjMilestones As Object)
+        Dim contentheight As Double
+        Dim newlines, maxline As Integer
+        Dim nSymbols, thisline, symboloffset As Integer
+        FNname = "dosymbolsizeslppanddates"
+        ObjMilestones.setcurrentpage(1)
+        ObjMilestones.SetShowLinks("On")
+
+        maxline = SmartStringToInt(ObjMilestones.Getnumberoflines(), 1)
+
+        If maxline > 0 Then
+            For thisline = 1 To maxline
+                nSymbols = SmartStringToInt(ObjMilestones.getnumberofsymbolsinline(thisline), 1)
+
+                If nSymbols > 0 Then
+                    For symboloffset = 1 To nSymbols
+                        ObjMilestones.setsymbolproperty(thisline, symboloffset, "SymbolSize", 0.7)
+                    Next
+                End If
+            Next
+        End If
+        contentheight = Smartstringtodouble(CStr(ObjMilestones.getscheduleheight()))
+        ' rowheight is ByRef, so the caller also sees the 0.5 replacement. It also keeps the
+        ' division below from dividing by zero or a negative height.
+        If rowheight <= 0 Then
+            rowheight = 0.5
+        End If
+        ' A schedule height of 10 with row height 0.5 gives 20 lines.
+        newlines = SmarterC1INT(contentheight / rowheight)
+        If WhichMain <> "customtemplate" Then
+            ' This passes the LinesPerPage value from before this call. The newly computed count
+            ' is stored only on the next line, so the chart receives it on a later call.
+            ObjMilestones.setlinesperpage(LinesPerPage)
+        End If
+        LinesPerPage = newlines
+        ObjMilestones.setglobalsymbolsize(0.5)
+        maxline = SmartStringToInt(ObjMilestones.Getnumberoflines(), 1)
+    End Sub
+    ''' <summary>
+    ''' Same sizing as Dosymbolsizeslppanddates, except that links are turned off for the scatter
+    ''' layout.
+    ''' </summary>
+    Public Sub DosymbolsizeslppanddatesScatter(ByRef rowheight As Double, ByVal ObjProject As Microsoft.Office.Interop.MSProject.Project, ByVal ObjMilestones As Object)
+        Dim contentheight As Double
+        Dim newlines, maxline As Integer
+        Dim nSymbols, thisline, symboloffset As Integer
+        FNname = "dosymbolsizeslppanddatesScatter"
+        ObjMilestones.setcurrentpage(1)
+        ObjMilestones.SetShowLinks("off")
+
+        maxline = SmartStringToInt(ObjMilestones.Getnumberoflines(), 1)
+
+        If maxline > 0 Then
+            For thisline = 1 To maxline
+                nSymbols = SmartStringToInt(ObjMilestones.getnumberofsymbolsinline(thisline), 1)
+
+                If nSymbols > 0 Then
+                    For symboloffset = 1 To nSymbols
+                        ObjMilestones.setsymbolproperty(thisline, symboloffset, "SymbolSize", 0.7)
+                    Next
+                End If
+            Next
+        End If
+        contentheight = Smartstringtodouble(CStr(ObjMilestones.getscheduleheight()))
+        If rowheight <= 0 Then
+            rowheight = 0.5
+        End If
+        newlines = SmarterC1INT(contentheight / rowheight)
+        If WhichMain <> "customtemplate" Then
+            ObjMilestones.setlinesperpage(LinesPerPage)
+        End If
+        LinesPerPage = newlines
+        ObjMilestones.setglobalsymbolsize(0.5)
+
+    End Sub
+
+    ''' <summary>
+    ''' Labels only the last symbol on milesrow, because the row's symbol count is used as the
+    ''' symbol index. symbolsontaskline is ByRef, so the caller gets that count back.
+    ''' </summary>
+    Public Sub PutOutSymbolText(ByRef milesrow As Integer, ByRef symbolsontaskline As Integer, ByRef symtext As String, ByRef symtextpos As Integer, ByVal ObjProject As Microsoft.Office.Interop.MSProject.Project, ByVal ObjMilestones As Object)
+        FNname = "putoutSymbolText"
+        errortext = "start"
+        ' symtextposnew is module-level and keeps its value after this call.
+        symtextposnew = symtextpos
+        ' With ShowUniqueIDOnsummary2 = 0, odd positions map to 2 and even positions to 1. Only
+        ' cases 1 and 2 below then run, and positions outside 1 to 6 pass through unchanged.
+        If ShowUniqueIDOnsummary2 = 0 Then
+            Select Case symtextpos
+                Case 1
+                    symtextposnew = 2
+                Case 2
+                    symtextposnew = 1
+                Case 3
+                    symtextposnew = 2
+                Case 4
+                    symtextposnew = 1
+                Case 5
+                    symtextposnew = 2
+                Case 6
+                    symtextposnew = 1
+            End Select
+        End If
+        Try
+            symbolsontaskline = SmartStringToInt(ObjMilestones.getnumberofsymbolsinline(milesrow), 1)
+            ' The third argument picks a text slot from 1 to 3. Slots that should look empty get
+            ' spaces. Positions with no matching case leave the symbol untouched.
+            Select Case symtextposnew
+                Case 1
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolType", 2)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", symtext, 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", "", 2)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", "", 3)
+                Case 2
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolType", 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", symtext, 1)
+                Case 3
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolType", 2)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", symtext, 2)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", "   ", 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", "   ", 3)
+                Case 4
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolType", 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", "   ", 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", symtext, 2)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", "  ", 3)
+                Case 5
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolType", 2)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", "   ", 2)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", "   ", 3)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", symtext, 1)
+                Case 6
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolType", 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", "   ", 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", "   ", 2)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", symtext, 3)
+            End Select
+
+        Catch ex1 As Exception
+            Logerrormessage("E1", "putoutSymbolText")
+        End Try
+    End Sub
+    ''' <summary>
+    ''' Styles the symbol at index symbolsontaskline on milesrow. The count decides symbol type,
+    ''' vertical level and label position.
+    ''' </summary>
+    Public Sub PutOutSymbolText2(ByRef milesrow As Integer, ByRef symbolsontaskline As Integer, ByRef symtext As String, ByRef symtextpos As Integer, ByRef startoffset As Integer, ByRef endoffset As Integer, ByRef totalspan As Integer, ByVal ObjProject As Microsoft.Office.Interop.MSProject.Project, ByVal ObjMilestones As Object)
+        FNname = "putoutSymbolText2"
+        errortext = "start"
+        symtextposnew = symtextpos
+        Dim spanstructure As Integer
+        ' A tenth of totalspan, so a span of 200 gives 20. A startoffset or endoffset below this
+        ' counts as near that edge of the span.
+        spanstructure = SmarterC1INT(totalspan / 10)
+        Try
+            symbolsontaskline = SmartStringToInt(ObjMilestones.getnumberofsymbolsinline(milesrow), 1)
+            ' Counts above 7 become 7, and that clamped value is both the symbol index written to
+            ' and the value returned to the caller through ByRef.
+            If symbolsontaskline > 7 Then
+                symbolsontaskline = 7
+            End If
+            Select Case symbolsontaskline
+                Case 1
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolType", 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", symtext, 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "verticallevel", 2)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolTextposition", 5)
+                    ' When totalspan is 0 the edge check is skipped, and the default position set
+                    ' just above is kept.
+                    If totalspan > 0 Then
+                        ' Near the start, the label moves to position 7.
+                        If startoffset < spanstructure Then
+                            ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolTextposition", 7)
+                        End If
+
+                    End If
+
+                Case 2
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolType", 2)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", symtext, 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "verticallevel", 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolTextposition", 4)
+                    If totalspan > 0 Then
+                        If startoffset < spanstructure Then
+                            ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolTextposition", 7)
+                        End If
+
+                    End If
+                Case 3
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolType", 2)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", symtext, 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "verticallevel", 0)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolTextposition", 4)
+                    If totalspan > 0 Then
+                        If startoffset < spanstructure Then
+                            ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolTextposition", 7)
+                        End If
+
+                    End If
+                Case 4
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolType", 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", symtext, 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "verticallevel", 2)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolTextposition", 9)
+                    If totalspan > 0 Then
+                        If startoffset < spanstructure Then
+                            ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolTextposition", 7)
+                        End If
+
+                    End If
+                Case 5
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolType", 2)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "verticallevel", 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", symtext, 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolTextposition", 7)
+                    If totalspan > 0 Then
+                        ' From this case on, the check uses the distance from the end of the span
+                        ' instead of the start.
+                        If endoffset < spanstructure Then
+                            ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolTextposition", 4)
+                        End If
+                    End If
+                Case 6
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolType", 2)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", symtext, 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "verticallevel", 0)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolTextposition", 7)
+                    If totalspan > 0 Then
+                        If endoffset < spanstructure Then
+                            ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolTextposition", 9)
+                        End If
+                    End If
+                Case 7
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolType", 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", symtext, 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "verticallevel", 2)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolTextposition", 7)
+                    If totalspan > 0 Then
+                        If endoffset < spanstructure Then
+                            ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolTextposition", 4)
+                        End If
+                    End If
+                Case 8
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolType", 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", symtext, 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "verticallevel", 2)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolTextposition", 5)
+                    If totalspan > 0 Then
+                        If startoffset < spanstructure Then
+                            ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolTextposition", 3)
+                        End If
+
+                    End If
+                Case 9
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolType", 2)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", symtext, 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "verticallevel", 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolTextposition", 3)
+                    If totalspan > 0 Then
+                        If startoffset < spanstructure Then
+                            ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolTextposition", 7)
+                        End If
+
+                    End If
+                Case 10
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolType", 2)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", symtext, 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "verticallevel", 0)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolTextposition", 4)
+                    If totalspan > 0 Then
+                        If startoffset < spanstructure Then
+                            ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolTextposition", 7)
+                        End If
+
+                    End If
+                Case 11
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolType", 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", symtext, 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "verticallevel", 2)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolTextposition", 4)
+                    If totalspan > 0 Then
+                        If startoffset < spanstructure Then
+                            ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolTextposition", 7)
+                        End If
+
+                    End If
+                Case 12
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolType", 2)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "verticallevel", 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolText", symtext, 1)
+                    ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolTextposition", 7)
+                    If totalspan > 0 Then
+                        If endoffset < spanstructure Then
+                            ObjMilestones.setsymbolproperty(milesrow, symbolsontaskline, "SymbolTextposition", 4)
+                        End If
+                    End If
+            End Select
+
+        Catch ex1 As Exception
+            Logerrormessage("E1", "putoutSymbolText2")
+        End Try
+    End Sub
+    ''' <summary>
+    ''' Sets the date and text position on the first symbol in nrow whose tag equals tag exactly.
+    ''' Later matches are left alone.
+    ''' </summary>
+    Public Sub Setsymboldateshow(ByRef nrow As Integer, ByRef tag As String, ByVal ObjProject As Microsoft.Office.Interop.MSProject.Project, ByVal ObjMilestones As Object)
+        ' This logs before the empty-tag check, so it also runs when the method returns early.
+        Logthis("1 - set symbol date show" & symtext, "setsymboldateshow", ObjMilestones)
+        Dim nSymbols, j As Integer
+        ' An empty tag returns before the chart is queried, so untagged symbols are never matched.
+        If tag = "" Then Exit Sub
+        FNname = "setsymboldateshow"
+
+        nSymbols = SmartStringToInt(ObjMilestones.getnumberofsymbolsinline(nrow), 1)
+        If nSymbols < 1 Then
+            Exit Sub
+        End If
+
+        For j = 1 To nSymbols
+            ' symtag is module-level, so the last tag read stays visible to other methods in this
+            ' module.
+            symtag = ObjMilestones.getsymbolproperty(nrow, j, "SymbolTag")
+            If symtag = tag Then
+                ObjMilestones.setsymbolproperty(nrow, j, "symboldateposition", 3)
+                ObjMilestones.setsymbolproperty(nrow, j, "SymbolTextposition", 2)
+                Exit Sub
+            End If
+        Next
+    End Sub
+    ''' <summary>
+    ''' Writes the same refresh tag to both the schedule and the expanded schedule.
+    ''' </summary>
+    Sub Tagthescheduledynamicrollup(ByVal ObjProject As Microsoft.Office.Interop.MSProject.Project, ByVal ObjMilestones As Object)
+        Dim tagstring As String
+        Dim nnn As Integer
+        Dim reclength As Integer
+        FNname = "tagthescheduledynamicrollup"
+        ' The tag has eight comma-separated fields: "Refreshable", nnn, reclength, the major type,
+        ' the template name, the version, the rollup code field and the refresh variable. nnn and
+        ' reclength are never assigned, so both always come out as "0". No field is escaped, so a
+        ' comma inside any value shifts the fields after it.
+        tagstring = "Refreshable," & Trim(Str(nnn)) & "," & Trim(Str(reclength)) & "," & Trim(majortypestring) & "," & Trim(PTemplatename) & "," & Trim(Str(msprojectversion)) & "," & Trim(CodeFieldforDynamicRollup) & "," & Trim(projectrefreshvariable)
+
+        ObjMilestones.setscheduletag(tagstring)
+        ObjMilestones.setexpandedscheduletag(tagstring)
+    End Sub
+    ''' <summary>
+    ''' Colours the first symbol in nrow whose tag matches and whose SymbolType is above 2. Matching
+    ''' symbols of type 1 or 2 are skipped, and the search goes on.
+    ''' </summary>
+    Sub Setsymbolcolor(ByRef nrow As Integer, ByRef tag As String, ByRef SymbolColor As Integer, ByVal ObjProject As Microsoft.Office.Interop.MSProject.Project, ByVal ObjMilestones As Object)
+        Dim nSymbols, j As Integer
+        Dim SymType As Short
+        ' This logs before the empty-tag check, so it also runs when tag is empty.
+        Logthis("1 - set symbol date show" & symtext, "setsymbolcolor", ObjMilestones)
+        FNname = "setsymbolcolor"
+        If tag = "" Then Exit Sub
+        nSymbols = SmartStringToInt(ObjMilestones.getnumberofsymbolsinline(nrow), 1)
+        If nSymbols < 1 Then
+            Exit Sub
+        End If
+        For j = 1 To nSymbols
+            symtag = ObjMilestones.getsymbolproperty(nrow, j, "SymbolTag")
+            If symtag = tag Then
+                ' SymType is a Short, so the returned property must convert to a 16-bit integer.
+                SymType = ObjMilestones.getsymbolproperty(nrow, j, "SymbolType")
+                If SymType > 2 Then
+                    ObjMilestones.setsymbolproperty(nrow, j, "SymbolColor", SymbolColor)
+                    Exit For
+                End If
+            End If
+        Next
+
+    End Sub
+End Module

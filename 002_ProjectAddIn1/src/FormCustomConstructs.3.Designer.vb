@@ -1,0 +1,4 @@
+Partial Class FormCustomConstructs
+    Inherits System.Windows.Forms.Form
+
+End Class
