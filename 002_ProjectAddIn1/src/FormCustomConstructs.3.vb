@@ -434,7 +434,7 @@ Partial Public Class FormCustomConstructs
     ''' <summary>
     ''' Closing the form takes the same cancel path as the Cancel button.
     ''' </summary>
-    Private Sub FRMCustomConstructs_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub FRMCustomConstructs_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         CancelcustomconstructsForm()
     End Sub
 

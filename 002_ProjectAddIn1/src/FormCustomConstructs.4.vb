@@ -29,12 +29,12 @@ Partial Public Class FormCustomConstructs
         ' Runs on every branch, so link modes just close this step.
         Me.Hide()
     End Sub
-    Private Sub FormCustomConstructs_GotFocus(sender As System.Object, e As System.EventArgs)
+    Private Sub FormCustomConstructs_GotFocus(sender As System.Object, e As System.EventArgs) Handles Me.GotFocus
 
         MoveTheForm(Me)
     End Sub
 
-    Private Sub FormCustomConstructs_Move(sender As System.Object, e As System.EventArgs)
+    Private Sub FormCustomConstructs_Move(sender As System.Object, e As System.EventArgs) Handles Me.Move
         formmoved(Me)
     End Sub
 End Class

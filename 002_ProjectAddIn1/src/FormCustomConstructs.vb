@@ -5,7 +5,7 @@ Imports Microsoft.Office.Interop.MSProject
 Partial Public Class FormCustomConstructs
     Inherits System.Windows.Forms.Form
 
-    Private Sub FRMCustomConstructs_Load(sender As Object, e As EventArgs)
+    Private Sub FRMCustomConstructs_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         'move the form
         MoveTheForm(Me)
         Dim currentheight As Integer = BTNSymbol1.Height

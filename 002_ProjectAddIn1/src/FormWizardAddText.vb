@@ -307,7 +307,7 @@ Public Class FormWizardAddText
         HandleFinish()
     End Sub
 
-    Private Sub CHKShowNotesOnSchedule_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CHKShowNotesOnSchedule_CheckedChanged(sender As Object, e As EventArgs) Handles CHKShowNotesOnSchedule.CheckedChanged
 
     End Sub
 

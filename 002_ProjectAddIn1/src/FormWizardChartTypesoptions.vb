@@ -26,7 +26,7 @@ Public Class FormWizardChartTypesoptions      ' something about percentage compl
   End Sub
 
 
-  Private Sub CBEV_TextChanged(eventSender As System.Object, eventArgs As System.EventArgs)
+  Private Sub CBEV_TextChanged(eventSender As System.Object, eventArgs As System.EventArgs) Handles CBEV.TextChanged
     fnname = "frm_chartTypesNew_ev_TextChanged"
 
   End Sub
@@ -40,7 +40,7 @@ Public Class FormWizardChartTypesoptions      ' something about percentage compl
     Saveregistrysetting("spibarstring", spibarstring)
   End Sub
 
-  Private Sub CBEV_Leave(eventSender As System.Object, eventArgs As System.EventArgs)
+  Private Sub CBEV_Leave(eventSender As System.Object, eventArgs As System.EventArgs) Handles CBEV.Leave
     fnname = "frm_chartTypesNew_ev_Leave"
     valuesetalignment = Trim(CBEV.Text)
   End Sub

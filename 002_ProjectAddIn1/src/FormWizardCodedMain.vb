@@ -1020,7 +1020,7 @@ Public Class FormWizardCodedMain
 
     End Sub
 
-    Private Sub CHKbaseline_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CHKbaseline_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CHKbaseline.CheckedChanged
 
         fnname = "frmCoded_baseline_CheckedChanged"
         Try
@@ -1127,7 +1127,7 @@ Public Class FormWizardCodedMain
         End Try
     End Sub
 
-    Private Sub CHKShowSummary_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CHKShowSummary_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CHKShowSummary.CheckedChanged
         If bCodedInitialized = False Then Exit Sub
         If CHKShowSummary.CheckState = CheckState.Checked Then
             iAddCodedGanttChartSummaryBar = 1
@@ -1471,7 +1471,7 @@ Public Class FormWizardCodedMain
     End Sub
 
 
-    Private Sub CHKSetIndBar_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CHKSetIndBar_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CHKSetIndBar.CheckedChanged
 
         If CHKSetIndBar.CheckState = CheckState.Checked Then
             setpercentcompleteforindividualbars = 1

@@ -205,7 +205,7 @@ Public Class FormWizardCustomOptions
 
     End Sub
 
-    Private Sub RBfromproject_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RBfromproject_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RBfromproject.CheckedChanged
         ' Ignores the change made while Load selects the saved option.
         If Not bCustomOptionsInitialized Then Exit Sub
 
@@ -237,7 +237,7 @@ Public Class FormWizardCustomOptions
         x = Nothing
     End Sub
 
-    Private Sub RBFromTemplate_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RBFromTemplate_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RBFromTemplate.CheckedChanged
         Dim x As Object
         x = OBJMilestonesTemp
         If Not bCustomOptionsInitialized Then Exit Sub

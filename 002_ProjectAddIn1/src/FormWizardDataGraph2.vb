@@ -202,10 +202,10 @@ Public Class FormWizardDataGraph2
     End Sub
 
 
-    Private Sub CBcosttype4_DropDown(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CBcosttype4_DropDown(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CBcosttype4.DropDown
         If Not CBcosttype4.Text = "none" Then CBcosttype5.Enabled = True
     End Sub
-    Private Sub CBcosttype5_DropDown(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CBcosttype5_DropDown(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CBcosttype5.DropDown
         If Not CBcosttype5.Text = "none" Then CBcosttype6.Enabled = True
     End Sub
 

@@ -338,7 +338,7 @@ Public Class FormWizardDatagraphs
         End Try
 
     End Sub
-    Public Sub RBgraph1line_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Public Sub RBgraph1line_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles RBgraph1line.CheckedChanged
 
         If bDataGraphInitialized = False Then Exit Sub
 
