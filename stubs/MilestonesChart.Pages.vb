@@ -263,7 +263,7 @@ Partial Public Class MilestonesChart
                 g.DrawLine(Pens.LightGray, 0, y + RowH, W, y + RowH)
                 Dim cell1 As String = Nothing
                 rows(r).Cells.TryGetValue(1, cell1)
-                g.DrawString(If(cell1, ""), f, Brushes.Black, 5, y + 4)
+                g.DrawString(If(cell1, "").Split({vbCr, vbLf}, StringSplitOptions.None)(0), f, Brushes.Black, 5, y + 4)
                 Dim syms = rows(r).Symbols
                 For Each sy In syms
                     Dim target = Whole(SymGet(sy, "horizontalconnection"))

@@ -124,7 +124,8 @@ Public Class MilestonesChart
             End If
             cur = nxt
         Next
-        If File.Exists(cur) OrElse Directory.Exists(cur) Then Return cur
+        ' a file still to be written: keep the folder as found
+        If File.Exists(cur) OrElse Directory.Exists(cur) OrElse Directory.Exists(IO.Path.GetDirectoryName(cur)) Then Return cur
         Return p
     End Function
 
