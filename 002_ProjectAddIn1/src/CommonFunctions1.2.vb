@@ -191,7 +191,7 @@ Public Sub LoadTemplate2()
 	' D3-20.15.7
 		If MPCWizMain.ptemplatename = "codedsymbolsandbars" Or MPCWizMain.ptemplatename = "codedsymbolsandbars2" Then
 			If MPCCodedFunctions.IusingCustomCodedTemplate = 1 Then
-				sfileTemplate = Getregistrysetting("codedsymbolsandbarstemplate")
+				sfileTemplate = Getregistrysetting("codedsymbolsandbarstemplate", "")
 	' D3.7.2.8 2/8/2024  The version used in Project 8.7
 			Else
 				' No separator is added, so sysfolder must end with a backslash. For example

@@ -380,6 +380,22 @@ Partial Public Module CommonFunctions1
 
     End Sub
 
+    ''' <summary>
+    ''' Lists the optional symbols in the chart's legend: one entry for each of the eight symbols
+    ''' whose date field is chosen, with the field's name and the symbol's shape.
+    ''' </summary>
+    Public Sub SetUpOptionalSymbologyLegend()
+        Dim i, nLegendEntry As Integer
+        OBJMilestonesTemp.setlegendproperty("Clearlegend", 0, 0)
+        For i = 1 To 8
+            If Not IsBlank(ganttoptionalsymbolsField(i)) And LCase(ganttoptionalsymbolsField(i)) <> "none" Then
+                nLegendEntry = nLegendEntry + 1
+                OBJMilestonesTemp.setlegendtext(nLegendEntry, ganttoptionalsymbolsField(i))
+                OBJMilestonesTemp.SetLegendSymbology(nLegendEntry, ganttoptionalsymbolstype(i), 0, 0)
+            End If
+        Next
+    End Sub
+
     Public Sub getobjects()
 
         'get project objects

@@ -12,6 +12,7 @@ Imports Microsoft.Vbe.Interop
 Module MPCWizMain
 
     Public CurrentHelpString As String
+    Public MyStrMessageBox As String
 
     Public fnname As String   'this string will be the function it is currently running
     ''''''''''''''''''''''''''''''

@@ -34,6 +34,7 @@ Partial Class Ribbon1
     End Sub
 
     'Required by the Component Designer
+    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Component Designer
     'It can be modified using the Component Designer.
@@ -165,6 +166,7 @@ Partial Class Ribbon1
 
     End Sub
 
+    Friend WithEvents Tab1 As Microsoft.Office.Tools.Ribbon.RibbonTab
     Friend WithEvents Milestones As Microsoft.Office.Tools.Ribbon.RibbonGroup
     Friend WithEvents Button1 As Microsoft.Office.Tools.Ribbon.RibbonButton
     Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
