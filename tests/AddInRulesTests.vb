@@ -52,4 +52,33 @@ Public Class AddInRulesTests
         Assert.Equal("0", GetSetting("milestones", "milespc", "testcheckbox"))
     End Sub
 
+    <Fact>
+    Public Sub SavedWizardChoicesReachTheEngine()
+        ' HandleFinish saves the wizard's choices; BrasaFen's Makeschedule reads them back.
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            ProjectAddIn1.MPCWizMain.WhichMain = "wizard"
+            ProjectAddIn1.MPCWizMain.ptemplatename = "ganttbars-currentandbaseline"
+            ProjectAddIn1.MPCWizMain.LinesPerPage = 27
+            ProjectAddIn1.MPCWizMain.iShowBaseline = 1
+            ProjectAddIn1.MPCWizMain.icriticaltasksRed = 1
+            ProjectAddIn1.MPCWizMain.ganttshowdependencies = 0
+            ProjectAddIn1.MPCWizMain.pagesizex = 8.5
+            CommonFunctions1.saveregistrysettings()
+            ' Page sizes are stored with a dot whatever the culture's decimal separator.
+            Assert.Equal("8.5", GetSetting("milestones", "milespc", "pagesizex"))
+
+            BrasaFen.MPCWizMain.Getsetregistrysettings(2)
+            Assert.Equal("ganttbars-currentandbaseline", BrasaFen.MPCWizMain.ptemplatename)
+            Assert.Equal(27, BrasaFen.MPCWizMain.LinesPerPage)
+            Assert.Equal(1, BrasaFen.MPCWizMain.iShowBaseline)
+            Assert.Equal(1, BrasaFen.MPCWizMain.icriticaltasksRed)
+            Assert.Equal(0, BrasaFen.MPCWizMain.ganttshowdependencies)
+            Assert.Equal(8.5, BrasaFen.MPCWizMain.pagesizex)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
 End Class
