@@ -32,6 +32,13 @@ Public Class AddInRulesTests
     End Sub
 
     <Fact>
+    Public Sub SettingKeysAreFoundWhateverTheirCase()
+        ' The ribbon writes "Selectionflag", the engine reads "SelectionFlag".
+        CommonFunctions1.Saveregistrysetting("Selectionflag", "flag3")
+        Assert.Equal("flag3", CommonFunctions1.Getregistrysetting("SelectionFlag", "all tasks"))
+    End Sub
+
+    <Fact>
     Public Sub CheckBoxValuesGoThroughTheSettingsStore()
         Dim box As New CheckBox
         box.Checked = True

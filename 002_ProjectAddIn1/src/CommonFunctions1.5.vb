@@ -25,7 +25,7 @@ Partial Public Module CommonFunctions1
         fnname = "getregistrysetting"
 
         Getregistrysettinginteger = 0
-        Dim retvalstr As String = GetSetting("milestones", "milespc", keyname, defaultvalue)
+        Dim retvalstr As String = GetSetting("milestones", "milespc", LCase(keyname), defaultvalue)
         Try
             ' Non-numeric stored text gives 1, not 0.
             Getregistrysettinginteger = SmartStringToInt(retvalstr, 1)
@@ -54,9 +54,13 @@ Partial Public Module CommonFunctions1
     End Function
 
 
+    ''' <summary>
+    ''' Key names are lowercased here and in Saveregistrysetting, so a key written as "Selectionflag"
+    ''' is read as "SelectionFlag" also where the settings store tells case apart (Mono).
+    ''' </summary>
     Public Function Getregistrysetting(ByRef keyname As String, ByRef defaultvalue As String) As String
         fnname = "getregistrysetting"
-        Getregistrysetting = GetSetting("milestones", "milespc", keyname, defaultvalue)
+        Getregistrysetting = GetSetting("milestones", "milespc", LCase(keyname), defaultvalue)
 
     End Function
 
@@ -79,11 +83,11 @@ Partial Public Module CommonFunctions1
 
         Try
             If valtosave IsNot Nothing Then
-                SaveSetting("milestones", "milespc", keyname, valtosave)
+                SaveSetting("milestones", "milespc", LCase(keyname), valtosave)
 
             Else
                 ' Nothing is stored as an empty string. Save failures are ignored.
-                SaveSetting("milestones", "milespc", keyname, "")
+                SaveSetting("milestones", "milespc", LCase(keyname), "")
 
             End If
         Catch ex As Exception
