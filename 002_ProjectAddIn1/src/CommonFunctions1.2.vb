@@ -23,8 +23,9 @@ Partial Public Module CommonFunctions1
 			templatestring = getemf()
 	' D3.1.27.12
 			OBJMilestonesTemp.saveemf(templatestring)
-			' Image.FromFile keeps the file open until the image is disposed.
-			CurrentImage = System.Drawing.Image.FromFile(templatestring)
+			' Read through a stream: the temp name is built with backslashes, which Mono maps for
+			' managed file access only, not for the picture decoder's own open.
+			CurrentImage = System.Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(templatestring)))
 		End If
 		showmessage("updatepic 6")
 		Try

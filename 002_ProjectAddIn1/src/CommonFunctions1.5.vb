@@ -79,7 +79,7 @@ Partial Public Module CommonFunctions1
         Call Saveregistrysetting(keyname, refreshwith)
     End Sub
 
-    Public Sub Saveregistrysetting(ByRef keyname As String, ByRef valtosave As String)
+    Public Function Saveregistrysetting(ByRef keyname As String, ByRef valtosave As String) As Integer
 
         Try
             If valtosave IsNot Nothing Then
@@ -94,7 +94,7 @@ Partial Public Module CommonFunctions1
         End Try
 
 
-    End Sub
+    End Function
 
 
     Public Function IsBlank(ByRef MyString As String) As Boolean

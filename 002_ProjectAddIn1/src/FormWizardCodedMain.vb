@@ -9,7 +9,7 @@ Public Class FormWizardCodedMain
     ''' Binds the ANSI HtmlHelpA entry of the HTML Help control. The two constants are the HTML Help
     ''' command numbers for showing a topic and a context id.
     ''' </summary>
-    Private Declare Function HtmlHelp Lib "HHCtrl.ocx" Alias "HtmlHelpA" (ByVal hWndCaller As [Integer], ByVal pszFile As [String], ByVal uCommand As Integer, ByRef dwData As Double) As Integer
+    Private Declare Function HtmlHelp Lib "HHCtrl.ocx" Alias "HtmlHelpA" (ByVal hWndCaller As Integer, ByVal pszFile As String, ByVal uCommand As Integer, ByRef dwData As Double) As Integer
     Private Const HH_DISPLAY_TOPIC As Integer = 0
     Private Const HH_HELP_CONTEXT As Integer = 15
 

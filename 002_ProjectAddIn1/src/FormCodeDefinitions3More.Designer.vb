@@ -1,0 +1,740 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FormCodeDefinitions3More
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FormCodeDefinitions3More))
+        Me.WIZBACKBUTTON = New System.Windows.Forms.Button()
+        Me.Label12 = New System.Windows.Forms.Label()
+        Me.TBcodedcode16 = New System.Windows.Forms.TextBox()
+        Me.TBcodedtitle16 = New System.Windows.Forms.TextBox()
+        Me.BTNColor16 = New System.Windows.Forms.Button()
+        Me.TBcodedcode17 = New System.Windows.Forms.TextBox()
+        Me.TBcodedtitle17 = New System.Windows.Forms.TextBox()
+        Me.BTNColor17 = New System.Windows.Forms.Button()
+        Me.TBcodedcode18 = New System.Windows.Forms.TextBox()
+        Me.TBcodedtitle18 = New System.Windows.Forms.TextBox()
+        Me.BTNColor18 = New System.Windows.Forms.Button()
+        Me.TBcodedcode19 = New System.Windows.Forms.TextBox()
+        Me.TBcodedtitle19 = New System.Windows.Forms.TextBox()
+        Me.BTNColor19 = New System.Windows.Forms.Button()
+        Me.TBcodedcode20 = New System.Windows.Forms.TextBox()
+        Me.TBcodedtitle20 = New System.Windows.Forms.TextBox()
+        Me.BTNColor20 = New System.Windows.Forms.Button()
+        Me.TBcodedcode21 = New System.Windows.Forms.TextBox()
+        Me.TBcodedtitle21 = New System.Windows.Forms.TextBox()
+        Me.BTNColor21 = New System.Windows.Forms.Button()
+        Me.TBcodedcode22 = New System.Windows.Forms.TextBox()
+        Me.TBcodedtitle22 = New System.Windows.Forms.TextBox()
+        Me.BTNColor22 = New System.Windows.Forms.Button()
+        Me.TBcodedcode23 = New System.Windows.Forms.TextBox()
+        Me.TBcodedtitle23 = New System.Windows.Forms.TextBox()
+        Me.BTNColor23 = New System.Windows.Forms.Button()
+        Me.TBcodedcode24 = New System.Windows.Forms.TextBox()
+        Me.TBcodedtitle24 = New System.Windows.Forms.TextBox()
+        Me.BTNColor24 = New System.Windows.Forms.Button()
+        Me.TBcodedcode25 = New System.Windows.Forms.TextBox()
+        Me.TBcodedtitle25 = New System.Windows.Forms.TextBox()
+        Me.BTNColor25 = New System.Windows.Forms.Button()
+        Me.TBcodedcode26 = New System.Windows.Forms.TextBox()
+        Me.TBcodedtitle26 = New System.Windows.Forms.TextBox()
+        Me.BTNColor26 = New System.Windows.Forms.Button()
+        Me.TBcodedcode27 = New System.Windows.Forms.TextBox()
+        Me.TBcodedtitle27 = New System.Windows.Forms.TextBox()
+        Me.BTNColor27 = New System.Windows.Forms.Button()
+        Me.TBcodedcode28 = New System.Windows.Forms.TextBox()
+        Me.TBcodedtitle28 = New System.Windows.Forms.TextBox()
+        Me.BTNColor28 = New System.Windows.Forms.Button()
+        Me.TBcodedcode29 = New System.Windows.Forms.TextBox()
+        Me.TBcodedtitle29 = New System.Windows.Forms.TextBox()
+        Me.BTNColor29 = New System.Windows.Forms.Button()
+        Me.TBcodedcode30 = New System.Windows.Forms.TextBox()
+        Me.TBcodedtitle30 = New System.Windows.Forms.TextBox()
+        Me.BTNColor30 = New System.Windows.Forms.Button()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.ColorDialog1 = New System.Windows.Forms.ColorDialog()
+        Me.SuspendLayout()
+        '
+        'WIZBACKBUTTON
+        '
+        Me.WIZBACKBUTTON.FlatAppearance.BorderSize = 0
+        Me.WIZBACKBUTTON.Font = New System.Drawing.Font("Calibri", 12.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.WIZBACKBUTTON.Location = New System.Drawing.Point(423, 746)
+        Me.WIZBACKBUTTON.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.WIZBACKBUTTON.Name = "WIZBACKBUTTON"
+        Me.WIZBACKBUTTON.Size = New System.Drawing.Size(92, 45)
+        Me.WIZBACKBUTTON.TabIndex = 45
+        Me.WIZBACKBUTTON.Text = "back"
+        Me.WIZBACKBUTTON.UseVisualStyleBackColor = True
+        '
+        'Label12
+        '
+        Me.Label12.AutoSize = True
+        Me.Label12.BackColor = System.Drawing.Color.Transparent
+        Me.Label12.Font = New System.Drawing.Font("Calibri", 15.75!)
+        Me.Label12.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.Label12.Location = New System.Drawing.Point(117, 14)
+        Me.Label12.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Size = New System.Drawing.Size(715, 39)
+        Me.Label12.TabIndex = 496
+        Me.Label12.Text = "Project to Milestones Wizard - More swimlane codes"
+        Me.Label12.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'TBcodedcode16
+        '
+        Me.TBcodedcode16.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedcode16.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedcode16.Location = New System.Drawing.Point(170, 102)
+        Me.TBcodedcode16.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedcode16.Name = "TBcodedcode16"
+        Me.TBcodedcode16.Size = New System.Drawing.Size(102, 31)
+        Me.TBcodedcode16.TabIndex = 0
+        '
+        'TBcodedtitle16
+        '
+        Me.TBcodedtitle16.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedtitle16.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedtitle16.Location = New System.Drawing.Point(298, 102)
+        Me.TBcodedtitle16.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedtitle16.Name = "TBcodedtitle16"
+        Me.TBcodedtitle16.Size = New System.Drawing.Size(389, 31)
+        Me.TBcodedtitle16.TabIndex = 1
+        '
+        'BTNColor16
+        '
+        Me.BTNColor16.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.BTNColor16.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.BTNColor16.Font = New System.Drawing.Font("Segoe UI", 6.25!)
+        Me.BTNColor16.Location = New System.Drawing.Point(716, 102)
+        Me.BTNColor16.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.BTNColor16.Name = "BTNColor16"
+        Me.BTNColor16.Size = New System.Drawing.Size(96, 35)
+        Me.BTNColor16.TabIndex = 2
+        Me.BTNColor16.UseVisualStyleBackColor = False
+        '
+        'TBcodedcode17
+        '
+        Me.TBcodedcode17.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedcode17.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedcode17.Location = New System.Drawing.Point(170, 144)
+        Me.TBcodedcode17.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedcode17.Name = "TBcodedcode17"
+        Me.TBcodedcode17.Size = New System.Drawing.Size(102, 31)
+        Me.TBcodedcode17.TabIndex = 3
+        '
+        'TBcodedtitle17
+        '
+        Me.TBcodedtitle17.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedtitle17.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedtitle17.Location = New System.Drawing.Point(298, 144)
+        Me.TBcodedtitle17.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedtitle17.Name = "TBcodedtitle17"
+        Me.TBcodedtitle17.Size = New System.Drawing.Size(389, 31)
+        Me.TBcodedtitle17.TabIndex = 4
+        '
+        'BTNColor17
+        '
+        Me.BTNColor17.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.BTNColor17.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.BTNColor17.Font = New System.Drawing.Font("Segoe UI", 6.25!)
+        Me.BTNColor17.Location = New System.Drawing.Point(716, 144)
+        Me.BTNColor17.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.BTNColor17.Name = "BTNColor17"
+        Me.BTNColor17.Size = New System.Drawing.Size(96, 35)
+        Me.BTNColor17.TabIndex = 5
+        Me.BTNColor17.UseVisualStyleBackColor = False
+        '
+        'TBcodedcode18
+        '
+        Me.TBcodedcode18.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedcode18.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedcode18.Location = New System.Drawing.Point(170, 185)
+        Me.TBcodedcode18.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedcode18.Name = "TBcodedcode18"
+        Me.TBcodedcode18.Size = New System.Drawing.Size(102, 31)
+        Me.TBcodedcode18.TabIndex = 6
+        '
+        'TBcodedtitle18
+        '
+        Me.TBcodedtitle18.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedtitle18.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedtitle18.Location = New System.Drawing.Point(298, 185)
+        Me.TBcodedtitle18.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedtitle18.Name = "TBcodedtitle18"
+        Me.TBcodedtitle18.Size = New System.Drawing.Size(389, 31)
+        Me.TBcodedtitle18.TabIndex = 7
+        '
+        'BTNColor18
+        '
+        Me.BTNColor18.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.BTNColor18.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.BTNColor18.Font = New System.Drawing.Font("Segoe UI", 6.25!)
+        Me.BTNColor18.Location = New System.Drawing.Point(716, 185)
+        Me.BTNColor18.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.BTNColor18.Name = "BTNColor18"
+        Me.BTNColor18.Size = New System.Drawing.Size(96, 35)
+        Me.BTNColor18.TabIndex = 8
+        Me.BTNColor18.UseVisualStyleBackColor = False
+        '
+        'TBcodedcode19
+        '
+        Me.TBcodedcode19.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedcode19.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedcode19.Location = New System.Drawing.Point(170, 226)
+        Me.TBcodedcode19.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedcode19.Name = "TBcodedcode19"
+        Me.TBcodedcode19.Size = New System.Drawing.Size(102, 31)
+        Me.TBcodedcode19.TabIndex = 9
+        '
+        'TBcodedtitle19
+        '
+        Me.TBcodedtitle19.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedtitle19.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedtitle19.Location = New System.Drawing.Point(298, 226)
+        Me.TBcodedtitle19.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedtitle19.Name = "TBcodedtitle19"
+        Me.TBcodedtitle19.Size = New System.Drawing.Size(389, 31)
+        Me.TBcodedtitle19.TabIndex = 10
+        '
+        'BTNColor19
+        '
+        Me.BTNColor19.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.BTNColor19.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.BTNColor19.Font = New System.Drawing.Font("Segoe UI", 6.25!)
+        Me.BTNColor19.Location = New System.Drawing.Point(716, 226)
+        Me.BTNColor19.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.BTNColor19.Name = "BTNColor19"
+        Me.BTNColor19.Size = New System.Drawing.Size(96, 35)
+        Me.BTNColor19.TabIndex = 11
+        Me.BTNColor19.UseVisualStyleBackColor = False
+        '
+        'TBcodedcode20
+        '
+        Me.TBcodedcode20.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedcode20.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedcode20.Location = New System.Drawing.Point(170, 268)
+        Me.TBcodedcode20.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedcode20.Name = "TBcodedcode20"
+        Me.TBcodedcode20.Size = New System.Drawing.Size(102, 31)
+        Me.TBcodedcode20.TabIndex = 12
+        '
+        'TBcodedtitle20
+        '
+        Me.TBcodedtitle20.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedtitle20.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedtitle20.Location = New System.Drawing.Point(298, 268)
+        Me.TBcodedtitle20.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedtitle20.Name = "TBcodedtitle20"
+        Me.TBcodedtitle20.Size = New System.Drawing.Size(389, 31)
+        Me.TBcodedtitle20.TabIndex = 13
+        '
+        'BTNColor20
+        '
+        Me.BTNColor20.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.BTNColor20.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.BTNColor20.Font = New System.Drawing.Font("Segoe UI", 6.25!)
+        Me.BTNColor20.Location = New System.Drawing.Point(716, 268)
+        Me.BTNColor20.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.BTNColor20.Name = "BTNColor20"
+        Me.BTNColor20.Size = New System.Drawing.Size(96, 35)
+        Me.BTNColor20.TabIndex = 14
+        Me.BTNColor20.UseVisualStyleBackColor = False
+        '
+        'TBcodedcode21
+        '
+        Me.TBcodedcode21.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedcode21.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedcode21.Location = New System.Drawing.Point(170, 310)
+        Me.TBcodedcode21.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedcode21.Name = "TBcodedcode21"
+        Me.TBcodedcode21.Size = New System.Drawing.Size(102, 31)
+        Me.TBcodedcode21.TabIndex = 15
+        '
+        'TBcodedtitle21
+        '
+        Me.TBcodedtitle21.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedtitle21.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedtitle21.Location = New System.Drawing.Point(298, 310)
+        Me.TBcodedtitle21.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedtitle21.Name = "TBcodedtitle21"
+        Me.TBcodedtitle21.Size = New System.Drawing.Size(389, 31)
+        Me.TBcodedtitle21.TabIndex = 16
+        '
+        'BTNColor21
+        '
+        Me.BTNColor21.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.BTNColor21.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.BTNColor21.Font = New System.Drawing.Font("Segoe UI", 6.25!)
+        Me.BTNColor21.Location = New System.Drawing.Point(716, 310)
+        Me.BTNColor21.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.BTNColor21.Name = "BTNColor21"
+        Me.BTNColor21.Size = New System.Drawing.Size(96, 35)
+        Me.BTNColor21.TabIndex = 17
+        Me.BTNColor21.UseVisualStyleBackColor = False
+        '
+        'TBcodedcode22
+        '
+        Me.TBcodedcode22.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedcode22.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedcode22.Location = New System.Drawing.Point(170, 351)
+        Me.TBcodedcode22.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedcode22.Name = "TBcodedcode22"
+        Me.TBcodedcode22.Size = New System.Drawing.Size(102, 31)
+        Me.TBcodedcode22.TabIndex = 18
+        '
+        'TBcodedtitle22
+        '
+        Me.TBcodedtitle22.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedtitle22.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedtitle22.Location = New System.Drawing.Point(298, 351)
+        Me.TBcodedtitle22.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedtitle22.Name = "TBcodedtitle22"
+        Me.TBcodedtitle22.Size = New System.Drawing.Size(389, 31)
+        Me.TBcodedtitle22.TabIndex = 19
+        '
+        'BTNColor22
+        '
+        Me.BTNColor22.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.BTNColor22.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.BTNColor22.Font = New System.Drawing.Font("Segoe UI", 6.25!)
+        Me.BTNColor22.Location = New System.Drawing.Point(716, 351)
+        Me.BTNColor22.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.BTNColor22.Name = "BTNColor22"
+        Me.BTNColor22.Size = New System.Drawing.Size(96, 35)
+        Me.BTNColor22.TabIndex = 20
+        Me.BTNColor22.UseVisualStyleBackColor = False
+        '
+        'TBcodedcode23
+        '
+        Me.TBcodedcode23.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedcode23.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedcode23.Location = New System.Drawing.Point(170, 392)
+        Me.TBcodedcode23.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedcode23.Name = "TBcodedcode23"
+        Me.TBcodedcode23.Size = New System.Drawing.Size(102, 31)
+        Me.TBcodedcode23.TabIndex = 21
+        '
+        'TBcodedtitle23
+        '
+        Me.TBcodedtitle23.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedtitle23.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedtitle23.Location = New System.Drawing.Point(298, 392)
+        Me.TBcodedtitle23.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedtitle23.Name = "TBcodedtitle23"
+        Me.TBcodedtitle23.Size = New System.Drawing.Size(389, 31)
+        Me.TBcodedtitle23.TabIndex = 22
+        '
+        'BTNColor23
+        '
+        Me.BTNColor23.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.BTNColor23.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.BTNColor23.Font = New System.Drawing.Font("Segoe UI", 6.25!)
+        Me.BTNColor23.Location = New System.Drawing.Point(716, 392)
+        Me.BTNColor23.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.BTNColor23.Name = "BTNColor23"
+        Me.BTNColor23.Size = New System.Drawing.Size(96, 35)
+        Me.BTNColor23.TabIndex = 23
+        Me.BTNColor23.UseVisualStyleBackColor = False
+        '
+        'TBcodedcode24
+        '
+        Me.TBcodedcode24.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedcode24.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedcode24.Location = New System.Drawing.Point(170, 434)
+        Me.TBcodedcode24.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedcode24.Name = "TBcodedcode24"
+        Me.TBcodedcode24.Size = New System.Drawing.Size(102, 31)
+        Me.TBcodedcode24.TabIndex = 24
+        '
+        'TBcodedtitle24
+        '
+        Me.TBcodedtitle24.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedtitle24.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedtitle24.Location = New System.Drawing.Point(298, 434)
+        Me.TBcodedtitle24.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedtitle24.Name = "TBcodedtitle24"
+        Me.TBcodedtitle24.Size = New System.Drawing.Size(389, 31)
+        Me.TBcodedtitle24.TabIndex = 25
+        '
+        'BTNColor24
+        '
+        Me.BTNColor24.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.BTNColor24.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.BTNColor24.Font = New System.Drawing.Font("Segoe UI", 6.25!)
+        Me.BTNColor24.Location = New System.Drawing.Point(716, 434)
+        Me.BTNColor24.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.BTNColor24.Name = "BTNColor24"
+        Me.BTNColor24.Size = New System.Drawing.Size(96, 35)
+        Me.BTNColor24.TabIndex = 26
+        Me.BTNColor24.UseVisualStyleBackColor = False
+        '
+        'TBcodedcode25
+        '
+        Me.TBcodedcode25.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedcode25.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedcode25.Location = New System.Drawing.Point(170, 476)
+        Me.TBcodedcode25.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedcode25.Name = "TBcodedcode25"
+        Me.TBcodedcode25.Size = New System.Drawing.Size(102, 31)
+        Me.TBcodedcode25.TabIndex = 27
+        '
+        'TBcodedtitle25
+        '
+        Me.TBcodedtitle25.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedtitle25.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedtitle25.Location = New System.Drawing.Point(298, 476)
+        Me.TBcodedtitle25.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedtitle25.Name = "TBcodedtitle25"
+        Me.TBcodedtitle25.Size = New System.Drawing.Size(389, 31)
+        Me.TBcodedtitle25.TabIndex = 28
+        '
+        'BTNColor25
+        '
+        Me.BTNColor25.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.BTNColor25.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.BTNColor25.Font = New System.Drawing.Font("Segoe UI", 6.25!)
+        Me.BTNColor25.Location = New System.Drawing.Point(716, 476)
+        Me.BTNColor25.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.BTNColor25.Name = "BTNColor25"
+        Me.BTNColor25.Size = New System.Drawing.Size(96, 35)
+        Me.BTNColor25.TabIndex = 29
+        Me.BTNColor25.UseVisualStyleBackColor = False
+        '
+        'TBcodedcode26
+        '
+        Me.TBcodedcode26.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedcode26.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedcode26.Location = New System.Drawing.Point(170, 517)
+        Me.TBcodedcode26.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedcode26.Name = "TBcodedcode26"
+        Me.TBcodedcode26.Size = New System.Drawing.Size(102, 31)
+        Me.TBcodedcode26.TabIndex = 30
+        '
+        'TBcodedtitle26
+        '
+        Me.TBcodedtitle26.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedtitle26.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedtitle26.Location = New System.Drawing.Point(298, 517)
+        Me.TBcodedtitle26.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedtitle26.Name = "TBcodedtitle26"
+        Me.TBcodedtitle26.Size = New System.Drawing.Size(389, 31)
+        Me.TBcodedtitle26.TabIndex = 31
+        '
+        'BTNColor26
+        '
+        Me.BTNColor26.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.BTNColor26.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.BTNColor26.Font = New System.Drawing.Font("Segoe UI", 6.25!)
+        Me.BTNColor26.Location = New System.Drawing.Point(716, 517)
+        Me.BTNColor26.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.BTNColor26.Name = "BTNColor26"
+        Me.BTNColor26.Size = New System.Drawing.Size(96, 35)
+        Me.BTNColor26.TabIndex = 32
+        Me.BTNColor26.UseVisualStyleBackColor = False
+        '
+        'TBcodedcode27
+        '
+        Me.TBcodedcode27.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedcode27.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedcode27.Location = New System.Drawing.Point(170, 558)
+        Me.TBcodedcode27.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedcode27.Name = "TBcodedcode27"
+        Me.TBcodedcode27.Size = New System.Drawing.Size(102, 31)
+        Me.TBcodedcode27.TabIndex = 33
+        '
+        'TBcodedtitle27
+        '
+        Me.TBcodedtitle27.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedtitle27.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedtitle27.Location = New System.Drawing.Point(298, 558)
+        Me.TBcodedtitle27.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedtitle27.Name = "TBcodedtitle27"
+        Me.TBcodedtitle27.Size = New System.Drawing.Size(389, 31)
+        Me.TBcodedtitle27.TabIndex = 34
+        '
+        'BTNColor27
+        '
+        Me.BTNColor27.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.BTNColor27.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.BTNColor27.Font = New System.Drawing.Font("Segoe UI", 6.25!)
+        Me.BTNColor27.Location = New System.Drawing.Point(716, 558)
+        Me.BTNColor27.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.BTNColor27.Name = "BTNColor27"
+        Me.BTNColor27.Size = New System.Drawing.Size(96, 35)
+        Me.BTNColor27.TabIndex = 35
+        Me.BTNColor27.UseVisualStyleBackColor = False
+        '
+        'TBcodedcode28
+        '
+        Me.TBcodedcode28.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedcode28.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedcode28.Location = New System.Drawing.Point(170, 600)
+        Me.TBcodedcode28.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedcode28.Name = "TBcodedcode28"
+        Me.TBcodedcode28.Size = New System.Drawing.Size(102, 31)
+        Me.TBcodedcode28.TabIndex = 36
+        '
+        'TBcodedtitle28
+        '
+        Me.TBcodedtitle28.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedtitle28.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedtitle28.Location = New System.Drawing.Point(298, 600)
+        Me.TBcodedtitle28.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedtitle28.Name = "TBcodedtitle28"
+        Me.TBcodedtitle28.Size = New System.Drawing.Size(389, 31)
+        Me.TBcodedtitle28.TabIndex = 37
+        '
+        'BTNColor28
+        '
+        Me.BTNColor28.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.BTNColor28.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.BTNColor28.Font = New System.Drawing.Font("Segoe UI", 6.25!)
+        Me.BTNColor28.Location = New System.Drawing.Point(716, 600)
+        Me.BTNColor28.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.BTNColor28.Name = "BTNColor28"
+        Me.BTNColor28.Size = New System.Drawing.Size(96, 35)
+        Me.BTNColor28.TabIndex = 38
+        Me.BTNColor28.UseVisualStyleBackColor = False
+        '
+        'TBcodedcode29
+        '
+        Me.TBcodedcode29.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedcode29.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedcode29.Location = New System.Drawing.Point(170, 642)
+        Me.TBcodedcode29.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedcode29.Name = "TBcodedcode29"
+        Me.TBcodedcode29.Size = New System.Drawing.Size(102, 31)
+        Me.TBcodedcode29.TabIndex = 39
+        '
+        'TBcodedtitle29
+        '
+        Me.TBcodedtitle29.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedtitle29.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedtitle29.Location = New System.Drawing.Point(298, 642)
+        Me.TBcodedtitle29.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedtitle29.Name = "TBcodedtitle29"
+        Me.TBcodedtitle29.Size = New System.Drawing.Size(389, 31)
+        Me.TBcodedtitle29.TabIndex = 40
+        '
+        'BTNColor29
+        '
+        Me.BTNColor29.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.BTNColor29.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.BTNColor29.Font = New System.Drawing.Font("Segoe UI", 6.25!)
+        Me.BTNColor29.Location = New System.Drawing.Point(716, 642)
+        Me.BTNColor29.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.BTNColor29.Name = "BTNColor29"
+        Me.BTNColor29.Size = New System.Drawing.Size(96, 35)
+        Me.BTNColor29.TabIndex = 41
+        Me.BTNColor29.UseVisualStyleBackColor = False
+        '
+        'TBcodedcode30
+        '
+        Me.TBcodedcode30.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedcode30.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedcode30.Location = New System.Drawing.Point(170, 683)
+        Me.TBcodedcode30.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedcode30.Name = "TBcodedcode30"
+        Me.TBcodedcode30.Size = New System.Drawing.Size(102, 31)
+        Me.TBcodedcode30.TabIndex = 42
+        '
+        'TBcodedtitle30
+        '
+        Me.TBcodedtitle30.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TBcodedtitle30.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.TBcodedtitle30.Location = New System.Drawing.Point(298, 683)
+        Me.TBcodedtitle30.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.TBcodedtitle30.Name = "TBcodedtitle30"
+        Me.TBcodedtitle30.Size = New System.Drawing.Size(389, 31)
+        Me.TBcodedtitle30.TabIndex = 43
+        '
+        'BTNColor30
+        '
+        Me.BTNColor30.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.BTNColor30.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.BTNColor30.Font = New System.Drawing.Font("Segoe UI", 6.25!)
+        Me.BTNColor30.Location = New System.Drawing.Point(716, 683)
+        Me.BTNColor30.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.BTNColor30.Name = "BTNColor30"
+        Me.BTNColor30.Size = New System.Drawing.Size(96, 35)
+        Me.BTNColor30.TabIndex = 44
+        Me.BTNColor30.UseVisualStyleBackColor = False
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.BackColor = System.Drawing.Color.Transparent
+        Me.Label1.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.Label1.Location = New System.Drawing.Point(165, 71)
+        Me.Label1.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(120, 25)
+        Me.Label1.TabIndex = 444
+        Me.Label1.Text = "For this code:"
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.BackColor = System.Drawing.Color.Transparent
+        Me.Label2.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.Label2.Location = New System.Drawing.Point(294, 71)
+        Me.Label2.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(120, 25)
+        Me.Label2.TabIndex = 445
+        Me.Label2.Text = "Use this title:"
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.BackColor = System.Drawing.Color.Transparent
+        Me.Label3.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.Label3.Location = New System.Drawing.Point(711, 71)
+        Me.Label3.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(120, 25)
+        Me.Label3.TabIndex = 446
+        Me.Label3.Text = "Use this color:"
+        '
+        'FormCodeDefinitions3More
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(9.0!, 20.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoSize = True
+        Me.BackColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(938, 820)
+        Me.ControlBox = False
+        Me.Controls.Add(Me.WIZBACKBUTTON)
+        Me.Controls.Add(Me.Label12)
+        Me.Controls.Add(Me.TBcodedcode16)
+        Me.Controls.Add(Me.TBcodedtitle16)
+        Me.Controls.Add(Me.BTNColor16)
+        Me.Controls.Add(Me.TBcodedcode17)
+        Me.Controls.Add(Me.TBcodedtitle17)
+        Me.Controls.Add(Me.BTNColor17)
+        Me.Controls.Add(Me.TBcodedcode18)
+        Me.Controls.Add(Me.TBcodedtitle18)
+        Me.Controls.Add(Me.BTNColor18)
+        Me.Controls.Add(Me.TBcodedcode19)
+        Me.Controls.Add(Me.TBcodedtitle19)
+        Me.Controls.Add(Me.BTNColor19)
+        Me.Controls.Add(Me.TBcodedcode20)
+        Me.Controls.Add(Me.TBcodedtitle20)
+        Me.Controls.Add(Me.BTNColor20)
+        Me.Controls.Add(Me.TBcodedcode21)
+        Me.Controls.Add(Me.TBcodedtitle21)
+        Me.Controls.Add(Me.BTNColor21)
+        Me.Controls.Add(Me.TBcodedcode22)
+        Me.Controls.Add(Me.TBcodedtitle22)
+        Me.Controls.Add(Me.BTNColor22)
+        Me.Controls.Add(Me.TBcodedcode23)
+        Me.Controls.Add(Me.TBcodedtitle23)
+        Me.Controls.Add(Me.BTNColor23)
+        Me.Controls.Add(Me.TBcodedcode24)
+        Me.Controls.Add(Me.TBcodedtitle24)
+        Me.Controls.Add(Me.BTNColor24)
+        Me.Controls.Add(Me.TBcodedcode25)
+        Me.Controls.Add(Me.TBcodedtitle25)
+        Me.Controls.Add(Me.BTNColor25)
+        Me.Controls.Add(Me.TBcodedcode26)
+        Me.Controls.Add(Me.TBcodedtitle26)
+        Me.Controls.Add(Me.BTNColor26)
+        Me.Controls.Add(Me.TBcodedcode27)
+        Me.Controls.Add(Me.TBcodedtitle27)
+        Me.Controls.Add(Me.BTNColor27)
+        Me.Controls.Add(Me.TBcodedcode28)
+        Me.Controls.Add(Me.TBcodedtitle28)
+        Me.Controls.Add(Me.BTNColor28)
+        Me.Controls.Add(Me.TBcodedcode29)
+        Me.Controls.Add(Me.TBcodedtitle29)
+        Me.Controls.Add(Me.BTNColor29)
+        Me.Controls.Add(Me.TBcodedcode30)
+        Me.Controls.Add(Me.TBcodedtitle30)
+        Me.Controls.Add(Me.BTNColor30)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.Label3)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Fixed3D
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.Name = "FormCodeDefinitions3More"
+        Me.Text = "  "
+        Me.TopMost = True
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents WIZBACKBUTTON As Button
+    Friend WithEvents Label12 As Label
+    Friend WithEvents TBcodedcode16 As TextBox
+    Friend WithEvents TBcodedtitle16 As TextBox
+    Friend WithEvents BTNColor16 As Button
+    Friend WithEvents TBcodedcode17 As TextBox
+    Friend WithEvents TBcodedtitle17 As TextBox
+    Friend WithEvents BTNColor17 As Button
+    Friend WithEvents TBcodedcode18 As TextBox
+    Friend WithEvents TBcodedtitle18 As TextBox
+    Friend WithEvents BTNColor18 As Button
+    Friend WithEvents TBcodedcode19 As TextBox
+    Friend WithEvents TBcodedtitle19 As TextBox
+    Friend WithEvents BTNColor19 As Button
+    Friend WithEvents TBcodedcode20 As TextBox
+    Friend WithEvents TBcodedtitle20 As TextBox
+    Friend WithEvents BTNColor20 As Button
+    Friend WithEvents TBcodedcode21 As TextBox
+    Friend WithEvents TBcodedtitle21 As TextBox
+    Friend WithEvents BTNColor21 As Button
+    Friend WithEvents TBcodedcode22 As TextBox
+    Friend WithEvents TBcodedtitle22 As TextBox
+    Friend WithEvents BTNColor22 As Button
+    Friend WithEvents TBcodedcode23 As TextBox
+    Friend WithEvents TBcodedtitle23 As TextBox
+    Friend WithEvents BTNColor23 As Button
+    Friend WithEvents TBcodedcode24 As TextBox
+    Friend WithEvents TBcodedtitle24 As TextBox
+    Friend WithEvents BTNColor24 As Button
+    Friend WithEvents TBcodedcode25 As TextBox
+    Friend WithEvents TBcodedtitle25 As TextBox
+    Friend WithEvents BTNColor25 As Button
+    Friend WithEvents TBcodedcode26 As TextBox
+    Friend WithEvents TBcodedtitle26 As TextBox
+    Friend WithEvents BTNColor26 As Button
+    Friend WithEvents TBcodedcode27 As TextBox
+    Friend WithEvents TBcodedtitle27 As TextBox
+    Friend WithEvents BTNColor27 As Button
+    Friend WithEvents TBcodedcode28 As TextBox
+    Friend WithEvents TBcodedtitle28 As TextBox
+    Friend WithEvents BTNColor28 As Button
+    Friend WithEvents TBcodedcode29 As TextBox
+    Friend WithEvents TBcodedtitle29 As TextBox
+    Friend WithEvents BTNColor29 As Button
+    Friend WithEvents TBcodedcode30 As TextBox
+    Friend WithEvents TBcodedtitle30 As TextBox
+    Friend WithEvents BTNColor30 As Button
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents Label3 As Label
+    Friend WithEvents ColorDialog1 As ColorDialog
+End Class
