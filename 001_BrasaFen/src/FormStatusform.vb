@@ -14,6 +14,7 @@ Public Class FormStatusform
     Private Sub FormStatusForm_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Keys.Escape
+                bcanceltasks = True
 
         End Select
 

@@ -7,6 +7,10 @@ Module MPCCodedFunctions
     Public dbCodedColor As Integer
     Public dbCodedcode As String
     Public dbCodedTitle As String
+    Public TitleFieldForCodedSymbolsAndBars As String
+    Public codedsavedsets As String
+    Public codedsymbolsShowBar As Integer
+    Public codedsymbolscolumnheading As String
 
     Public codedsymbolsandbarsRowNumber As String
     Public codedsymbolsandbarsSymbology As String

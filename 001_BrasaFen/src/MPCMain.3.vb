@@ -5,7 +5,7 @@ Partial Module MPCMain
     ''' ObjMilestones is untyped, so these calls bind at run time.
     ''' </summary>
     Public Sub FixUpOptionalSymbology(ByVal ObjProject As MSProject.Project, _
-    ByVal ObjMilestones)
+    ByVal ObjMilestones As Object)
         FNname = "FixUpOptionalSymbology"
         Try
             Dim iCompleted As Integer

@@ -114,7 +114,7 @@ endit:
 
         ' Whole days from chart start to chart end picks the heading band below. A 90-day span
         ' gives Quarterly over Monthly; a 1000-day span gives Yearly over quarterly.
-        ndaysinline = SmarterC1INT(DateDiff("d", CDate(projstartdate), CDate(projenddate), vbSunday, vbJan1))
+        ndaysinline = SmarterC1INT(DateDiff("d", CDate(projstartdate), CDate(projenddate), vbSunday, FirstWeekOfYear.Jan1))
         ' These defaults are replaced by every band below.
         ax.SetDateHeading(1, "Yearly", 3)
         ax.SetDateHeading(2, "quarterly", 4)
@@ -234,11 +234,11 @@ finish:
 
             ' Days between the status date and task start, taken as a positive number. With 30
             ' days and an SPI of 0.8, topvalue is 30 - 24 = 6.
-            dm1 = SmarterC1INT(Math.Abs(DateDiff("d", CDate(projectstartdate), CDate(sd1), vbSunday, vbJan1)))
+            dm1 = SmarterC1INT(Math.Abs(DateDiff("d", CDate(projectstartdate), CDate(sd1), vbSunday, FirstWeekOfYear.Jan1)))
             topvalue = dm1 - spi * dm1
 
 
-            j = SmarterC1INT(Math.Abs(DateDiff("d", CDate(ed1), CDate(sd1), vbSunday, vbJan1)))
+            j = SmarterC1INT(Math.Abs(DateDiff("d", CDate(ed1), CDate(sd1), vbSunday, FirstWeekOfYear.Jan1)))
 
             ' Tasks with a zero-day span leave without writing anything.
             If j < 1 Then Exit Sub
@@ -246,7 +246,7 @@ finish:
             'okay, this value, when greater than 1, when multiplied by the SPI, gives the value for horz. asympote.
 
             earnedvalue = (CDbl(dm1) / CDbl(j))
-            x = InStr(1, spi, "&")
+            x = InStr(1, CStr(spi), "&")
             ' spi is ByRef, so the caller sees this trimmed value.
             If x <> 0 Then spi = Smartstringtodouble(Left(spi, x - 1))
             totalearned = earnedvalue * spi

@@ -88,6 +88,7 @@ Partial Module MPCMain
     Public Sub GetRegistrySettings()
         FNname = "GetRegistrySettings"
         Dim NewSettingname As String
+        Dim iEnterprisefieldsloaded As Integer
 
         ' Any exception stops the remaining reads and is logged as "E1". Values read before the
         ' failure keep their new contents, and the rest keep whatever they held before this call.

@@ -11,7 +11,6 @@ Module MPCRefreshMain
     Public refreshsymbolnotes As Integer
 
     Private tsk As Microsoft.Office.Interop.MSProject.Task
-    Public bThisTaskChanged() As Boolean
 
     Public Sub RefreshOneSymbolText(ByRef mlstask As Integer, ByRef nsym As Integer, ByRef SymbolTextindividualtype As String, ByRef SymbolTextindividualtype2 As String, ByRef SymbolTextindividualtype3 As String, symbolnoteindividualtype As String, tsk As Microsoft.Office.Interop.MSProject.Task, ObjProject As Microsoft.Office.Interop.MSProject.Project, ByVal ObjMilestones As Object)
 

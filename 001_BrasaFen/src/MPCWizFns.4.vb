@@ -95,7 +95,7 @@ pushend:
     ''' This returns defaultreturn for empty, non-numeric or out-of-range text, because CInt
     ''' overflow is caught. CInt rounds halves to even, so "2.5" gives 2 and "3.5" gives 4.
     ''' </summary>
-    Public Function SmartStringToInt(ByVal stringin As String, ByVal defaultreturn As Integer) As Integer
+    Public Function SmartStringToInt(ByVal stringin As String, Optional ByVal defaultreturn As Integer = 0) As Integer
         SmartStringToInt = defaultreturn
 
         Try

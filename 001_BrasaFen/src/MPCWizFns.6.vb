@@ -15,40 +15,6 @@ Module MPCWizFns
     ''' Shape and pattern entries hold numeric codes. Colour entries hold values built with RGB,
     ''' which packs red + green*256 + blue*65536.
     ''' </summary>
-    Public SummaryStartShape() As Integer
-    Public Summaryfinishshape() As Integer
-    Public SummaryConnectorShape() As Integer
-    Public SummaryConnectorFillColor() As Integer
-    Public SummaryConnectorFillPattern() As Integer
-    Public SummaryConnectorlinecolor() As Integer
-    Public SummarySymbolLineColor() As Integer
-    Public SummarySymbolFillColor() As Integer
-    Public baselinesummarysymbolfillcolor() As Integer
-    Public baselinesummaryconnectorfillColor() As Integer
-    Public baselinesummaryconnectorlineColor() As Integer
-    Public BaselineConnectorFillColor() As Integer
-    Public NormalSymbolFillColor() As Integer
-    Public BaselineSymbolFillColor() As Integer
-    Public BaselineConnectorLineColor() As Integer
-    Public NormalSymbolLineColor() As Integer
-    Public BaselineSymbolLineColor() As Integer
-    Public NormalStartShape() As Integer
-    Public NormalFinishShape() As Integer
-    Public NormalConnectorShape() As Integer
-    Public NormalConnectorFillColor() As Integer
-    Public NormalConnectorLinePattern() As Integer
-    Public NormalConnectorLineColor() As Integer
-    Public BaselineStartShape() As Integer
-    Public BaselineFinishShape() As Integer
-    Public BaselineConnectorShape() As Integer
-    Public BaselineConnectorLinePattern() As Integer
-    Public BaselineSummaryStartShape() As Integer
-    Public Baselinesummaryfinishshape() As Integer
-    Public BaselinesummaryConnectorShape() As Integer
-    Public BaselinesummaryConnectorLinePattern() As Integer
-    Public BaselinesummaryConnectorFillPattern() As Integer
-    Public NormalmilestoneShape() As Integer
-    Public BaselinemilestoneShape() As Integer
 
     ''' <summary>
     ''' Fills the colours of one toolbox slot from a numbered colour set (1 to 6). Both arguments
