@@ -250,4 +250,12 @@ Again5:
         End Try
     End Function
 
+    ''' <summary>
+    ''' Opens a listed Project file and returns its project, as GetObject does for a file name.
+    ''' A file that cannot be opened throws to the caller.
+    ''' </summary>
+    Public Function GetObjectForNamedFile(ByVal ObjMilestones As Object, ByVal filename As String) As MSProject.Project
+        GetObjectForNamedFile = GetObject(filename)
+    End Function
+
 End Module

@@ -105,7 +105,7 @@ Partial Module MPCCodedSummary
                     End If
                     TaskTest = "tsk unique ID" & objTask.UniqueID
 
-                    CommonFunctions.MilesSetStatusMessage("Scanning Project File: " & objTask.UniqueID, "", "", ObjMilestones)
+                    CommonFunctions1.MilesSetStatusMessage("Scanning Project File: " & objTask.UniqueID, "", "", ObjMilestones)
 
                     SectionStartOrFinishMarkerIndex = GetCodeIndexforTask(objTask, ObjProject, ObjMilestones)
 

@@ -144,7 +144,7 @@ Partial Module MPCRefreshMain
                         Logthis("opening file: " & refreshprojectname, "RefreshfromOneorMoreProjectSchedules", ObjMilestones)
                         ' If opening fails, Projectx stays Nothing and is still passed to
                         ' RefreshASingleMilestonesSchedule below.
-                        Projectx = CommonFunctions.GetObjectForNamedFile(ObjMilestones, refreshprojectname)
+                        Projectx = CommonFunctions1.GetObjectForNamedFile(ObjMilestones, refreshprojectname)
                     Catch
                         Logthis2("File listed on refresh file list is missing: " & refreshprojectname, ObjMilestones)
                         MilesDateXx = MsgBox("File listed on refresh file list is missing: " & refreshprojectname, MsgBoxStyle.OkCancel)
@@ -152,7 +152,7 @@ Partial Module MPCRefreshMain
 
                     End Try
 
-                    CommonFunctions.MilesSetStatusMessage("Waiting for Microsoft Project.", "", "", ObjMilestones)
+                    CommonFunctions1.MilesSetStatusMessage("Waiting for Microsoft Project.", "", "", ObjMilestones)
                     ' Gives Project time to finish opening before the schedule is read.
                     Waitloop(waitlooplength)
 
@@ -242,7 +242,7 @@ Partial Module MPCRefreshMain
                         Continue For
                     End Try
 
-                    CommonFunctions.MilesSetStatusMessage("Waiting for Microsoft Project.", "", "", ObjMilestones)
+                    CommonFunctions1.MilesSetStatusMessage("Waiting for Microsoft Project.", "", "", ObjMilestones)
                     Waitloop(waitlooplength)
 
                     RefreshASingleMilestonesSchedule(Projectx, ObjMilestones)

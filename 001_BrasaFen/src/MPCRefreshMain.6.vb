@@ -390,7 +390,7 @@ refreshiscomplete:
 
         MilesSetStatusMessage("Refreshing ValueSets", "", "", Objmilestones)
         Logthis("9.9", "refreshasingle", Objmilestones)
-        Refreshvaluesets(Objproject, Objmilestones)
+        PutOutValueSets(Objproject, Objmilestones)
 
         ' The not-matched report depends on selectedtasks and is skipped for both multi refresh
         ' interfaces.

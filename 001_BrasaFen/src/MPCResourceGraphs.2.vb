@@ -199,7 +199,7 @@ Partial Module MPCResourceGraphs
                         oMilestones.settasklinegrid(currentrow, 1, 8, 1)
                         oMilestones.settasklinegrid(currentrow, 2, 8, 1)
 
-                        CommonFunctions.Refreshstatusform("row: " & CStr(currentrow), ObjMilestones)
+                        CommonFunctions1.Refreshstatusform("row: " & CStr(currentrow), ObjMilestones)
                     Next
 
                 Catch ex As Exception

@@ -134,7 +134,7 @@ Partial Module MPCResourceGraphs
                     ObjMilestones.settasklinegrid(row, 2, 8, 1)
 
 
-                    CommonFunctions.Refreshstatusform("row: " & row, ObjMilestones)
+                    CommonFunctions1.Refreshstatusform("row: " & row, ObjMilestones)
                 Next ass
                 ' Only resources finished without an exception are counted, so the no-resources
                 ' message can appear even when rows were written.
