@@ -363,7 +363,7 @@ setupsectiondata:
 
                         StartSymbolText1(i, NMilestonexx) = StrStartsymboltext1
                         StartSymbolText2(i, NMilestonexx) = StrStartsymboltext2
-                        StartSymbolText2(i, NMilestonexx) = StrStartsymboltext3
+                        StartSymbolText3(i, NMilestonexx) = StrStartsymboltext3
                         StartSymbolNote(i, NMilestonexx) = Strsymbolnotefield
 
                         FinishSymbolNote(i, NMilestonexx) = Strendsymbolnotefield
@@ -513,6 +513,158 @@ Nexti:
             ' found.
             .setmiscproperty("DependencyMode", 0)
         End With
+    End Sub
+
+    Public Sub Putouttasksdynamicrollup(ByVal ObjProject As Microsoft.Office.Interop.MSProject.Project, ByVal ObjMilestones As Object)
+        Call PutOutCodedRows("rollup", ObjProject, ObjMilestones)
+    End Sub
+
+    Public Sub PutOutTasksCodedFinishDates(ByVal ObjProject As Microsoft.Office.Interop.MSProject.Project, ByVal ObjMilestones As Object)
+        Call PutOutCodedRows("finish", ObjProject, ObjMilestones)
+    End Sub
+
+    Public Sub PutOutTaskscodedpresentationtimeline(ByVal ObjProject As Microsoft.Office.Interop.MSProject.Project, ByVal ObjMilestones As Object)
+        Call PutOutCodedRows("timeline", ObjProject, ObjMilestones)
+    End Sub
+
+    Public Sub PutOutTasksCodedGanttChartColorBars(ByVal ObjProject As Microsoft.Office.Interop.MSProject.Project, ByVal ObjMilestones As Object)
+        Call PutOutCodedRows("colorbars", ObjProject, ObjMilestones)
+    End Sub
+
+    Public Sub PutOutTasksCodedGanttChart(ByVal ObjProject As Microsoft.Office.Interop.MSProject.Project, ByVal ObjMilestones As Object)
+        Call PutOutCodedRows("bars", ObjProject, ObjMilestones)
+    End Sub
+
+    Public Sub Putouttaskscodedwithslips(ByVal ObjProject As Microsoft.Office.Interop.MSProject.Project, ByVal ObjMilestones As Object)
+        Call PutOutCodedRows("slips", ObjProject, ObjMilestones)
+    End Sub
+
+    ''' <summary>
+    ''' Draws the rows that PutOutTasksCoded gathered, one chart line per code (1..listmax) titled
+    ''' in column 1. "rollup" draws one bar over the row's date span (and its baseline span when
+    ''' baselines are shown); the other kinds draw each task of the row: "finish" and "timeline" a
+    ''' finish symbol ("timeline" staggers the labels over three levels), "bars" and "colorbars" a
+    ''' start-to-finish bar ("colorbars" in the code's colour, "bars" with the baseline bar below
+    ''' when baselines are shown), "slips" the baseline finish joined to the current finish. The
+    ''' symbols use the code's toolbox row, as in PutOutTasksCodedSymbolsAndBars2.
+    ''' </summary>
+    Private Sub PutOutCodedRows(ByVal kind As String, ByVal ObjProject As Microsoft.Office.Interop.MSProject.Project, ByVal ObjMilestones As Object)
+        Dim i, n, k, toolboxrow, rgbcolor As Integer
+        Dim tagstring, basetag As String
+        FNname = "PutOutCodedRows " & kind
+        With ObjMilestones
+            For i = 1 To Listmax
+                If Checkforescapekey(ObjProject, ObjMilestones) Then Exit Sub
+                Setthecurrentpagefortask(i, ObjMilestones)
+                .putcell(i, 1, Sectiontitles(i))
+                toolboxrow = SectionMilestonestoolboxRow(i)
+                If toolboxrow < 1 Or toolboxrow > 16 Then toolboxrow = 1
+                rgbcolor = RGB(Sectioncolors(i).R, Sectioncolors(i).G, Sectioncolors(i).B)
+                msgstringsub = " PutOutCodedRows, row: " & i
+                Try
+                    If kind = "rollup" Then
+                        k = SmartStringToInt(.getnumberofsymbolsinline(i), 0)
+                        .AddSymbol(i, FormatTheDateStringShort(ObjMilestones, Rowstartdates(i)), toolboxrow * 2 - 1, toolboxrow, k + 2, 0, 0, 0, 0, 0, Sectiontitles(i), "", "", "")
+                        .AddSymbol(i, FormatTheDateStringShort(ObjMilestones, Rowfinishdates(i)), toolboxrow * 2, toolboxrow, 0, 1, 0, 1, 0, 0, "", "", "", "")
+                        If iShowBaseline = 1 And SmarterIsDate(Rowbaselinestartdates(i), ObjMilestones) And SmarterIsDate(Rowbaselinefinishdates(i), ObjMilestones) Then
+                            .AddSymbol(i, FormatTheDateStringShort(ObjMilestones, Rowbaselinestartdates(i)), toolboxrow * 2 + 1, toolboxrow + 1, k + 4, 0, 0, 0, 0, 0, "", "", "", "")
+                            .AddSymbol(i, FormatTheDateStringShort(ObjMilestones, Rowbaselinefinishdates(i)), toolboxrow * 2 + 2, toolboxrow + 1, 0, 1, 0, 1, 0, 0, "", "", "", "")
+                        End If
+                    Else
+                        For n = 1 To Numberofmilestones(i)
+                            k = SmartStringToInt(.getnumberofsymbolsinline(i), 0)
+                            tagstring = GetSymbolTagString(Uniqueids(i, n), "finish", FinishSymbolTextLine1, FinishSymbolTextLine2, FinishSymbolTextLine3, FinishSymbolNoteField)
+                            basetag = GetSymbolTagString(Uniqueids(i, n), "baselinefinish", "none", "none", "none", "none")
+                            Select Case kind
+                                Case "finish", "timeline"
+                                    .AddSymbol(i, FormatTheDateStringShort(ObjMilestones, Finishdates(i, n)), toolboxrow * 2, toolboxrow, 0, 1, 0, 1, Hour(CDate(Finishdates(i, n))), Minute(CDate(Finishdates(i, n))), FinishSymbolText1(i, n), FinishSymbolText2(i, n), FinishSymbolText3(i, n), tagstring)
+                                    If Percentcompletes(i, n) = 100 Then .setsymbolproperty(i, k + 1, "Percent1Override", 100) Else .setsymbolproperty(i, k + 1, "Percent1Override", 0)
+                                    If kind = "timeline" Then .setsymbolproperty(i, k + 1, "verticallevel", (n - 1) Mod 3)
+                                Case "bars", "colorbars"
+                                    .AddSymbol(i, FormatTheDateStringShort(ObjMilestones, Startdates(i, n)), toolboxrow * 2 - 1, toolboxrow, k + 2, 0, 0, 0, Hour(CDate(Startdates(i, n))), Minute(CDate(Startdates(i, n))), StartSymbolText1(i, n), StartSymbolText2(i, n), StartSymbolText3(i, n), GetSymbolTagString(Uniqueids(i, n), "start", StartSymbolTextLine1, StartSymbolTextLine2, StartSymbolTextLine3, StartSymbolNoteField))
+                                    .setsymbolproperty(i, k + 1, "Percent1Override", Percentcompletes(i, n))
+                                    .AddSymbol(i, FormatTheDateStringShort(ObjMilestones, Finishdates(i, n)), toolboxrow * 2, toolboxrow, 0, 1, 0, 1, Hour(CDate(Finishdates(i, n))), Minute(CDate(Finishdates(i, n))), FinishSymbolText1(i, n), FinishSymbolText2(i, n), FinishSymbolText3(i, n), tagstring)
+                                    If kind = "colorbars" Then
+                                        .setsymbolproperty(i, k + 1, "SymbolColor", rgbcolor)
+                                        .setsymbolproperty(i, k + 2, "SymbolColor", rgbcolor)
+                                    ElseIf iShowBaseline = 1 And SmarterIsDate(Baselinestartdates(i, n), ObjMilestones) And SmarterIsDate(Baselinefinishdates(i, n), ObjMilestones) Then
+                                        .AddSymbol(i, FormatTheDateStringShort(ObjMilestones, Baselinestartdates(i, n)), toolboxrow * 2 + 1, toolboxrow + 1, k + 4, 0, 0, 0, 0, 0, "", "", "", GetSymbolTagString(Uniqueids(i, n), "baselinestart", "none", "none", "none", "none"))
+                                        .AddSymbol(i, FormatTheDateStringShort(ObjMilestones, Baselinefinishdates(i, n)), toolboxrow * 2 + 2, toolboxrow + 1, 0, 1, 0, 1, 0, 0, "", "", "", basetag)
+                                    End If
+                                Case "slips"
+                                    If SmarterIsDate(Baselinefinishdates(i, n), ObjMilestones) Then
+                                        .AddSymbol(i, FormatTheDateStringShort(ObjMilestones, Baselinefinishdates(i, n)), toolboxrow * 2 + 1, toolboxrow + 1, k + 2, 0, 0, 0, 0, 0, "", "", "", basetag)
+                                        .setsymbolproperty(i, k + 1, "Percent1Override", 100)
+                                    End If
+                                    .AddSymbol(i, FormatTheDateStringShort(ObjMilestones, Finishdates(i, n)), toolboxrow * 2, toolboxrow, 0, 1, 0, 1, Hour(CDate(Finishdates(i, n))), Minute(CDate(Finishdates(i, n))), FinishSymbolText1(i, n), FinishSymbolText2(i, n), FinishSymbolText3(i, n), tagstring)
+                            End Select
+                            AddNoteToLastSymbolOnRow(ObjMilestones, i, SymbolNote2(i, n))
+                        Next n
+                    End If
+                    .sortsymbols(i)
+                    .refreshtask(i)
+                Catch ex As System.Exception
+                    Call Logerrormessage("E1 - " & msgstringsub, "PutOutCodedRows")
+                End Try
+                Refreshstatusform("Row: " & i & " of: " & Listmax, ObjMilestones)
+            Next i
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Places one task's symbols on a chart row for the coded symbols-and-bars templates, in the
+    ''' toolbox row given. Symbology 1 is a finish symbol, 2 a start symbol, 6 the baseline bar (when
+    ''' the task has one), 7 the finish joined to the baseline finish; the others a start-to-finish
+    ''' bar, with the baseline bar one toolbox row lower for 4, 10 and 12. Symbols are tagged from
+    ''' the task's tagfield value and shaded by its percent complete.
+    ''' </summary>
+    Public Sub PutOutSingleRowUsingNumberedSymbologyforCodedSymbolsAndBars(ByVal toolboxrow As Integer, ByVal tagfield As String, ByVal symbology As Integer, ByVal milesrow As Integer,
+                    ByVal tsk As MSProject.Task, ByVal ObjProject As MSProject.Project, ByVal ObjMilestones As Object)
+        Dim k As Integer
+        Dim tagvalue, toptext As String
+        Dim hasbaseline As Boolean
+        FNname = "PutOutSingleRowUsingNumberedSymbologyforCodedSymbolsAndBars"
+        If milesrow < 1 Or tsk Is Nothing Then Exit Sub
+        If toolboxrow < 1 Or toolboxrow > 32 Then toolboxrow = 1
+        Try
+            With ObjMilestones
+                Setthecurrentpagefortask(milesrow, ObjMilestones)
+                k = SmartStringToInt(.getnumberofsymbolsinline(milesrow), 0)
+                tagvalue = GetTaskValue(tsk, tagfield, ObjProject, ObjMilestones)
+                toptext = GetTaskValue(tsk, FinishSymbolTextLine1, ObjProject, ObjMilestones)
+                hasbaseline = SmarterIsDate(tsk.BaselineStart, ObjMilestones) And SmarterIsDate(tsk.BaselineFinish, ObjMilestones)
+                Select Case symbology
+                    Case 1
+                        .AddSymbol(milesrow, FormatTheDateString(ObjMilestones, tsk.Finish), toolboxrow * 2, toolboxrow, 0, 1, 0, 1, Hour(tsk.Finish), Minute(tsk.Finish), toptext, "", "", GetSymbolTagString(tagvalue, "finish", FinishSymbolTextLine1, "", "", ""))
+                    Case 2
+                        .AddSymbol(milesrow, FormatTheDateString(ObjMilestones, tsk.Start), toolboxrow * 2 - 1, toolboxrow, 0, 0, 0, 0, Hour(tsk.Start), Minute(tsk.Start), toptext, "", "", GetSymbolTagString(tagvalue, "start", "", "", "", ""))
+                    Case 6
+                        If hasbaseline Then
+                            .AddSymbol(milesrow, FormatTheDateString(ObjMilestones, tsk.BaselineStart), toolboxrow * 2 - 1, toolboxrow, k + 2, 0, 0, 0, 0, 0, toptext, "", "", GetSymbolTagString(tagvalue, "baselinestart", "none", "none", "none", "none"))
+                            .AddSymbol(milesrow, FormatTheDateString(ObjMilestones, tsk.BaselineFinish), toolboxrow * 2, toolboxrow, 0, 1, 0, 1, 0, 0, "", "", "", GetSymbolTagString(tagvalue, "baselinefinish", "none", "none", "none", "none"))
+                        End If
+                    Case 7
+                        If hasbaseline Then
+                            .AddSymbol(milesrow, FormatTheDateString(ObjMilestones, tsk.Finish), toolboxrow * 2 - 1, toolboxrow, k + 2, 0, 0, 0, Hour(tsk.Finish), Minute(tsk.Finish), toptext, "", "", GetSymbolTagString(tagvalue, "finish", FinishSymbolTextLine1, "", "", ""))
+                            .AddSymbol(milesrow, FormatTheDateString(ObjMilestones, tsk.BaselineFinish), toolboxrow * 2, toolboxrow, 0, 1, 0, 1, 0, 0, "", "", "", GetSymbolTagString(tagvalue, "baselinefinish", "none", "none", "none", "none"))
+                        End If
+                    Case Else
+                        .AddSymbol(milesrow, FormatTheDateString(ObjMilestones, tsk.Start), toolboxrow * 2 - 1, toolboxrow, k + 2, 0, 0, 0, Hour(tsk.Start), Minute(tsk.Start), toptext, "", "", GetSymbolTagString(tagvalue, "start", "", "", "", ""))
+                        .AddSymbol(milesrow, FormatTheDateString(ObjMilestones, tsk.Finish), toolboxrow * 2, toolboxrow, 0, 1, 0, 1, Hour(tsk.Finish), Minute(tsk.Finish), "", "", "", GetSymbolTagString(tagvalue, "finish", FinishSymbolTextLine1, "", "", ""))
+                        If hasbaseline And (symbology = 4 Or symbology = 10 Or symbology = 12) Then
+                            .AddSymbol(milesrow, FormatTheDateString(ObjMilestones, tsk.BaselineStart), toolboxrow * 2 + 1, toolboxrow + 1, k + 4, 0, 0, 0, 0, 0, "", "", "", GetSymbolTagString(tagvalue, "baselinestart", "none", "none", "none", "none"))
+                            .AddSymbol(milesrow, FormatTheDateString(ObjMilestones, tsk.BaselineFinish), toolboxrow * 2 + 2, toolboxrow + 1, 0, 1, 0, 1, 0, 0, "", "", "", GetSymbolTagString(tagvalue, "baselinefinish", "none", "none", "none", "none"))
+                        End If
+                End Select
+                If SmartStringToInt(.getnumberofsymbolsinline(milesrow), 0) > k Then
+                    .setsymbolproperty(milesrow, k + 1, "Percent1Override", tsk.PercentComplete)
+                End If
+                .sortsymbols(milesrow)
+                .refreshtask(milesrow)
+            End With
+        Catch ex As Exception
+            Logerrormessage("E1", "PutOutSingleRowUsingNumberedSymbologyforCodedSymbolsAndBars")
+        End Try
     End Sub
 
 End Module

@@ -100,4 +100,9 @@ Partial Module MPCCodedSummary
     Private starttext2 As String
     Private starttext3 As String
     Private startnote As String
+    Private msgstringsub As String
+    ''' <summary>
+    ''' How many code entries GetTaskTitle and GetTaskColor search (GetTitles sets 30).
+    ''' </summary>
+    Private numberoftasknames As Integer
 End Module

@@ -8,6 +8,10 @@ Module MPCEarnedValueGraphs
     Dim firstweeklydate As String
     Dim RemainingCost As Double
     ''' <summary>
+    ''' Set once Gettsdata has reported a failure, so later series of the same load exit quietly.
+    ''' </summary>
+    Public bVSerrorshown As Boolean
+    ''' <summary>
     ''' This sets the chart's workday hours, week start and weekend handling from the project's
     ''' calendar. XML files use fixed values instead.
     ''' </summary>
@@ -677,5 +681,101 @@ finishup:
         End Try
 
     End Sub
+
+    ''' <summary>
+    ''' This matches the value sets to the graph units chosen in the wizard (GraphUnits): the
+    ''' chart's date alignment and the project's timescale unit for TimeScaleData (4 days, 3 weeks,
+    ''' 2 months, 1 quarters). Anything else is weekly.
+    ''' </summary>
+    Public Sub Setvaluesetalignments(ByVal ObjProject As MSPROJECT.Project, ByVal ObjMilestones As Object)
+        MPCWizMain.FNname = "setvaluesetalignments"
+        Select Case LCase(Trim(GraphUnits))
+            Case "daily"
+                valuesetalignmentconstant = 4
+                GraphUnits = "Daily"
+            Case "monthly"
+                valuesetalignmentconstant = 2
+                GraphUnits = "Monthly"
+            Case "quarterly"
+                valuesetalignmentconstant = 1
+                GraphUnits = "Quarterly"
+            Case Else
+                valuesetalignmentconstant = 3
+                GraphUnits = "Weekly"
+        End Select
+        ObjMilestones.GraphUnits = GraphUnits
+        ObjMilestones.setvaluesetdatealignment(LCase(GraphUnits))
+    End Sub
+
+    ''' <summary>
+    ''' This shows a value set on data graph 1 or 2. A set other than the nine named by
+    ''' SetupTHEevvaluesets (e.g. "Remaining Funds") is named first, in slot 10. Custom templates
+    ''' keep the graphs they were saved with.
+    ''' </summary>
+    Public Sub AddValueSet(ByVal valuesetname As String, ByVal whichgraph As Integer, ByVal ObjProject As MSPROJECT.Project, ByVal ObjMilestones As Object)
+        MPCWizMain.FNname = "addvalueset"
+        If InStr("|pv|ev|baseline cost|ac|cost|cv|sv|spi|cpi|", "|" & LCase(valuesetname) & "|") = 0 Then
+            ObjMilestones.Setvaluesetname(10, valuesetname)
+        End If
+        If MPCWizMain.WhichMain = "customtemplate" Then
+            Exit Sub
+        End If
+        ObjMilestones.setdatagraphproperty(whichgraph, "IncludeValueSet", valuesetname)
+        ObjMilestones.setdatagraphproperty(whichgraph, "Showgraph", "on")
+    End Sub
+
+    ''' <summary>
+    ''' This fills the value sets chosen for the data graphs (costtype 1 to 3 on graph 1, 4 to 6
+    ''' on graph 2) from the summary task's timescaled data, one value per graph unit.
+    ''' </summary>
+    Public Sub PutOutValueSets(ByVal ObjProject As MSPROJECT.Project, ByVal ObjMilestones As Object)
+        MPCWizMain.FNname = "putoutvaluesets"
+        Dim i As Integer
+        Setvaluesetalignments(ObjProject, (ObjMilestones))
+        firstweeklydate = ObjMilestones.getfirstweeklyvaluesetdate()
+        bVSerrorshown = False
+        For i = 1 To 6
+            If Len(costtype(i)) > 2 And LCase(costtype(i)) <> "none" Then
+                ObjMilestones.resetvaluesetdatesandvalues(costtype(i))
+                Call Gettsdata(Timescaledfieldnumber(costtype(i)), valuesetalignmentconstant, costtype(i), ObjProject, (ObjMilestones))
+            End If
+        Next i
+    End Sub
+
+    ''' <summary>
+    ''' A custom template brings its value set choices in its schedule tag (GetScheduleTags), so
+    ''' its sets are filled as the wizard's are.
+    ''' </summary>
+    Public Sub PutOutValueSetsCustom(ByVal ObjProject As MSPROJECT.Project, ByVal ObjMilestones As Object)
+        Call PutOutValueSets(ObjProject, (ObjMilestones))
+    End Sub
+
+    ''' <summary>
+    ''' The TimeScaleData field number, as the Make routines pass it, for a value set field name;
+    ''' 0 (nothing loaded) for fields without timescaled earned-value data.
+    ''' </summary>
+    Private Function Timescaledfieldnumber(ByVal fieldname As String) As Long
+        Select Case LCase(Replace(fieldname, " ", ""))
+            Case "cost"
+                Return 5
+            Case "baselinecost"
+                Return 6
+            Case "bcwp", "ev"
+                Return 11
+            Case "bcws", "pv"
+                Return 12
+            Case "sv"
+                Return 13
+            Case "cv"
+                Return 83
+            Case "acwp", "ac", "actualcost"
+                Return 120
+            Case "cpi"
+                Return 537
+            Case "spi"
+                Return 538
+        End Select
+        Return 0
+    End Function
 
 End Module
