@@ -619,7 +619,7 @@ Nexti:
     ''' the task's tagfield value and shaded by its percent complete.
     ''' </summary>
     Public Sub PutOutSingleRowUsingNumberedSymbologyforCodedSymbolsAndBars(ByVal toolboxrow As Integer, ByVal tagfield As String, ByVal symbology As Integer, ByVal milesrow As Integer,
-                    ByVal tsk As MSProject.Task, ByVal ObjProject As MSProject.Project, ByVal ObjMilestones As Object)
+                    ByVal tsk As Microsoft.Office.Interop.MSProject.Task, ByVal ObjProject As Microsoft.Office.Interop.MSProject.Project, ByVal ObjMilestones As Object)
         Dim k As Integer
         Dim tagvalue, toptext As String
         Dim hasbaseline As Boolean

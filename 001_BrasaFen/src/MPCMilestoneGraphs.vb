@@ -12,7 +12,11 @@ Module MPCMilestoneGraphs
     ''' their own.
     ''' </summary>
     Public tsk As MSProject.Task 'declare the task
-    Public tagstring, tagstringfinish, tagstringstart As String
+    ''' <summary>
+    ''' The last task put out, kept after each row (here and in the resource graphs).
+    ''' </summary>
+    Public TS As MSProject.Task
+    Public tagstring, tagstringfinish, tagstringstart, SymbolTagString As String
     ''' <summary>
     ''' Time parts passed to AddSymbol, shared across tasks and reset before each read.
     ''' </summary>
@@ -983,4 +987,67 @@ finishjmilestones:
         Next s
 
     End Sub
+
+    ''' <summary>
+    ''' Draws the finish symbol of each kept non-summary task like Finishdates, but packs them onto
+    ''' as few rows as possible: a task goes on the first row whose last symbol (plus the room that
+    ''' Getrowlastdate leaves for its text) lies before the task's finish.
+    ''' </summary>
+    Public Sub CondensedFinishDates(ByVal ObjProject As MSProject.Project, ByVal ObjMilestones As Object)
+        FNname = "CondensedFinishDates"
+        Dim milesrow, maxrow, symboltype, i As Integer
+        Dim Projecttitle As String
+
+        ApplyAGanttView(ObjProject, ObjMilestones)
+        If Not WhichMain = "customtemplate" Then ObjMilestones.setsummarybardisplay(0)
+        If useroutlinelevel < 1 Then useroutlinelevel = 20
+        maxrow = 0
+        For Each tsk In tasks
+            If tsk Is Nothing Then Continue For
+            If checkforescapekey(ObjProject, ObjMilestones) Then Exit Sub
+            Try
+                If tsk.Summary = True Or tsk.Active = False Then Continue For
+                If tsk.OutlineLevel > useroutlinelevel Then Continue For
+                If Len(SelectionFlag) > 3 And Not TaskSelectFlag(tsk) Then Continue For
+
+                milesrow = 1
+                Do While milesrow <= maxrow AndAlso DateDiff("d", Getrowlastdate(milesrow, ObjMilestones), CDate(tsk.Finish)) <= 0
+                    milesrow = milesrow + 1
+                Loop
+                If milesrow > maxrow Then maxrow = milesrow
+                currentrow = milesrow
+                currenttask = milesrow
+                i = i + 1
+
+                Projecttitle = GetTaskValue(tsk, projectrefreshvariable, ObjProject, ObjMilestones)
+                tagstring = GetSymbolTagString(Projecttitle, "finish", FinishSymbolTextLine1, FinishSymbolTextLine2, FinishSymbolTextLine3, FinishSymbolNoteField)
+                TempFinishSymtext1 = GetSymbolNoteorText(FinishSymbolTextLine1, tsk, ObjProject, ObjMilestones)
+                TempFinishSymtext2 = GetSymbolNoteorText(FinishSymbolTextLine2, tsk, ObjProject, ObjMilestones)
+                TempFinishSymtext3 = GetSymbolNoteorText(FinishSymbolTextLine3, tsk, ObjProject, ObjMilestones)
+                FinishSymbolNoteString = GetSymbolNoteorText(FinishSymbolNoteField, tsk, ObjProject, ObjMilestones)
+                ' The critical style (4) is used only when critical tasks are shown red.
+                symboltype = 3
+                If CBool(tsk.Critical) And icriticaltasksRed = 1 Then symboltype = 4
+                Setthecurrentpagefortask(milesrow, ObjMilestones)
+                ObjMilestones.AddSymbol(milesrow, FormatTheDateStringShort(ObjMilestones, tsk.Finish), symboltype, 0, 0, 0, 0, 0, Hour(tsk.Finish), Minute(tsk.Finish), TempFinishSymtext1, TempFinishSymtext2, TempFinishSymtext3, tagstring)
+                Call AddNoteToLastSymbolOnRow(ObjMilestones, milesrow, FinishSymbolNoteString)
+                If setpercentcompleteforindividualbars = 1 Then
+                    ObjMilestones.setsymbolproperty(milesrow, SmartStringToInt(ObjMilestones.getnumberofsymbolsinline(milesrow), 1), "Percent1Override", tsk.PercentComplete)
+                End If
+                CheckEarlyLateDates(tsk.Finish)
+                TS = tsk
+            Catch ex As Exception
+                Logerrormessage("E1", "CondensedFinishDates")
+            End Try
+            Call Refreshstatusform("Task: " & CStr(i), ObjMilestones)
+        Next tsk
+        For milesrow = 1 To maxrow
+            ObjMilestones.sortsymbols(milesrow)
+        Next milesrow
+        Dosymbolsizeslppanddates(0.5, ObjProject, ObjMilestones)
+        If WhichMain = "customtemplate" Then
+            Call PutOutValueSetsCustom(ObjProject, ObjMilestones)
+        End If
+    End Sub
+
 End Module

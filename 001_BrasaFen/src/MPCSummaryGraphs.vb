@@ -459,4 +459,119 @@ Module MPCSummaryGraphs
         Next
 
     End Sub
+
+    ''' <summary>
+    ''' Lays the finish symbols of the kept non-summary tasks along a timeline, seven to a row in
+    ''' task order. PutOutSymbolText2 styles each symbol by its place on the row and keeps the
+    ''' labels of symbols near either end of the project inside the chart.
+    ''' </summary>
+    Public Sub PutOutTasksPresentationTimeline(ByVal ObjProject As Microsoft.Office.Interop.MSProject.Project, ByVal ObjMilestones As Object)
+        Dim ntask, totalspan, startoffset, endoffset As Integer
+        FNname = "PutOutTasksPresentationTimeline"
+        totalspan = DateDiff("d", ProjectStartDate, ProjectFinishDate)
+        For Each TSK In tasks
+            If TSK Is Nothing Then Continue For
+            If Checkforescapekey(ObjProject, ObjMilestones) Then Exit Sub
+            Try
+                If TSK.Summary = True Or TSK.Active = False Or TSK.OutlineLevel > useroutlinelevel Then Continue For
+                If Len(SelectionFlag) > 3 And Not TaskSelectFlag(TSK) Then Continue For
+                ntask = ntask + 1
+                nrow = (ntask - 1) \ 7 + 1
+                uniqueidstring = GetTaskValue(TSK, projectrefreshvariable, ObjProject, ObjMilestones)
+                tagstring = GetSymbolTagString(uniqueidstring, "finish", FinishSymbolTextLine1, "none", "none", FinishSymbolNoteField)
+                symtext = GetSymbolNoteorText(FinishSymbolTextLine1, TSK, ObjProject, ObjMilestones)
+                Setthecurrentpagefortask(nrow, ObjMilestones)
+                ObjMilestones.AddSymbol(nrow, FormatTheDateStringShort(ObjMilestones, TSK.Finish), 1, 0, 0, 0, 0, 0, Hour(TSK.Finish), Minute(TSK.Finish), "", "", "", tagstring)
+                startoffset = DateDiff("d", ProjectStartDate, TSK.Finish)
+                endoffset = DateDiff("d", TSK.Finish, ProjectFinishDate)
+                PutOutSymbolText2(nrow, currentsymbol, symtext, 1, startoffset, endoffset, totalspan, ObjProject, ObjMilestones)
+                AddNoteToLastSymbolOnRow(ObjMilestones, nrow, GetSymbolNoteorText(FinishSymbolNoteField, TSK, ObjProject, ObjMilestones))
+                CheckEarlyLateDates(TSK.Finish)
+            Catch ex As Exception
+                Logerrormessage("E1", "PutOutTasksPresentationTimeline")
+            End Try
+            Refreshstatusform("Task: " & ntask, ObjMilestones)
+        Next
+        Dosymbolsizeslppanddates(0.5, ObjProject, ObjMilestones)
+    End Sub
+
+    ''' <summary>
+    ''' Scatters the finish symbols of the kept non-summary tasks over the rows by outline level
+    ''' (level 1 on row 1, level 2 on row 2 ...), each labelled by PutOutSymbolText with its text
+    ''' position taken in turn from 1 to 6 so neighbouring labels alternate.
+    ''' </summary>
+    Public Sub PutOutTasksScatter(ByVal ObjProject As Microsoft.Office.Interop.MSProject.Project, ByVal ObjMilestones As Object)
+        Dim ntask As Integer
+        FNname = "PutOutTasksScatter"
+        For Each TSK In tasks
+            If TSK Is Nothing Then Continue For
+            If Checkforescapekey(ObjProject, ObjMilestones) Then Exit Sub
+            Try
+                If TSK.Summary = True Or TSK.Active = False Or TSK.OutlineLevel > useroutlinelevel Then Continue For
+                If Len(SelectionFlag) > 3 And Not TaskSelectFlag(TSK) Then Continue For
+                ntask = ntask + 1
+                nrow = TSK.OutlineLevel
+                uniqueidstring = GetTaskValue(TSK, projectrefreshvariable, ObjProject, ObjMilestones)
+                tagstring = GetSymbolTagString(uniqueidstring, "finish", FinishSymbolTextLine1, "none", "none", FinishSymbolNoteField)
+                symtext = GetSymbolNoteorText(FinishSymbolTextLine1, TSK, ObjProject, ObjMilestones)
+                Setthecurrentpagefortask(nrow, ObjMilestones)
+                ObjMilestones.AddSymbol(nrow, FormatTheDateStringShort(ObjMilestones, TSK.Finish), 1, 0, 0, 0, 0, 0, Hour(TSK.Finish), Minute(TSK.Finish), "", "", "", tagstring)
+                PutOutSymbolText(nrow, currentsymbol, symtext, (ntask - 1) Mod 6 + 1, ObjProject, ObjMilestones)
+                If setpercentcompleteforindividualbars = 1 Then ObjMilestones.setsymbolproperty(nrow, currentsymbol, "Percent1Override", TSK.PercentComplete)
+                AddNoteToLastSymbolOnRow(ObjMilestones, nrow, GetSymbolNoteorText(FinishSymbolNoteField, TSK, ObjProject, ObjMilestones))
+                CheckEarlyLateDates(TSK.Finish)
+            Catch ex As Exception
+                Logerrormessage("E1", "PutOutTasksScatter")
+            End Try
+            Refreshstatusform("Task: " & ntask, ObjMilestones)
+        Next
+        DosymbolsizeslppanddatesScatter(0.5, ObjProject, ObjMilestones)
+    End Sub
+
+    ''' <summary>
+    ''' One row per kept summary task down to the chosen outline level: its summary bar with the
+    ''' name on the start, and on the same row the finish symbol of each of its non-summary
+    ''' children, coloured in turn. The summary's finish date is shown (Setsymboldateshow).
+    ''' </summary>
+    Public Sub TasksComboSummary(ByVal ObjProject As Microsoft.Office.Interop.MSProject.Project, ByVal ObjMilestones As Object)
+        Dim child As Microsoft.Office.Interop.MSProject.Task
+        FNname = "TasksComboSummary"
+        If useroutlinelevel < 1 Then useroutlinelevel = 20
+        nrow = 0
+        For Each TSK In tasks
+            If TSK Is Nothing Then Continue For
+            If Checkforescapekey(ObjProject, ObjMilestones) Then Exit Sub
+            Try
+                If TSK.Summary = False Or TSK.Active = False Or TSK.OutlineLevel > useroutlinelevel Then Continue For
+                If Len(SelectionFlag) > 3 And Not TaskSelectFlag(TSK) Then Continue For
+                nrow = nrow + 1
+                currentrow = nrow
+                currenttask = nrow
+                Setthecurrentpagefortask(nrow, ObjMilestones)
+                PutOutColumnValues(TSK, nrow, ObjProject, ObjMilestones)
+                Putouttaskcelltags(nrow, TSK, ObjProject, ObjMilestones)
+                uniqueidstring = GetTaskValue(TSK, projectrefreshvariable, ObjProject, ObjMilestones)
+                tag = GetSymbolTagString(uniqueidstring, "finish", "none", "none", "none", "none")
+                ObjMilestones.AddSymbol(nrow, FormatTheDateStringShort(ObjMilestones, TSK.Start), 1, 1, 2, 0, 0, 0, Hour(TSK.Start), Minute(TSK.Start), TSK.Name, "", "", GetSymbolTagString(uniqueidstring, "start", "none", "none", "none", "none"))
+                ObjMilestones.AddSymbol(nrow, FormatTheDateStringShort(ObjMilestones, TSK.Finish), 2, 0, 0, 0, 0, 0, Hour(TSK.Finish), Minute(TSK.Finish), "", "", "", tag)
+                numberofchildren = 0
+                For Each child In TSK.OutlineChildren
+                    If child Is Nothing OrElse child.Summary = True OrElse child.Active = False Then Continue For
+                    If Len(SelectionFlag) > 3 And Not TaskSelectFlag(child) Then Continue For
+                    numberofchildren = numberofchildren + 1
+                    texttag = GetSymbolTagString(GetTaskValue(child, projectrefreshvariable, ObjProject, ObjMilestones), "finish", FinishSymbolTextLine1, "none", "none", "none")
+                    ObjMilestones.AddSymbol(nrow, FormatTheDateStringShort(ObjMilestones, child.Finish), 3, 0, 0, 0, 0, 0, Hour(child.Finish), Minute(child.Finish), GetSymbolNoteorText(FinishSymbolTextLine1, child, ObjProject, ObjMilestones), "", "", texttag)
+                    currentcolor = (numberofchildren - 1) Mod 18 + 1
+                    Setsymbolcolor(nrow, texttag, Getrgbcolor(currentcolor, ObjProject, ObjMilestones), ObjProject, ObjMilestones)
+                Next
+                Setsymboldateshow(nrow, tag, ObjProject, ObjMilestones)
+                ObjMilestones.sortsymbols(nrow)
+                CheckEarlyLateDates(TSK.Start)
+                CheckEarlyLateDates(TSK.Finish)
+            Catch ex As Exception
+                Logerrormessage("E1", "TasksComboSummary")
+            End Try
+            Refreshstatusform("Task: " & nrow, ObjMilestones)
+        Next
+    End Sub
 End Module
