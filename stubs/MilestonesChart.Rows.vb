@@ -332,6 +332,9 @@ Partial Public Class MilestonesChart
     Public Sub SetShowLinks(Optional value As Object = Nothing)
         SetS("chart.showlinks", value)
     End Sub
+    Public Function GetShowLinks() As String
+        Return GetS("chart.showlinks", "off")
+    End Function
     Public Sub setglobalsymbolsize(Optional value As Object = Nothing)
         SetS("chart.globalsymbolsize", value)
     End Sub

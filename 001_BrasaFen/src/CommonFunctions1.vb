@@ -17,7 +17,6 @@ Module CommonFunctions1
 
     Public currenttask As Integer
     Public currentrow As Integer
-    Public TS As MSProject.Task
     Public NTotalTasksImported As Integer
     Public bSetupTheColumns As Boolean
     Public bNeedToSortSymbols As Boolean
@@ -257,5 +256,18 @@ Again5:
     Public Function GetObjectForNamedFile(ByVal ObjMilestones As Object, ByVal filename As String) As MSProject.Project
         GetObjectForNamedFile = GetObject(filename)
     End Function
+
+    ''' <summary>
+    ''' Records whether the chart as loaded shows the task links (CustomTaskLinksShown 1 or 0), so a
+    ''' custom template keeps its choice after the rows are rebuilt.
+    ''' </summary>
+    Public Sub GetCustomTaskLinksShown(ByVal ObjMilestones As Object)
+        CustomTaskLinksShown = 0
+        Try
+            If LCase(ObjMilestones.GetShowLinks()) = "on" Then CustomTaskLinksShown = 1
+        Catch ex As Exception
+            Logerrormessage("E1", "GetCustomTaskLinksShown")
+        End Try
+    End Sub
 
 End Module

@@ -42,7 +42,7 @@ Partial Module MPCMilespcaux
                     x = CStr(taskin.Flag2)
                 Case "flag3"
                     x = CStr(taskin.Flag3)
-                Case "alltasks"
+                Case "alltasks", "selectedtasks"
                     x = "True"
                 Case "flag4"
                     x = CStr(taskin.Flag4)
