@@ -6,6 +6,11 @@ Imports Microsoft.Office.Interop
 
 Public Class BrasaFenSettingsTests
 
+    ''' <summary>Stores a setting as the add-in's Saveregistrysetting does (key lowercased).</summary>
+    Friend Shared Sub Store(ByVal key As String, ByVal value As String)
+        SaveSetting("milestones", "milespc", LCase(key), value)
+    End Sub
+
     Friend Shared Function SamplePath(ByVal name As String) As String
         Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
         Do Until IO.Directory.Exists(IO.Path.Combine(dir, "stubs", "samples"))
@@ -29,18 +34,18 @@ Public Class BrasaFenSettingsTests
 
     ''' <summary>The settings the add-in leaves for a built-in Gantt chart of the tasks chosen.</summary>
     Friend Shared Sub SaveGanttChoice(ByVal selectionflag As String, ByVal outlinelevel As Integer)
-        SaveSetting("milestones", "milespc", "whichmain", "builtin")
-        SaveSetting("milestones", "milespc", "ptemplatename", "basicgantt")
-        SaveSetting("milestones", "milespc", "SelectionFlag", selectionflag)
-        SaveSetting("milestones", "milespc", "ShowSelected", If(selectionflag = "selectedtasks", "1", "0"))
-        SaveSetting("milestones", "milespc", "useroutlinelevel", CStr(outlinelevel))
-        SaveSetting("milestones", "milespc", "projectrefreshvariable", "uniqueid")
-        SaveSetting("milestones", "milespc", "StartSymbolTextLine1", "name")
+        Store("whichmain", "builtin")
+        Store("ptemplatename", "basicgantt")
+        Store("SelectionFlag", selectionflag)
+        Store("ShowSelected", If(selectionflag = "selectedtasks", "1", "0"))
+        Store("useroutlinelevel", CStr(outlinelevel))
+        Store("projectrefreshvariable", "uniqueid")
+        Store("StartSymbolTextLine1", "name")
         For Each key As String In {"StartSymbolTextLine2", "StartSymbolTextLine3", "FinishSymbolTextLine1", "FinishSymbolTextLine2", "FinishSymbolTextLine3", "StartSymbolNote", "FinishSymbolNote"}
-            SaveSetting("milestones", "milespc", key, "none")
+            Store(key, "none")
         Next
-        SaveSetting("milestones", "milespc", "iShowBaseline", "1")
-        SaveSetting("milestones", "milespc", "Powerpoint", "no")
+        Store("iShowBaseline", "1")
+        Store("Powerpoint", "no")
     End Sub
 
     Friend Shared Function MakeChart(ByVal project As MSProject.Project) As Object
@@ -104,17 +109,17 @@ Public Class BrasaFenSettingsTests
     <Fact>
     Public Sub WizardSettingsSavedByTheAddInAreReadBack()
         ' Keys as the add-in's saveregistrysettings and wizard pages write them.
-        SaveSetting("milestones", "milespc", "ptemplatename", "detailedgantt")
-        SaveSetting("milestones", "milespc", "LinesPerPage", "27")
-        SaveSetting("milestones", "milespc", "iBestFit", "0")
-        SaveSetting("milestones", "milespc", "shrink", "0")
-        SaveSetting("milestones", "milespc", "stoplight1", "start")
-        SaveSetting("milestones", "milespc", "columnleft2", "duration")
-        SaveSetting("milestones", "milespc", "wizardsymbologytype", "ganttbars-currentandbaseline")
-        SaveSetting("milestones", "milespc", "StartSymbolNote", "notes")
-        SaveSetting("milestones", "milespc", "iMultBase3", "1")
-        SaveSetting("milestones", "milespc", "ganttoptionalSymbolText2", "text5")
-        SaveSetting("milestones", "milespc", "pagesizex", "8.5")
+        Store("ptemplatename", "detailedgantt")
+        Store("LinesPerPage", "27")
+        Store("iBestFit", "0")
+        Store("shrink", "0")
+        Store("stoplight1", "start")
+        Store("columnleft2", "duration")
+        Store("wizardsymbologytype", "ganttbars-currentandbaseline")
+        Store("StartSymbolNote", "notes")
+        Store("iMultBase3", "1")
+        Store("ganttoptionalSymbolText2", "text5")
+        Store("pagesizex", "8.5")
 
         BrasaFen.MPCWizMain.Getsetregistrysettings(2)
 
@@ -134,8 +139,8 @@ Public Class BrasaFenSettingsTests
         ' engine used.
         BrasaFen.MPCWizMain.LinesPerPage = 31
         BrasaFen.MPCWizMain.Getsetregistrysettings(1)
-        Assert.Equal("31", GetSetting("milestones", "milespc", "LinesPerPage"))
-        Assert.Equal("detailedgantt", GetSetting("milestones", "milespc", "ptemplatename"))
+        Assert.Equal("31", GetSetting("milestones", "milespc", LCase("LinesPerPage")))
+        Assert.Equal("detailedgantt", GetSetting("milestones", "milespc", LCase("ptemplatename")))
     End Sub
 
     <Fact>

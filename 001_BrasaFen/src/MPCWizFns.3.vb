@@ -424,7 +424,7 @@ Partial Module MPCWizFns
         ' give 1000 ms, and 0 skips Sleep.
         If howlong < 0 Or howlong > 10 Then howlong = 5
         howlong *= 200
-        If howlong > 0 Then Sleep(CUInt(howlong))
+        If howlong > 0 Then System.Threading.Thread.Sleep(howlong)
     End Sub
 
     ''' <summary>
