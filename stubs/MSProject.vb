@@ -260,7 +260,7 @@ Namespace Microsoft.Office.Interop.MSProject
         ''' <summary>A new empty project, made the active one.</summary>
         Public Function Add() As Project
             _made += 1
-            Dim p As New Project(_app) With {.Name = "Project" & _made}
+            Dim p As New Project(_app) With {.mName = "Project" & _made}
             List.Add(p)
             _app.Activate(p)
             Return p
@@ -295,9 +295,24 @@ Namespace Microsoft.Office.Interop.MSProject
             End Get
         End Property
 
-        Public Property Name As String = ""
-        Public Property FullName As String = ""
-        Public Property Path As String = ""
+        Friend mName As String = ""
+        Public ReadOnly Property Name As String
+            Get
+                Return mName
+            End Get
+        End Property
+        Friend mFullName As String = ""
+        Public ReadOnly Property FullName As String
+            Get
+                Return mFullName
+            End Get
+        End Property
+        Friend mPath As String = ""
+        Public ReadOnly Property Path As String
+            Get
+                Return mPath
+            End Get
+        End Property
         Public Property Title As String = ""
         Public Property Subject As String = ""
         Public Property Comments As String = ""
@@ -307,18 +322,48 @@ Namespace Microsoft.Office.Interop.MSProject
         Public Property AutoSplitTasks As Boolean = True
         Public Property DefaultTaskType As PjTaskFixedType
         Public Property DefaultDurationUnits As PjUnit = PjUnit.pjDay
-        Public Property DefaultWorkUnits As PjUnit = CType(5, PjUnit)
-        Public Property HoursPerDay As Double = 8
-        Public Property DefaultStartTime As Object = #8:00:00 AM#
-        Public Property DefaultFinishTime As Object = #5:00:00 PM#
+        Friend mDefaultWorkUnits As PjUnit = CType(5, PjUnit)
+        Public ReadOnly Property DefaultWorkUnits As PjUnit
+            Get
+                Return mDefaultWorkUnits
+            End Get
+        End Property
+        Friend mHoursPerDay As Double = 8
+        Public ReadOnly Property HoursPerDay As Double
+            Get
+                Return mHoursPerDay
+            End Get
+        End Property
+        Friend mDefaultStartTime As Object = #8:00:00 AM#
+        Public ReadOnly Property DefaultStartTime As Object
+            Get
+                Return mDefaultStartTime
+            End Get
+        End Property
+        Friend mDefaultFinishTime As Object = #5:00:00 PM#
+        Public ReadOnly Property DefaultFinishTime As Object
+            Get
+                Return mDefaultFinishTime
+            End Get
+        End Property
         Public ReadOnly Property Calendar As New Calendar()
         Public ReadOnly Property Subprojects As New Subprojects()
         Public ReadOnly Property TaskViewList As New List({"Gantt Chart", "Tracking Gantt", "Task Usage", "Calendar", "Network Diagram"})
         Public ReadOnly Property ResourceViewList As New List({"Resource Sheet", "Resource Usage", "Resource Graph"})
 
         ''' <summary>A boxed Date, or "NA" where the file has none.</summary>
-        Public Property StatusDate As Object = "NA"
-        Public Property CurrentDate As Object = Now
+        Friend mStatusDate As Object = "NA"
+        Public ReadOnly Property StatusDate As Object
+            Get
+                Return mStatusDate
+            End Get
+        End Property
+        Friend mCurrentDate As Object = Now
+        Public ReadOnly Property CurrentDate As Object
+            Get
+                Return mCurrentDate
+            End Get
+        End Property
 
         Public Property ProjectStart As Object
             Get

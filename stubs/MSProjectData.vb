@@ -283,21 +283,21 @@ Namespace Microsoft.Office.Interop.MSProject
             Dim full As String = IO.Path.GetFullPath(path)
             Dim root As XElement = XDocument.Load(full).Root
             ns = root.Name.Namespace
-            Dim p As New Project(app) With {.Name = IO.Path.GetFileName(full), .FullName = full,
-                                            .Path = IO.Path.GetDirectoryName(full)}
+            Dim p As New Project(app) With {.mName = IO.Path.GetFileName(full), .mFullName = full,
+                                            .mPath = IO.Path.GetDirectoryName(full)}
             Dim s As String
             p.Title = If(V(root, "Title"), "")
             p.Subject = If(V(root, "Subject"), "")
             p.Comments = If(V(root, "Comments"), "")
             s = V(root, "StartDate") : If s IsNot Nothing Then p.ProjectStart = Dt(s)
             s = V(root, "FinishDate") : If s IsNot Nothing Then p.ProjectFinish = Dt(s)
-            s = V(root, "StatusDate") : If s IsNot Nothing Then p.StatusDate = Dt(s)
-            s = V(root, "CurrentDate") : If s IsNot Nothing Then p.CurrentDate = Dt(s)
-            s = V(root, "MinutesPerDay") : If s IsNot Nothing Then p.HoursPerDay = Num(s) / 60
+            s = V(root, "StatusDate") : If s IsNot Nothing Then p.mStatusDate = Dt(s)
+            s = V(root, "CurrentDate") : If s IsNot Nothing Then p.mCurrentDate = Dt(s)
+            s = V(root, "MinutesPerDay") : If s IsNot Nothing Then p.mHoursPerDay = Num(s) / 60
             s = V(root, "DurationFormat") : If s IsNot Nothing Then p.DefaultDurationUnits = CType(CInt(s), PjUnit)
-            s = V(root, "WorkFormat") : If s IsNot Nothing Then p.DefaultWorkUnits = CType(1 + 2 * CInt(s), PjUnit)
-            s = V(root, "DefaultStartTime") : If s IsNot Nothing Then p.DefaultStartTime = Date.MinValue.Add(TimeSpan.Parse(s))
-            s = V(root, "DefaultFinishTime") : If s IsNot Nothing Then p.DefaultFinishTime = Date.MinValue.Add(TimeSpan.Parse(s))
+            s = V(root, "WorkFormat") : If s IsNot Nothing Then p.mDefaultWorkUnits = CType(1 + 2 * CInt(s), PjUnit)
+            s = V(root, "DefaultStartTime") : If s IsNot Nothing Then p.mDefaultStartTime = Date.MinValue.Add(TimeSpan.Parse(s))
+            s = V(root, "DefaultFinishTime") : If s IsNot Nothing Then p.mDefaultFinishTime = Date.MinValue.Add(TimeSpan.Parse(s))
             s = V(root, "WeekStartDay") : If s IsNot Nothing Then p.WeekStartDay = CInt(s)
 
             Dim calUID As String = V(root, "CalendarUID")
@@ -360,13 +360,13 @@ Namespace Microsoft.Office.Interop.MSProject
 
             For Each el In root.Elements(ns + "Resources").Elements(ns + "Resource")
                 If V(el, "UID") = "0" OrElse String.IsNullOrEmpty(V(el, "Name")) Then Continue For
-                Dim r As New Resource(p) With {.UID = CInt(V(el, "UID")), .Name = V(el, "Name")}
-                s = V(el, "OverAllocated") : If s IsNot Nothing Then r.Overallocated = Bool(s)
-                s = If(V(el, "PeakUnits"), V(el, "MaxUnits")) : If s IsNot Nothing Then r.PeakUnits = Num(s)
+                Dim r As New Resource(p) With {.UID = CInt(V(el, "UID")), .mName = V(el, "Name")}
+                s = V(el, "OverAllocated") : If s IsNot Nothing Then r.mOverallocated = Bool(s)
+                s = If(V(el, "PeakUnits"), V(el, "MaxUnits")) : If s IsNot Nothing Then r.mPeakUnits = Num(s)
                 s = V(el, "Cost") : If s IsNot Nothing Then r.FileCost = Num(s) / 100
                 s = V(el, "Work") : If s IsNot Nothing Then r.FileWork = Minutes(s)
                 For Each bl In el.Elements(ns + "Baseline").Where(Function(b) V(b, "Number") = "0")
-                    s = V(bl, "Work") : If s IsNot Nothing Then r.BaselineWork = Minutes(s)
+                    s = V(bl, "Work") : If s IsNot Nothing Then r.mBaselineWork = Minutes(s)
                 Next
                 p.ResourceList.Add(r)
             Next
@@ -374,20 +374,20 @@ Namespace Microsoft.Office.Interop.MSProject
             For Each el In root.Elements(ns + "Assignments").Elements(ns + "Assignment")
                 Dim ruid As Integer = CInt(V(el, "ResourceUID"))
                 If Not p.ResourceList.Any(Function(r) r.UID = ruid) Then Continue For
-                Dim a As New Assignment(p) With {.ResourceUID = ruid, .TaskUniqueID = CInt(V(el, "TaskUID"))}
+                Dim a As New Assignment(p) With {.ResourceUID = ruid, .mTaskUniqueID = CInt(V(el, "TaskUID"))}
                 Dim tk As Task = p.TaskList.FirstOrDefault(Function(t) t.UniqueID = a.TaskUniqueID)
-                If tk IsNot Nothing Then a.Start = tk.Start : a.Finish = tk.Finish
-                s = V(el, "Start") : If s IsNot Nothing Then a.Start = Dt(s)
-                s = V(el, "Finish") : If s IsNot Nothing Then a.Finish = Dt(s)
-                s = V(el, "ActualStart") : If s IsNot Nothing Then a.ActualStart = Dt(s)
-                s = V(el, "ActualFinish") : If s IsNot Nothing Then a.ActualFinish = Dt(s)
-                s = V(el, "Work") : If s IsNot Nothing Then a.Work = Minutes(s)
-                s = V(el, "ActualWork") : If s IsNot Nothing Then a.ActualWork = Minutes(s)
-                s = V(el, "Cost") : If s IsNot Nothing Then a.Cost = Num(s) / 100
-                s = If(V(el, "PeakUnits"), V(el, "Units")) : If s IsNot Nothing Then a.Peak = Num(s)
-                s = V(el, "PercentWorkComplete") : If s IsNot Nothing Then a.PercentWorkComplete = CInt(s)
+                If tk IsNot Nothing Then a.mStart = tk.Start : a.mFinish = tk.Finish
+                s = V(el, "Start") : If s IsNot Nothing Then a.mStart = Dt(s)
+                s = V(el, "Finish") : If s IsNot Nothing Then a.mFinish = Dt(s)
+                s = V(el, "ActualStart") : If s IsNot Nothing Then a.mActualStart = Dt(s)
+                s = V(el, "ActualFinish") : If s IsNot Nothing Then a.mActualFinish = Dt(s)
+                s = V(el, "Work") : If s IsNot Nothing Then a.mWork = Minutes(s)
+                s = V(el, "ActualWork") : If s IsNot Nothing Then a.mActualWork = Minutes(s)
+                s = V(el, "Cost") : If s IsNot Nothing Then a.mCost = Num(s) / 100
+                s = If(V(el, "PeakUnits"), V(el, "Units")) : If s IsNot Nothing Then a.mPeak = Num(s)
+                s = V(el, "PercentWorkComplete") : If s IsNot Nothing Then a.mPercentWorkComplete = CInt(s)
                 For Each bl In el.Elements(ns + "Baseline").Where(Function(b) V(b, "Number") = "0")
-                    s = V(bl, "Work") : If s IsNot Nothing Then a.BaselineWork = Minutes(s)
+                    s = V(bl, "Work") : If s IsNot Nothing Then a.mBaselineWork = Minutes(s)
                 Next
                 p.AssignmentList.Add(a)
             Next

@@ -94,13 +94,10 @@ Namespace Microsoft.Office.Interop.MSProject
             Return leaf()
         End Function
 
-        Public Property Name As String
+        Public ReadOnly Property Name As String
             Get
                 Return S("name")
             End Get
-            Set(value As String)
-                F("name") = value
-            End Set
         End Property
 
         Public ReadOnly Property UniqueID As Integer
@@ -1123,12 +1120,32 @@ Namespace Microsoft.Office.Interop.MSProject
             Proj = p
         End Sub
 
-        Public Property Name As String = ""
-        Public Property Overallocated As Boolean
+        Friend mName As String = ""
+        Public ReadOnly Property Name As String
+            Get
+                Return mName
+            End Get
+        End Property
+        Friend mOverallocated As Boolean
+        Public ReadOnly Property Overallocated As Boolean
+            Get
+                Return mOverallocated
+            End Get
+        End Property
         ''' <summary>1 = 100%.</summary>
-        Public Property PeakUnits As Double = 1
+        Friend mPeakUnits As Double = 1
+        Public ReadOnly Property PeakUnits As Double
+            Get
+                Return mPeakUnits
+            End Get
+        End Property
         ''' <summary>Minutes.</summary>
-        Public Property BaselineWork As Double
+        Friend mBaselineWork As Double
+        Public ReadOnly Property BaselineWork As Double
+            Get
+                Return mBaselineWork
+            End Get
+        End Property
 
         Public ReadOnly Property Assignments As Assignments
             Get
@@ -1165,20 +1182,75 @@ Namespace Microsoft.Office.Interop.MSProject
             Proj = p
         End Sub
 
-        Public Property TaskUniqueID As Integer
+        Friend mTaskUniqueID As Integer
+        Public ReadOnly Property TaskUniqueID As Integer
+            Get
+                Return mTaskUniqueID
+            End Get
+        End Property
         ''' <summary>Boxed Date, or "NA".</summary>
-        Public Property Start As Object = "NA"
-        Public Property Finish As Object = "NA"
-        Public Property ActualStart As Object = "NA"
-        Public Property ActualFinish As Object = "NA"
+        Friend mStart As Object = "NA"
+        Public ReadOnly Property Start As Object
+            Get
+                Return mStart
+            End Get
+        End Property
+        Friend mFinish As Object = "NA"
+        Public ReadOnly Property Finish As Object
+            Get
+                Return mFinish
+            End Get
+        End Property
+        Friend mActualStart As Object = "NA"
+        Public ReadOnly Property ActualStart As Object
+            Get
+                Return mActualStart
+            End Get
+        End Property
+        Friend mActualFinish As Object = "NA"
+        Public ReadOnly Property ActualFinish As Object
+            Get
+                Return mActualFinish
+            End Get
+        End Property
         ''' <summary>Minutes.</summary>
-        Public Property Work As Double
-        Public Property ActualWork As Double
-        Public Property BaselineWork As Double
-        Public Property Cost As Double
+        Friend mWork As Double
+        Public ReadOnly Property Work As Double
+            Get
+                Return mWork
+            End Get
+        End Property
+        Friend mActualWork As Double
+        Public ReadOnly Property ActualWork As Double
+            Get
+                Return mActualWork
+            End Get
+        End Property
+        Friend mBaselineWork As Double
+        Public ReadOnly Property BaselineWork As Double
+            Get
+                Return mBaselineWork
+            End Get
+        End Property
+        Friend mCost As Double
+        Public ReadOnly Property Cost As Double
+            Get
+                Return mCost
+            End Get
+        End Property
         ''' <summary>1 = 100%.</summary>
-        Public Property Peak As Double = 1
-        Public Property PercentWorkComplete As Integer
+        Friend mPeak As Double = 1
+        Public ReadOnly Property Peak As Double
+            Get
+                Return mPeak
+            End Get
+        End Property
+        Friend mPercentWorkComplete As Integer
+        Public ReadOnly Property PercentWorkComplete As Integer
+            Get
+                Return mPercentWorkComplete
+            End Get
+        End Property
 
         Private ReadOnly Property Task As Task
             Get
