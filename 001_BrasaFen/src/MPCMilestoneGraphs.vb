@@ -12,10 +12,6 @@ Module MPCMilestoneGraphs
     ''' their own.
     ''' </summary>
     Public tsk As MSProject.Task 'declare the task
-    ''' <summary>
-    ''' The last task put out, kept after each row (here and in the resource graphs).
-    ''' </summary>
-    Public TS As MSProject.Task
     Public tagstring, tagstringfinish, tagstringstart, SymbolTagString As String
     ''' <summary>
     ''' Time parts passed to AddSymbol, shared across tasks and reset before each read.
