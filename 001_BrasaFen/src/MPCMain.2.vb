@@ -1460,7 +1460,7 @@ Partial Module MPCMain
             'If pretty much done return all the original values, so manual changes can be made,   and so there is no effect afterewards
 
             If bcanceltasks = True Then
-                CleanupwithCancelMessageMain(ObjProject, ObjMilestonesMain)
+                MPCWizMain.Cleanupwithcancelmessage(ObjMilestonesMain)
                 Exit Sub
             End If
 

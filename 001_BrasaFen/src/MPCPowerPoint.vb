@@ -351,12 +351,11 @@ NormalExit:
     End Sub
 
     ''' <summary>
-    ''' Escape during the copy to PowerPoint: as Checkforescapekey does for a build, it marks the run
-    ''' cancelled (bcanceltasks), here with the status message of a cancelled copy.
+    ''' Escape during the copy to PowerPoint (Checkforescapekey): the chart shows that the copy was
+    ''' cancelled.
     ''' </summary>
     Public Function Checkforescapekeyppt(ByVal objmilestonesP As Object) As Boolean
         If Checkforescapekey(CommonProjectObject, objmilestonesP) Then
-            bcanceltasks = True
             objmilestonesP.setstatusmessage("Copy to PowerPoint cancelled")
             Return True
         End If
