@@ -350,4 +350,16 @@ NormalExit:
 
     End Sub
 
+    ''' <summary>
+    ''' Escape during the copy to PowerPoint (Checkforescapekey): the chart shows that the copy was
+    ''' cancelled.
+    ''' </summary>
+    Public Function Checkforescapekeyppt(ByVal objmilestonesP As Object) As Boolean
+        If Checkforescapekey(CommonProjectObject, objmilestonesP) Then
+            objmilestonesP.setstatusmessage("Copy to PowerPoint cancelled")
+            Return True
+        End If
+        Return False
+    End Function
+
 End Module
