@@ -51,11 +51,11 @@ Module CommonFunctions1
 
         Try
             If valtosave IsNot Nothing Then
-                SaveSetting("milestones", "milespc", keyname, valtosave)
+                SaveSetting("milestones", "milespc", LCase(keyname), valtosave)
 
             Else
                 ' Nothing is stored as an empty string. Save failures are ignored.
-                SaveSetting("milestones", "milespc", keyname, "")
+                SaveSetting("milestones", "milespc", LCase(keyname), "")
 
             End If
         Catch ex As Exception

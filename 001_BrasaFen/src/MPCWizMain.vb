@@ -128,7 +128,7 @@ Module MPCWizMain
         fnname = "getregistrysetting"
 
         Getregistrysettinginteger = 0
-        Dim retvalstr As String = GetSetting("milestones", "milespc", keyname, defaultvalue)
+        Dim retvalstr As String = GetSetting("milestones", "milespc", LCase(keyname), defaultvalue)
         Try
             ' Non-numeric stored text gives 1, not 0.
             Getregistrysettinginteger = SmartStringToInt(retvalstr, 1)
@@ -138,9 +138,13 @@ Module MPCWizMain
 
     End Function
 
+    ''' <summary>
+    ''' Key names are lowercased here and in Saveregistrysetting, as in the add-in's copies, so a key
+    ''' is found whatever its case also where the settings store tells case apart (Mono).
+    ''' </summary>
     Public Function Getregistrysetting(ByRef keyname As String, ByRef defaultvalue As String) As String
         fnname = "getregistrysetting"
-        Getregistrysetting = GetSetting("milestones", "milespc", keyname, defaultvalue)
+        Getregistrysetting = GetSetting("milestones", "milespc", LCase(keyname), defaultvalue)
 
     End Function
 
