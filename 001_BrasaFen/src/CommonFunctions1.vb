@@ -17,6 +17,7 @@ Module CommonFunctions1
 
     Public currenttask As Integer
     Public currentrow As Integer
+    Public TS As MSProject.Task
     Public NTotalTasksImported As Integer
     Public bSetupTheColumns As Boolean
     Public bNeedToSortSymbols As Boolean
