@@ -137,7 +137,7 @@ Partial Module MPCRefreshMain
                                  ObjMilestones)
                         Logseparator()
                         DoStandardMessageBox("This schedule has been tagged with nicknames.  When tagged with nicknames, a schedule must be refreshed from a refresh list.  See Connections | Refresh Previously Imported Project | Create/Edit Refresh List.")
-                        CleanupAndEnd(ObjMilestones, ObjProject)
+                        CleanupAndEnd(ObjProject, ObjMilestones)
                     End If
                 End If
             Catch ex As Exception
@@ -260,7 +260,7 @@ Partial Module MPCRefreshMain
                             ' list and the obsolete-tag report, but still reaches the
                             ' date-range recompute at the end.
                             If answer = 2 Then
-                                CleanupAndEnd(ObjMilestones, ObjProject)
+                                CleanupAndEnd(ObjProject, ObjMilestones)
                                 GoTo skipoutoutrefreshlist
                             End If
                             GoTo skipbadfile
