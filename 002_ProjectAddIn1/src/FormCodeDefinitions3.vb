@@ -202,8 +202,8 @@ Public Class FormCodeDefinitions3
         End With
 
         ' The dialog keeps at most 16 custom colours and reads them as 0x00BBGGRR. Only crr(0),
-        ' left at 0, and milestone colours 1 to 15 reach it; entries 16 to 33 are ignored.
-        ColorDialog1.CustomColors = crr
+        ' left at 0, and milestone colours 1 to 15 reach it; Mono's dialog refuses a longer array.
+        ColorDialog1.CustomColors = crr.Take(16).ToArray()
 
         ' The list of saved sets has to be loaded before SetcontrolsforCodedDefinition3, because
         ' that method rebuilds the combo box from ListOfCodedSets.

@@ -4,9 +4,6 @@ Imports System.Data.OleDb
 Imports MSProject = Microsoft.Office.Interop.MSProject
 Imports Microsoft.Office.Interop
 Imports ProjectAddIn1.MEMain
-Imports BrasaFen.MPCWizMain
-Imports BrasaFen.MPCWizFns
-Imports BrasaFen.CommonFunctions1, BrasaFen.MPCWizData
 Imports BrasaFen
 
 Public Class FormWizardChartTypessummaryoptions      ' something about percentage completed varbars

@@ -216,9 +216,9 @@ actualend:
                 ' example, three stored paths with two existing files give nRealCustomTemplates =
                 ' 1, so nCustomTemplates = 1.
                 nCustomTemplates = nRealCustomTemplates
-                ' With one existing file the index here is -1, and with none it is -2. The
-                ' exception is caught below and logged as E2.
-                customptemplatename = customtemplatex(nCustomTemplates - 1)   ' Remember the name of the last one in the list.
+                ' With no existing file the index here is -1. The exception is caught below and
+                ' logged as E2.
+                customptemplatename = customtemplatex(nCustomTemplates)   ' Remember the name of the last one in the list.
                 If OBJMilestonesTemp Is Nothing Then Call Logthis("object is nothing 1", " frmCustom1_Load")
 
             Catch ex As Exception
