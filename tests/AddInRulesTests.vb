@@ -60,6 +60,16 @@ Public Class AddInRulesTests
     End Sub
 
     <Fact>
+    Public Sub PreviewPictureGoesToANewFileInTheTempFolder()
+        ' updatepic has the chart saved into this file and reads the wizard's preview back from it.
+        Dim emf As String = CommonFunctions1.getemf()
+        Assert.True(IO.File.Exists(emf))
+        Assert.Equal(IO.Path.GetFullPath(IO.Path.GetTempPath()), IO.Path.GetDirectoryName(emf) & IO.Path.DirectorySeparatorChar)
+        Assert.EndsWith(".emf", emf)
+        IO.File.Delete(emf)
+    End Sub
+
+    <Fact>
     Public Sub SavedWizardChoicesReachTheEngine()
         ' HandleFinish saves the wizard's choices; BrasaFen's Makeschedule reads them back.
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture

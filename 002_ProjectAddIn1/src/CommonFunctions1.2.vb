@@ -227,7 +227,7 @@ LoadRoughcopy:
 	End With
 End Sub
     ''' <summary>
-    ''' Extension is passed without a dot. For example "emf" gives "%TEMP%\40718253.emf".
+    ''' Extension is passed without a dot. For example "emf" gives "40718253.emf" in the temp folder.
     ''' </summary>
     Public Function MakeTempFileName(ByRef Extension As String) As String
 		' tihs should make a tempfile name in windows and leave it open, but I could not get that to work.
@@ -243,7 +243,7 @@ End Sub
     	nfilenum = FreeFile()
 Again5:
 		Err.Clear()
-    	Afile = Environ("TEMP") & "\"
+    	Afile = IO.Path.GetTempPath()
 		For i = 1 To 8
 			' CShort rounds, so Rnd * 10 gives 0 to 10. Mid keeps only the first character, so 10
 			' becomes "1".

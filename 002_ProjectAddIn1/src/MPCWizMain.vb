@@ -775,7 +775,7 @@ lastone:
                 Err.Clear()
 
                 'Generate the first Part of the temp file  ==> TEMP
-                sFileName = Environ("TEMP") & "\"
+                sFileName = IO.Path.GetTempPath()
 
                 'Now add the random 8 character part ==> TEMP1638644105
 
