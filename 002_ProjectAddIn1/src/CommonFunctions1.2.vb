@@ -23,8 +23,7 @@ Partial Public Module CommonFunctions1
 			templatestring = getemf()
 	' D3.1.27.12
 			OBJMilestonesTemp.saveemf(templatestring)
-			' Read through a stream: the temp name is built with backslashes, which Mono maps for
-			' managed file access only, not for the picture decoder's own open.
+			' Read through a stream, so the file is not held open while the image is in use.
 			CurrentImage = System.Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(templatestring)))
 		End If
 		showmessage("updatepic 6")
