@@ -51,11 +51,11 @@ Module CommonFunctions1
 
         Try
             If valtosave IsNot Nothing Then
-                SaveSetting("milestones", "milespc", keyname, valtosave)
+                SaveSetting("milestones", "milespc", LCase(keyname), valtosave)
 
             Else
                 ' Nothing is stored as an empty string. Save failures are ignored.
-                SaveSetting("milestones", "milespc", keyname, "")
+                SaveSetting("milestones", "milespc", LCase(keyname), "")
 
             End If
         Catch ex As Exception
@@ -257,5 +257,18 @@ Again5:
     Public Function GetObjectForNamedFile(ByVal ObjMilestones As Object, ByVal filename As String) As MSProject.Project
         GetObjectForNamedFile = GetObject(filename)
     End Function
+
+    ''' <summary>
+    ''' Records whether the chart as loaded shows the task links (CustomTaskLinksShown 1 or 0), so a
+    ''' custom template keeps its choice after the rows are rebuilt.
+    ''' </summary>
+    Public Sub GetCustomTaskLinksShown(ByVal ObjMilestones As Object)
+        CustomTaskLinksShown = 0
+        Try
+            If LCase(ObjMilestones.GetShowLinks()) = "on" Then CustomTaskLinksShown = 1
+        Catch ex As Exception
+            Logerrormessage("E1", "GetCustomTaskLinksShown")
+        End Try
+    End Sub
 
 End Module
