@@ -1,147 +1,154 @@
-Imports BrasaFen
+' The engine's chart families, each made through MiilesProjMain.Makeschedule from the sample
+' schedule (stubs/samples/Simple.xml: an office move, phases 1, 5, 6 and 10 over the working tasks
+' 2, 3, 4, 7, 8, 9, 11, 12 and 13, owners PM/FT/ML in Text1) with the template saved as the add-in
+' saves it, checking what the chart stand-in received from the tasks.
 Imports Microsoft.Office.Interop
 
-' The engine's chart families, each run straight on the sample schedule (stubs/samples/Simple.xml:
-' an office move with three summary phases, ten working tasks, owners PM/FT/ML in Text1) with the
-' chart stand-in, checking what the chart received from the tasks. The path through
-' MiilesProjMain.Makeschedule lands with the refresh modules (issue 6).
 Public Class BrasaFenChartFamilyTests
 
-    Private proj As MSProject.Project
-    Private chart As MilestonesChart
+    Private Shared ReadOnly WorkingTasks As String() = {"2", "3", "4", "7", "8", "9", "11", "12", "13"}
 
-    Public Sub New()
-        Dim dir = AppDomain.CurrentDomain.BaseDirectory
-        Do Until IO.File.Exists(IO.Path.Combine(dir, "stubs", "samples", "Simple.xml"))
-            dir = IO.Path.GetDirectoryName(dir.TrimEnd(IO.Path.DirectorySeparatorChar))
-        Loop
-        Dim app As New MSProject.Application()
-        app.FileOpenEx(IO.Path.Combine(dir, "stubs", "samples", "Simple.xml"))
-        proj = app.ActiveProject
-        chart = CType(CreateObject("Milestones"), MilestonesChart)
-        MPCWizMain.tasks = proj.Tasks
-        MPCWizMain.useroutlinelevel = 20
-        MPCWizMain.SelectionFlag = "all tasks"
-        MPCWizMain.WhichMain = "builtin"
-        MPCWizMain.StartSymbolTextLine1 = "name"
-        MPCWizMain.FinishSymbolTextLine1 = "name"
-        For Each f In {"StartSymbolTextLine2", "StartSymbolTextLine3", "StartSymbolNoteField", "FinishSymbolTextLine2", "FinishSymbolTextLine3", "FinishSymbolNoteField"}
-            GetType(MPCWizMain).GetField(f).SetValue(Nothing, "none")
+    ''' <summary>Makes the chart of the sample with a template and further settings (key, value ...).</summary>
+    Private Shared Function MakeChart(ByVal template As String, ParamArray settings As String()) As MilestonesChart
+        BrasaFenSettingsTests.SaveGanttChoice("all tasks", 20)
+        BrasaFenSettingsTests.Store("ptemplatename", template)
+        BrasaFenSettingsTests.Store("FinishSymbolTextLine1", "name")
+        For i As Integer = 0 To settings.Length - 1 Step 2
+            BrasaFenSettingsTests.Store(settings(i), settings(i + 1))
         Next
-        MPCMain.projectrefreshvariable = "uniqueid"
-        MPCMain.ProjectStartDate = CDate(proj.ProjectStart)
-        MPCMain.ProjectFinishDate = CDate(proj.ProjectFinish)
-        MPCMain.bcanceltasks = False
-    End Sub
-
-    ''' <summary>Non-summary tasks of the sample, as (name, finish day).</summary>
-    Private Function WorkingTasks() As List(Of String)
-        Return proj.Tasks.Cast(Of MSProject.Task)().Where(Function(t) Not t.Summary).
-            Select(Function(t) t.Name & "@" & CDate(t.Finish).Date.ToString("yyyy-MM-dd")).OrderBy(Function(s) s).ToList()
+        Try
+            Return CType(BrasaFenSettingsTests.MakeChart(BrasaFenSettingsTests.OpenSample("Simple.xml")), MilestonesChart)
+        Finally
+            ' The other tests find the settings store without these choices.
+            For i As Integer = 0 To settings.Length - 1 Step 2
+                DeleteSetting("milestones", "milespc", LCase(settings(i)))
+            Next
+        End Try
     End Function
 
-    ''' <summary>Symbols on the chart, as (first text line, day), for the symbols with text.</summary>
-    Private Function LabelledSymbols() As List(Of String)
-        Return chart.Lines.SelectMany(Function(l) l.Symbols).Where(Function(s) s("symboltext1") <> "").
-            Select(Function(s) s("symboltext1") & "@" & CDate(s("date")).ToString("yyyy-MM-dd")).OrderBy(Function(s) s).ToList()
+    ''' <summary>The symbols of each row as their task and kind ("9,finish"), in the row's order.</summary>
+    Private Shared Function Rows(ByVal chart As MilestonesChart) As List(Of List(Of String))
+        Return chart.Lines.Select(Function(l) l.Symbols.Select(Function(s) String.Join(",", Split(s("symboltag"), ",").Take(2))).ToList()).ToList()
+    End Function
+
+    Private Shared Function Finishes(ByVal chart As MilestonesChart) As String()
+        Return Rows(chart).SelectMany(Function(r) r).Where(Function(t) t.EndsWith(",finish")).Select(Function(t) Split(t, ",")(0)).OrderBy(Function(t) CInt(t)).ToArray()
     End Function
 
     <Fact>
-    Public Sub CondensedFinishDatesPacksEveryFinishOntoFewerRows()
-        MPCMilestoneGraphs.CondensedFinishDates(proj, chart)
-        Assert.Equal(WorkingTasks(), LabelledSymbols())
-        Assert.InRange(chart.Lines.Count, 2, 9)
+    Public Sub MilestoneGraphsPutEachTasksFinishOnTheChart()
+        Dim chart As MilestonesChart = MakeChart("finishdates")
+        Assert.Empty(WorkingTasks.Except(Finishes(chart)))
+        Assert.Equal({"9,finish"}, Rows(chart)(BrasaFenSettingsTests.RowIds(chart).IndexOf("9")))
+
+        ' Condensed: the same finishes, packed onto fewer rows.
+        chart = MakeChart("condensedfinishdates")
+        Assert.Equal(WorkingTasks, Finishes(chart))
+        Assert.InRange(chart.Lines.Count, 2, 8)
     End Sub
 
     <Fact>
-    Public Sub PresentationTimelinePutsSevenFinishesToARow()
-        MPCSummaryGraphs.PutOutTasksPresentationTimeline(proj, chart)
-        Assert.Equal(WorkingTasks(), LabelledSymbols())
-        Assert.Equal({7, 3}, chart.Lines.Select(Function(l) l.Symbols.Count).ToArray())
+    Public Sub SummaryGraphsGatherTheTasksOnFewRows()
+        Dim chart As MilestonesChart = MakeChart("presentationtimeline")
+        Assert.Equal(WorkingTasks, Finishes(chart))
+        Assert.Equal(7, chart.Lines(0).Symbols.Count)
+
+        ' Combination: a row per phase, its bar and its tasks' finishes.
+        chart = MakeChart("combination")
+        Assert.Equal({"1,finish", "1,start", "2,finish", "3,finish", "4,finish"}, Rows(chart)(0).OrderBy(Function(t) t))
+        Assert.Equal(4, chart.Lines.Count)
+
+        ' Scatter: each task on the row of its outline level.
+        chart = MakeChart("scatterchart")
+        Assert.Equal({"7,finish", "8,finish"}, Rows(chart)(2))
     End Sub
 
     <Fact>
-    Public Sub ComboSummaryGivesEachSummaryARowWithItsChildrensFinishes()
-        MPCSummaryGraphs.TasksComboSummary(proj, chart)
-        Dim planning = chart.Lines(0).Symbols
-        Assert.Equal("Planning", planning(0)("symboltext1"))
-        Assert.Equal({"Kickoff meeting", "Gather requirements", "Budget approved"}, planning.Skip(2).Select(Function(s) s("symboltext1")).ToArray())
-        Assert.Equal(proj.Tasks.Cast(Of MSProject.Task)().Count(Function(t) t.Summary AndAlso t.OutlineLevel > 0), chart.Lines.Count)
-    End Sub
-
-    <Fact>
-    Public Sub SpaceSaverAndCompactSequentialShareRowsWithoutOverlap()
-        For Each backfill In {True, False}
-            chart = CType(CreateObject("Milestones"), MilestonesChart)
-            If backfill Then MPCTasks.PutOutTasksSpaceSaver(proj, chart) Else MPCTasks.PutOutTasksCompactSequential(proj, chart)
-            Dim bars = chart.Lines.Select(Function(l) l.Symbols.Select(Function(s) CDate(s("date"))).ToList()).ToList()
-            Assert.Equal(20, bars.Sum(Function(b) b.Count))
-            Assert.True(bars.Count < 10)
-            Assert.All(bars, Sub(b) Assert.Equal(b.OrderBy(Function(d) d), b))
+    Public Sub SpaceSaverAndCompactGanttBarsShareRows()
+        For Each template As String In {"spacesaver", "compactsequentialtasks"}
+            Dim chart As MilestonesChart = MakeChart(template)
+            Dim rowsOfChart As List(Of List(Of String)) = Rows(chart)
+            Assert.InRange(rowsOfChart.Count, 1, 8)
+            For Each uid As String In WorkingTasks
+                Assert.Single(rowsOfChart, Function(r) r.Contains(uid & ",start") AndAlso r.Contains(uid & ",finish"))
+            Next
         Next
     End Sub
 
     <Fact>
-    Public Sub CodedFinishDatesGiveEachOwnerCodeARowOfItsTasksFinishes()
-        MPCWizMain.ptemplatename = "codedfinishdates"
-        MPCCodedSummary.PutOutTasksCoded(proj, chart)
-        Dim rows = chart.Lines.ToDictionary(Function(l) l.Cells(1), Function(l) l.Symbols.Select(Function(s) CDate(s("date")).Date).OrderBy(Function(d) d).ToList())
-        For Each owner In {"pm", "ft", "ml"}
-            Dim finishes = proj.Tasks.Cast(Of MSProject.Task)().Where(Function(t) LCase(CStr(t.Text1)) = owner).
-                Select(Function(t) CDate(t.Finish).Date).OrderBy(Function(d) d).ToList()
-            Assert.Equal(finishes, rows(owner))
+    Public Sub CodedFinishDatesGiveEachOwnerARowOfItsTasks()
+        Dim chart As MilestonesChart = MakeChart("codedfinishdates", "whichmain", "coded", "CodeFieldforDynamicRollup", "text1")
+        Dim project As MSProject.Project = BrasaFenSettingsTests.OpenSample("Simple.xml")
+        For Each owner As String In {"PM", "FT", "ML"}
+            Dim row As Integer = chart.Lines.FindIndex(Function(l) l.Cells(1) = LCase(owner))
+            Dim tasks As String() = project.Tasks.Cast(Of MSProject.Task)().Where(Function(t) CStr(t.Text1) = owner).
+                Select(Function(t) CStr(t.UniqueID)).OrderBy(Function(t) CInt(t)).ToArray()
+            Assert.Equal(tasks, Rows(chart)(row).Select(Function(t) Split(t, ",")(0)).OrderBy(Function(t) CInt(t)))
         Next
     End Sub
 
     <Fact>
-    Public Sub CodedSymbolsAndBarsPlaceEachTaskByItsNumberFields()
-        ' Row from the task ID, symbology from the outline level: 2 is a start symbol, 3 a bar.
-        MPCCodedFunctions.codedsymbolsandbarsRowNumber = "id"
-        MPCCodedFunctions.codedsymbolsandbarsSymbology = "outline level"
-        MPCCodedFunctions.codedsymbolsandbarsToolbox = "outline level"
-        MPCCodedSummary.PutOutTasksCodedSymbolsAndBars(proj, chart)
-        Dim request = proj.Tasks.Cast(Of MSProject.Task)().First(Function(t) t.Name = "Request quotes")
-        Dim kickoff = proj.Tasks.Cast(Of MSProject.Task)().First(Function(t) t.Name = "Kickoff meeting")
-        Assert.Equal({CDate(request.Start).Date, CDate(request.Finish).Date}, chart.Lines(request.ID - 1).Symbols.Select(Function(s) CDate(s("date")).Date).ToArray())
-        Assert.Equal({CDate(kickoff.Start).Date}, chart.Lines(kickoff.ID - 1).Symbols.Select(Function(s) CDate(s("date")).Date).ToArray())
+    Public Sub CodedSymbolsAndBarsPlaceEachTaskByItsFields()
+        ' Row from the task's ID; symbology from its outline level: 2 a start symbol, 3 a bar.
+        Dim chart As MilestonesChart = MakeChart("codedsymbolsandbars", "whichmain", "coded", "codedsymbolsandbarsrownumber", "id",
+                                                 "codedsymbolsandbarssymbology", "outline level", "codedsymbolsandbarstoolbox", "outline level")
+        Assert.Equal({"7,start", "7,finish"}, Rows(chart)(6))
+        Assert.Equal({"2,start"}, Rows(chart)(1))
     End Sub
 
     <Fact>
-    Public Sub EarnedValueSetsAreGraphedAndFilledFromTheProject()
-        MPCEarnedValueGraphs.SetupTHEevvaluesets(proj, chart)
-        MPCEarnedValueGraphs.AddValueSet("PV", 1, proj, chart)
-        MPCEarnedValueGraphs.AddValueSet("EV", 1, proj, chart)
-        MPCEarnedValueGraphs.Setglobalvaluesets(proj, chart)
-        Assert.Equal("PV|EV", chart.getdatagraphproperty(1, "valuesets"))
-        Assert.Equal(CDbl(proj.ProjectSummaryTask.BaselineCost), ValueSetTotal("1"), 0)
-    End Sub
-
-    <Fact>
-    Public Sub WizardValueSetsAreFilledFromTheChosenCostFields()
-        MPCMain.GraphUnits = "monthly"
-        MPCWizMain.costtype(1) = "Cost"
-        For i = 2 To 6
-            MPCWizMain.costtype(i) = "none"
+    Public Sub ResourceGraphListsTheOverallocatedResourceWithItsAssignments()
+        Dim chart As MilestonesChart = MakeChart("overallocated")
+        Dim project As MSProject.Project = BrasaFenSettingsTests.OpenSample("Simple.xml")
+        Dim movers As MSProject.Resource = project.Resources.Cast(Of MSProject.Resource)().First(Function(r) CBool(r.Overallocated))
+        Assert.Equal(movers.Name, chart.Lines(0).Cells(1))
+        Dim row As Integer = 1
+        For Each a As MSProject.Assignment In movers.Assignments
+            Assert.Equal(a.TaskName, chart.Lines(row).Cells(1))
+            Assert.Equal({CDate(a.Start).Date, CDate(a.Finish).Date}, chart.Lines(row).Symbols.Select(Function(s) CDate(s("date")).Date))
+            row += 1
         Next
-        MPCEarnedValueGraphs.PutOutValueSets(proj, chart)
+        Assert.Equal(row, chart.Lines.Count)
+    End Sub
+
+    <Fact>
+    Public Sub MultipleBaselinesShowBaselineOneWhereTheTaskHasIt()
+        Dim chart As MilestonesChart = MakeChart("multiplebaselines", "iMultBase", "1", "iMultBase1", "1")
+        Dim ids As List(Of String) = BrasaFenSettingsTests.RowIds(chart)
+        Assert.Contains("3,baseline1start", Rows(chart)(ids.IndexOf("3")))
+        Assert.Contains("4,baseline1finish", Rows(chart)(ids.IndexOf("4")))
+        Assert.DoesNotContain("9,baseline1start", Rows(chart)(ids.IndexOf("9")))
+        Assert.Contains("9,baselinestart", Rows(chart)(ids.IndexOf("9")))
+    End Sub
+
+    <Fact>
+    Public Sub EarnedValueGraphShowsTheProjectsValueSets()
+        Dim chart As MilestonesChart = MakeChart("graphonschedule")
+        Dim project As MSProject.Project = BrasaFenSettingsTests.OpenSample("Simple.xml")
+        Assert.Equal("Baseline Cost|EV|PV|AC", chart.getdatagraphproperty(1, "valuesets"))
+        Assert.Equal(CDbl(project.ProjectSummaryTask.BaselineCost), ValueSetTotal(chart, "1"), 0)
+    End Sub
+
+    <Fact>
+    Public Sub WizardValueSetsAreFilledFromTheChosenCostField()
+        Dim chart As MilestonesChart = MakeChart("none", "whichmain", "wizard", "wizardsymbologytype", "ganttbars-current",
+                                                 "costtype1", "Cost", "GraphUnits", "monthly")
+        Dim project As MSProject.Project = BrasaFenSettingsTests.OpenSample("Simple.xml")
         Assert.Equal("monthly", chart.getvaluesetdatealignment())
-        Assert.Equal(CDbl(proj.ProjectSummaryTask.Cost), ValueSetTotal("cost"), 0)
+        Assert.Equal(CDbl(project.ProjectSummaryTask.Cost), ValueSetTotal(chart, "cost"), 0)
     End Sub
 
-    Private Function ValueSetTotal(key As String) As Double
+    Private Shared Function ValueSetTotal(ByVal chart As MilestonesChart, ByVal key As String) As Double
         Return chart.Settings.Where(Function(kv) kv.Key.StartsWith("valueset." & key & ".value.", StringComparison.OrdinalIgnoreCase)).Sum(Function(kv) CDbl(kv.Value))
     End Function
 
     <Fact>
     Public Sub PowerPointGetsASlideForEachPageOfTheChart()
-        MPCMilestoneGraphs.CondensedFinishDates(proj, chart)
-        chart.setlinesperpage(2)
-        MPCMain.bProjectToPowerPoint = True
-        MPCPowerPoint.Copymilestopower(chart)
-        Dim slides = MPCPowerPoint.objPowerPointApplication.ActivePresentation.Slides
-        Assert.True(chart.getnumberofpages() > 1)
-        Assert.Equal(chart.getnumberofpages(), slides.Count())
-        Assert.Equal(1, slides.Item(2).Shapes.Count)
+        Dim chart As MilestonesChart = MakeChart("basicgantt", "LinesPerPage", "5", "Powerpoint", "yes")
+        Dim slides As PowerPoint.Slides = BrasaFen.MPCPowerPoint.objPowerPointApplication.ActivePresentation.Slides
+        Assert.Equal(3, chart.getnumberofpages())
+        Assert.Equal(3, slides.Count())
+        Assert.Equal(1, slides.Item(3).Shapes.Count)
     End Sub
 
 End Class

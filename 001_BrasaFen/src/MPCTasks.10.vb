@@ -22,7 +22,7 @@ Partial Module MPCTasks
     ''' <summary>
     ''' Draws a start-to-finish bar for each kept non-summary task (the filters of PutOutTasks),
     ''' labelled with the start symbol text, on the row that the packing rule gives: with backfill
-    ''' the first row whose last bar ends before the task's start, else the last row or a new one.
+    ''' the first row whose last bar ends by the task's start, else the last row or a new one.
     ''' </summary>
     Private Sub PutOutTasksPacked(ByVal backfill As Boolean, ByVal ObjProject As MSProject.Project, ByVal ObjMilestones As Object)
         Dim objtask As MSProject.Task
@@ -39,7 +39,7 @@ Partial Module MPCTasks
                 If objtask.Summary = True Or objtask.Active = False Or objtask.OutlineLevel > useroutlinelevel Then Continue For
                 If Len(SelectionFlag) > 3 And Not MPCMilespcaux.TaskSelectFlag(objtask) Then Continue For
                 If backfill Then
-                    row = rowends.FindIndex(Function(d) d < CDate(objtask.Start)) + 1
+                    row = rowends.FindIndex(Function(d) d <= CDate(objtask.Start)) + 1
                 ElseIf rowends.Count > 0 AndAlso rowends(rowends.Count - 1) <= CDate(objtask.Start) Then
                     row = rowends.Count
                 Else
