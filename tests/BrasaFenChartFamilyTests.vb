@@ -114,11 +114,11 @@ Public Class BrasaFenChartFamilyTests
     <Fact>
     Public Sub MultipleBaselinesShowBaselineOneWhereTheTaskHasIt()
         Dim chart As MilestonesChart = MakeChart("multiplebaselines", "iMultBase", "1", "iMultBase1", "1")
-        Dim ids As List(Of String) = BrasaFenSettingsTests.RowIds(chart)
-        Assert.Contains("3,baseline1start", Rows(chart)(ids.IndexOf("3")))
-        Assert.Contains("4,baseline1finish", Rows(chart)(ids.IndexOf("4")))
-        Assert.DoesNotContain("9,baseline1start", Rows(chart)(ids.IndexOf("9")))
-        Assert.Contains("9,baselinestart", Rows(chart)(ids.IndexOf("9")))
+        Dim rowOf = Function(uid As String) Rows(chart).First(Function(r) r.Contains(uid & ",start"))
+        Assert.Contains("3,baseline1start", rowOf("3"))
+        Assert.Contains("4,baseline1finish", rowOf("4"))
+        Assert.DoesNotContain("9,baseline1start", rowOf("9"))
+        Assert.Contains("9,baselinestart", rowOf("9"))
     End Sub
 
     <Fact>
