@@ -46,6 +46,8 @@ Public Class BrasaFenSettingsTests
         Next
         Store("iShowBaseline", "1")
         Store("Powerpoint", "no")
+        ' Pages of 10 lines, whatever an earlier test left: the 11th row starts page 2.
+        Store("LinesPerPage", "10")
     End Sub
 
     Friend Shared Function MakeChart(ByVal project As MSProject.Project) As Object

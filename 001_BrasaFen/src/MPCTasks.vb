@@ -411,7 +411,8 @@ NextTask:
 
         Try
             ' Works upward from the bottom. It stops at the first line with symbols or with text
-            ' in any of its first 20 cells; Exit Try ends the whole loop there.
+            ' other than spaces in any of its first 20 cells (a page break leaves "  " in the row
+            ' after it); Exit Try ends the whole loop there.
             For i = symbolnumber To 1 Step -1
                 temp1 = ObjMilestones.getnumberofsymbolsinline(i)
 
@@ -421,7 +422,7 @@ NextTask:
                     For xs = 1 To 20
 
                         tempstring1 = ObjMilestones.getcelltext(i, xs)
-                        If Len(tempstring1) > 0 Then Exit Try 'I found a non blank row
+                        If Len(Trim(tempstring1)) > 0 Then Exit Try 'I found a non blank row
                     Next xs
 
                     ObjMilestones.deletetaskline(i)
