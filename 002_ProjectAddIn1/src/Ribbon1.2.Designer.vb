@@ -76,6 +76,7 @@ Partial Class Ribbon1
         Me.Milestones.Items.Add(Me.LastSettings)
         Me.Milestones.Items.Add(Me.Separator1)
         Me.Milestones.Items.Add(Me.RefreshChart)
+        Me.Milestones.Items.Add(Me.Button1)
         Me.Milestones.Label = "Milestones Professional 2025"
         Me.Milestones.Name = "Milestones"
         '
@@ -144,7 +145,7 @@ Partial Class Ribbon1
         '
         'Button1
         '
-        Me.Button1.Label = "Button1"
+        Me.Button1.Label = "Create Project schedule from chart"
         Me.Button1.Name = "Button1"
         Me.Button1.ShowImage = True
         '

@@ -304,7 +304,7 @@ Public Class Ribbon1
 
     End Sub
 
-    Private Sub OpenMilestonesChart_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub OpenMilestonesChart_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button1.Click
         Dim filepath As String
         Dim iNumberOpen As Integer
 
