@@ -25,6 +25,7 @@ Public Class FormOpenMilestonesSchedule
             numberofrealentries = 0
             '
             objmilestones1.use20columns       'setting for this app
+            FormOpenMilestonesSchedulex.CBProjectNameField.Items.Clear()
             ' Twenty matches the column count set just above, so every column that can carry a
             ' heading is checked.
             For row = 1 To 20

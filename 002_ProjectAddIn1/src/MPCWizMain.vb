@@ -528,6 +528,15 @@ Module MPCWizMain
         FormCodeDefinitions3x = Nothing
         FormCodeDefinitions3Morex = Nothing
 
+        ' The pages getallwindows makes anew start as on first use: none counts as loaded until its
+        ' own Load has run, and their field lists are filled again.
+        bChartTypesInitialized = False : bChooseColumnsInitialized = False : bChooseSymbologyInitialized = False : bCustom1Initialized = False
+        bCustomOptionsInitialized = False : bDataGraphInitialized = False : bDataGraph2Initialized = False : bFinalOptionsInitialized = False
+        bFinalOptions2Initialized = False : bFormWizardChartTextInitialized = False : bFormWizardChartTitleInitialized = False : bStopsInitialized = False
+        bOptionalSymbologyInitialized = False : bRefreshScreenInitialized = False : bSymbologyOptionsInitialized = False : bCodedSymbolsInitialized = False
+        bCodedOptionsInitialized = False : bCodedOptionsSelectInitialized = False : bFrmCodedSelct2Initialized = False : bFormCodedSelect2Initialized = False
+        bCodedInitialized = False : bNumFieldsInitialized = False : Array.Clear(bFieldsAlreadySet, 0, bFieldsAlreadySet.Length)
+
     End Sub
 
     ''' <summary>
@@ -685,7 +694,7 @@ Module MPCWizMain
             DeleteString = Name & "\*bit*.bmp"
             Kill(DeleteString)
 
-            DeleteString = Name & "*.txt"
+            DeleteString = Name & "\*.txt"
             Kill(DeleteString)
         Catch
             Logerrormessage("E2", "KillTempFiles " & DeleteString)
@@ -699,7 +708,7 @@ nextstep:
 
         'Delete the temp log file
         Try
-            DeleteString = Name & "*.txt"
+            DeleteString = Name & "\*.txt"
             Kill(DeleteString)
         Catch
             Logerrormessage("E3", "KillTempFiles " & DeleteString)

@@ -349,7 +349,7 @@ Public Class Ribbon1
                 Saveregistrysetting("ProjectInterfacetype", "refreshmulti")
             End If
             Try
-
+                If FormOpenMilestonesSchedulex Is Nothing Then getallwindows()
                 FormOpenMilestonesSchedulex.Showtheform(OBJProject, OBJMilestonesTemp)
             Catch ex As Exception
 
