@@ -1,12 +1,12 @@
 ' Cancel and clean-up: a wizard page's Cancel closes the chart without saving and deletes the
-' temporary files; the ribbon's Close (Project's window closing) clears the add-in's pages; the
-' next "Make Milestones chart" opens the pages anew and makes the chart.
+' temporary files; closing a page or the ribbon (Project's window) clears the add-in's pages; the
+' next "Make Milestones chart" or "Create" opens the pages anew and makes the chart.
 Imports ProjectAddIn1
 
 Public Class CancelJobTests
 
     <Fact>
-    Public Sub CancelThenCloseThenANewChart()
+    Public Sub ANewChartAfterACancelAndAClose()
         Dim ribbon As Ribbon1 = ScheduleFromChartTests.StartAddIn()
         BrasaFenSettingsTests.SaveGanttChoice("all tasks", 20)
         ribbon.CreateMilestones.PerformClick()
@@ -22,16 +22,25 @@ Public Class CancelJobTests
         Assert.Equal("", preview.FilePath)
         Assert.Empty(tempfiles.Where(Function(f) IO.File.Exists(f)))
 
-        ' Project's window closes and opens again with a new ribbon.
-        ribbon.PerformClose()
-        Assert.Null(CommonFunctions1.FormWizardChooseSymbologyx)
-        ribbon = New Ribbon1
-        ribbon.PerformLoad()
+        ' The user opens the page again and closes it: the add-in's pages are cleared.
+        ribbon.CreateMilestones.PerformClick()
+        CommonFunctions1.FormMainWindowx.BTNWizard.PerformClick()
+        CommonFunctions1.FormWizardChooseSymbologyx.Close()
+        Assert.Null(CommonFunctions1.FormMainWindowx)
+
         ribbon.CreateMilestones.PerformClick()
         CommonFunctions1.FormMainWindowx.BTNWizard.PerformClick()
         Dim chart As Object = CommonFunctions1.OBJMilestonesTemp
         CommonFunctions1.FormWizardChooseSymbologyx.WIZFINISHBUTTON.PerformClick()
         Assert.Equal(13, BrasaFenSettingsTests.RowIds(chart).Count)
+
+        ' Project's window closes and opens again with a new ribbon, whose File menu starts the wizard.
+        ribbon.PerformClose()
+        ribbon = New Ribbon1
+        ribbon.PerformLoad()
+        ribbon.CreateButton.PerformClick()
+        Assert.True(CommonFunctions1.FormMainWindowx.Visible)
+        CommonFunctions1.FormMainWindowx.WIZCANCELBUTTON.PerformClick()
     End Sub
 
 End Class

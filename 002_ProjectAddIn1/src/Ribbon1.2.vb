@@ -196,6 +196,7 @@ Public Class Ribbon1
         End If
 
 
+        If FormMainWindowx Is Nothing Then getallwindows()
         FormMainWindowx.Show()
         FormMainWindowx.BringToFront()
 
