@@ -28,10 +28,18 @@ Public Class CancelJobTests
         CommonFunctions1.FormWizardChooseSymbologyx.Close()
         Assert.Null(CommonFunctions1.FormMainWindowx)
 
+        ' The pages are made anew, through to the stoplights, and the chart is made.
         ribbon.CreateMilestones.PerformClick()
         CommonFunctions1.FormMainWindowx.BTNWizard.PerformClick()
         Dim chart As Object = CommonFunctions1.OBJMilestonesTemp
-        CommonFunctions1.FormWizardChooseSymbologyx.WIZFINISHBUTTON.PerformClick()
+        CommonFunctions1.FormWizardChooseSymbologyx.WIZNEXTBUTTON.PerformClick()
+        CommonFunctions1.FormWizardSymbologyOptionsx.WIZNEXTBUTTON.PerformClick()
+        CommonFunctions1.FormWizardChooseColumnsx.WIZNEXTBUTTON.PerformClick()
+        CommonFunctions1.FormWizardDataGraphsx.CHKShowGraph1.Checked = True
+        CommonFunctions1.FormWizardDataGraphsx.WIZNEXTBUTTON.PerformClick()
+        CommonFunctions1.FormWizardDataGraph2x.WIZNEXTBUTTON.PerformClick()
+        Assert.True(CommonFunctions1.FormWizardStoplightsx.Visible)
+        CommonFunctions1.FormWizardStoplightsx.WIZFINISHBUTTON.PerformClick()
         Assert.Equal(13, BrasaFenSettingsTests.RowIds(chart).Count)
 
         ' Project's window closes and opens again with a new ribbon, whose File menu starts the wizard.
