@@ -32,28 +32,34 @@ Public Module ProjectHost
         Application.Run(Window)
     End Sub
 
-    ''' <summary>The ribbon as a window: the Office menu's items, then each tab and its groups.</summary>
+    ''' <summary>The ribbon as a window: the Office menu's items, then each tab's groups, one row each.</summary>
     Private Function RibbonWindow(ByVal Ribbon As RibbonBase) As Form
-        Dim Window As New Form With {.AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink}
-        Dim Rows As New FlowLayoutPanel With {.FlowDirection = FlowDirection.TopDown, .AutoSize = True, .Dock = DockStyle.Fill}
-        Rows.Controls.Add(GroupPanel("File", Ribbon.OfficeMenu.Items))
+        Dim Window As New Form With {.AutoScroll = True}
+        Dim Top As Integer = 8
+        Window.Controls.Add(GroupPanel("File", Ribbon.OfficeMenu.Items, Top))
         For Each Tab As RibbonTab In Ribbon.Tabs
-            Rows.Controls.Add(New Label With {.Text = Tab.Label, .AutoSize = True, .Font = New Font(SystemFonts.DefaultFont, FontStyle.Bold)})
             For Each Group As RibbonGroup In Tab.Groups
-                Rows.Controls.Add(GroupPanel(Group.Label, Group.Items))
+                Window.Controls.Add(GroupPanel(Tab.Label & ": " & Group.Label, Group.Items, Top))
             Next
         Next
-        Window.Controls.Add(Rows)
+        Window.ClientSize = New Size(Window.Controls.Cast(Of Control).Max(Function(C) C.Right) + 8, Top)
         Return Window
     End Function
 
-    Private Function GroupPanel(ByVal Title As String, ByVal Items As List(Of RibbonControl)) As Control
-        Dim Box As New GroupBox With {.Text = Title, .AutoSize = True}
-        Dim Row As New FlowLayoutPanel With {.AutoSize = True, .Dock = DockStyle.Fill, .WrapContents = False}
+    ''' <summary>A group's visible controls left to right in a box placed at Top; Top moves below it.</summary>
+    Private Function GroupPanel(ByVal Title As String, ByVal Items As List(Of RibbonControl), ByRef Top As Integer) As Control
+        Dim Box As New GroupBox With {.Text = Title, .Left = 8, .Top = Top}
+        Dim Left As Integer = 8
         For Each Item As RibbonControl In Items
-            If Item.Visible Then Row.Controls.Add(ControlFor(Item))
+            If Not Item.Visible Then Continue For
+            Dim C As Control = ControlFor(Item)
+            C.Left = Left
+            C.Top = 22
+            Box.Controls.Add(C)
+            Left = C.Right + 8
         Next
-        Box.Controls.Add(Row)
+        Box.Size = New Size(Math.Max(Left, 200), 60)
+        Top = Box.Bottom + 8
         Return Box
     End Function
 
