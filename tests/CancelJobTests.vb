@@ -7,7 +7,7 @@ Public Class CancelJobTests
 
     <Fact>
     Public Sub ANewChartAfterACancelAndAClose()
-        Dim ribbon As Ribbon1 = ScheduleFromChartTests.StartAddIn()
+        Dim ribbon As Ribbon1 = ProjectHost.StartAddIn(BrasaFenSettingsTests.SamplePath("Simple.xml"))
         BrasaFenSettingsTests.SaveGanttChoice("all tasks", 20)
         ribbon.CreateMilestones.PerformClick()
         CommonFunctions1.FormMainWindowx.BTNWizard.PerformClick()

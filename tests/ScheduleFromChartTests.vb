@@ -6,18 +6,6 @@ Imports ProjectAddIn1
 
 Public Class ScheduleFromChartTests
 
-    ''' <summary>Project has the add-in loaded with the sample schedule open, and its ribbon loaded.</summary>
-    Friend Shared Function StartAddIn() As Ribbon1
-        Dim app As New MSProject.Application
-        app.FileOpenEx(BrasaFenSettingsTests.SamplePath("Simple.xml"))
-        Dim addin As New MilestonesProjectAddIn
-        addin.Application = app
-        addin.Startup()
-        Dim ribbon As New Ribbon1
-        ribbon.PerformLoad()
-        Return ribbon
-    End Function
-
     ''' <summary>Answers the next file dialog with the path, as a user types it and presses Open.</summary>
     Private Shared Sub AnswerFileDialog(ByVal path As String)
         Dim timer As New Timer With {.Interval = 100}
@@ -61,7 +49,7 @@ Public Class ScheduleFromChartTests
 
     <Fact>
     Public Sub ScheduleFromASavedChartHasATaskPerRowWithItsDatesAndOutline()
-        Dim ribbon As Ribbon1 = StartAddIn()
+        Dim ribbon As Ribbon1 = ProjectHost.StartAddIn(BrasaFenSettingsTests.SamplePath("Simple.xml"))
         Dim sample As MSProject.Project = CommonFunctions1.OBJProject
         Dim file As String = SavedChart(sample)
         ' A wizard page or the refresh report closed earlier has cleaned up the add-in's pages.
