@@ -394,11 +394,12 @@ Partial Public Class MilestonesChart
         Dim key = ColumnKey(col, name)
         If LCase(Trim(Txt(name))) = "doescolumnhavedata" Then
             Dim c = Whole(col)
-            Return If(Lines.Any(Function(ln) ln.Cells.ContainsKey(c) AndAlso ln.Cells(c) <> ""), "1", "0")
+            Return If(Lines.Any(Function(ln) ln.Cells.ContainsKey(c) AndAlso ln.Cells(c) <> ""), "yes", "no")
         End If
         Select Case key.Substring(key.LastIndexOf("."c) + 1)
             Case "width" : Return GetS(key, "1")
-            Case "hidden", "indentamount" : Return GetS(key, "0")
+            Case "hidden" : Return If({"yes", "true", "1"}.Contains(LCase(GetS(key, "0"))), "1", "0")
+            Case "indentamount" : Return GetS(key, "0")
         End Select
         Return GetS(key)
     End Function
