@@ -151,6 +151,11 @@ Namespace Microsoft.Office.Interop.MSProject
             Return True
         End Function
 
+        ''' <summary>Saves the active project as Project XML (MSPDI) under Name.</summary>
+        Public Sub FileSaveAs(Optional Name As Object = Nothing)
+            MspdiWriter.Write(_active, CStr(Name))
+        End Sub
+
         ''' <summary>Closes the active project (nothing is saved).</summary>
         Public Sub FileCloseEx(Optional Save As Object = Nothing, Optional Synchronize As Object = Nothing,
                                Optional EnterpriseCheckIn As Object = Nothing)

@@ -395,4 +395,30 @@ Namespace Microsoft.Office.Interop.MSProject
         End Function
     End Module
 
+    ''' <summary>Writes a project as Project XML (MSPDI), the format MspdiReader reads.</summary>
+    Friend Module MspdiWriter
+
+        Sub Write(p As Project, path As String)
+            Dim ns As XNamespace = "http://schemas.microsoft.com/project"
+            Dim Stamp As Func(Of Object, String) = Function(d) If(TypeOf d Is Date, CDate(d).ToString("yyyy-MM-ddTHH:mm:ss"), Nothing)
+            Dim tasks As New XElement(ns + "Tasks")
+            For Each t As Task In p.TaskList
+                Dim el As New XElement(ns + "Task", New XElement(ns + "UID", t.UniqueID), New XElement(ns + "ID", t.ID),
+                    New XElement(ns + "Name", t.Name), New XElement(ns + "OutlineLevel", t.OutlineLevel),
+                    New XElement(ns + "Start", Stamp(t.Start)), New XElement(ns + "Finish", Stamp(t.Finish)),
+                    New XElement(ns + "Milestone", If(t.Milestone, 1, 0)), New XElement(ns + "PercentComplete", t.PercentComplete))
+                For Each kv In t.F.Where(Function(f) f.Key Like "[TtNnFfDdSs]*#" AndAlso Fields.IdOf(f.Key) < 188744500 AndAlso Fields.IdOf(f.Key) > 0)
+                    el.Add(New XElement(ns + "ExtendedAttribute", New XElement(ns + "FieldID", Fields.IdOf(kv.Key)),
+                        New XElement(ns + "Value", If(Stamp(kv.Value), System.Convert.ToString(kv.Value, CultureInfo.InvariantCulture)))))
+                Next
+                tasks.Add(el)
+            Next
+            Dim root As New XElement(ns + "Project", New XElement(ns + "Name", IO.Path.GetFileName(path)),
+                New XElement(ns + "Title", p.Title), New XElement(ns + "StartDate", Stamp(p.ProjectStart)),
+                New XElement(ns + "FinishDate", Stamp(p.ProjectFinish)), tasks)
+            root.Save(path)
+        End Sub
+
+    End Module
+
 End Namespace
