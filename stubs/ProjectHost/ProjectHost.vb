@@ -35,7 +35,7 @@ Public Module ProjectHost
     ''' <summary>The ribbon as a window: the Office menu's items, then each tab and its groups.</summary>
     Private Function RibbonWindow(ByVal Ribbon As RibbonBase) As Form
         Dim Window As New Form With {.AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink}
-        Dim Rows As New FlowLayoutPanel With {.FlowDirection = FlowDirection.TopDown, .AutoSize = True, .Dock = DockStyle.Fill}
+        Dim Rows As New FlowLayoutPanel With {.FlowDirection = FlowDirection.TopDown, .AutoSize = True, .WrapContents = False}
         Rows.Controls.Add(GroupPanel("File", Ribbon.OfficeMenu.Items))
         For Each Tab As RibbonTab In Ribbon.Tabs
             Rows.Controls.Add(New Label With {.Text = Tab.Label, .AutoSize = True, .Font = New Font(SystemFonts.DefaultFont, FontStyle.Bold)})
@@ -49,7 +49,7 @@ Public Module ProjectHost
 
     Private Function GroupPanel(ByVal Title As String, ByVal Items As List(Of RibbonControl)) As Control
         Dim Box As New GroupBox With {.Text = Title, .AutoSize = True}
-        Dim Row As New FlowLayoutPanel With {.AutoSize = True, .Dock = DockStyle.Fill, .WrapContents = False}
+        Dim Row As New FlowLayoutPanel With {.AutoSize = True, .WrapContents = False}
         For Each Item As RibbonControl In Items
             If Item.Visible Then Row.Controls.Add(ControlFor(Item))
         Next
