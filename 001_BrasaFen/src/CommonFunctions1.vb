@@ -135,7 +135,7 @@ Module CommonFunctions1
     	nfilenum = FreeFile()
 Again5:
 		Err.Clear()
-    	Afile = Environ("TEMP") & "\"
+    	Afile = IO.Path.GetTempPath()
 		For i = 1 To 8
 			' CShort rounds, so Rnd * 10 gives 0 to 10. Mid keeps only the first character, so 10
 			' becomes "1".
