@@ -1,7 +1,8 @@
 ' Stand-in for Microsoft Project as the add-in's host: opens the schedule given on the command
 ' line in the Project stand-in, starts the add-in as Project would, creates its ribbon, raises
 ' Load and shows the ribbon as a window. A click or an edit on the window raises that control's
-' event; closing the window raises the ribbon's Close and ends the program.
+' event; closing the window raises the ribbon's Close and ends the program. The window also lists
+' the schedule's tasks: the ones picked there are Project's selection (ActiveSelection.Tasks).
 Imports Microsoft.Office.Tools.Ribbon
 Imports ProjectAddIn1
 
@@ -43,8 +44,20 @@ Public Module ProjectHost
                 Rows.Controls.Add(GroupPanel(Group.Label, Group.Items))
             Next
         Next
+        Rows.Controls.Add(TaskList(Microsoft.Office.Interop.MSProject.Application.Current))
         Window.Controls.Add(Rows)
         Return Window
+    End Function
+
+    ''' <summary>The active project's tasks as Project lists them; picking some selects them.</summary>
+    Private Function TaskList(ByVal ProjectApp As Microsoft.Office.Interop.MSProject.Application) As Control
+        Dim Tasks As List(Of Microsoft.Office.Interop.MSProject.Task) = ProjectApp.ActiveProject.Tasks.Cast(Of Microsoft.Office.Interop.MSProject.Task)().ToList()
+        Dim List As New ListBox With {.SelectionMode = SelectionMode.MultiExtended, .Width = 400, .Height = 150}
+        For Each T In Tasks
+            List.Items.Add(T.ID & "  " & New String(" "c, 2 * Math.Max(0, T.OutlineLevel - 1)) & T.Name)
+        Next
+        AddHandler List.SelectedIndexChanged, Sub() ProjectApp.ActiveSelection.Tasks = New Microsoft.Office.Interop.MSProject.Tasks(List.SelectedIndices.Cast(Of Integer)().Select(Function(i) Tasks(i)))
+        Return List
     End Function
 
     Private Function GroupPanel(ByVal Title As String, ByVal Items As List(Of RibbonControl)) As Control
