@@ -1,7 +1,8 @@
 ' Stand-in for Microsoft Project as the add-in's host: opens the schedule given on the command
 ' line in the Project stand-in, starts the add-in as Project would, creates its ribbon, raises
 ' Load and shows the ribbon as a window. A click or an edit on the window raises that control's
-' event; closing the window raises the ribbon's Close and ends the program.
+' event; closing the window raises the ribbon's Close and ends the program. The window also lists
+' the schedule's tasks: the ones picked there are Project's selection (ActiveSelection.Tasks).
 Imports Microsoft.Office.Tools.Ribbon
 Imports ProjectAddIn1
 
@@ -42,8 +43,21 @@ Public Module ProjectHost
                 Window.Controls.Add(GroupPanel(Tab.Label & ": " & Group.Label, Group.Items, Top))
             Next
         Next
+        Window.Controls.Add(TaskList(Microsoft.Office.Interop.MSProject.Application.Current, Top))
         Window.ClientSize = New Size(Window.Controls.Cast(Of Control).Max(Function(C) C.Right) + 8, Top)
         Return Window
+    End Function
+
+    ''' <summary>The active project's tasks as Project lists them, placed at Top; picking some selects them.</summary>
+    Private Function TaskList(ByVal ProjectApp As Microsoft.Office.Interop.MSProject.Application, ByRef Top As Integer) As Control
+        Dim Tasks As List(Of Microsoft.Office.Interop.MSProject.Task) = ProjectApp.ActiveProject.Tasks.Cast(Of Microsoft.Office.Interop.MSProject.Task)().ToList()
+        Dim List As New ListBox With {.SelectionMode = SelectionMode.MultiExtended, .Left = 8, .Top = Top, .Width = 400, .Height = 150}
+        For Each T In Tasks
+            List.Items.Add(T.ID & "  " & New String(" "c, 2 * Math.Max(0, T.OutlineLevel - 1)) & T.Name)
+        Next
+        AddHandler List.SelectedIndexChanged, Sub() ProjectApp.ActiveSelection.Tasks = New Microsoft.Office.Interop.MSProject.Tasks(List.SelectedIndices.Cast(Of Integer)().Select(Function(i) Tasks(i)))
+        Top = List.Bottom + 8
+        Return List
     End Function
 
     ''' <summary>A group's visible controls left to right in a box placed at Top; Top moves below it.</summary>
