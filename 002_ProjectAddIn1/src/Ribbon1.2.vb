@@ -151,6 +151,8 @@ Public Class Ribbon1
 
             filepath = OpenFileDialog1.FileName
             OBJProject = Globals.MilestonesProjectAddIn.Application.ActiveProject
+            ' The refresh page refreshes from this schedule only when its file name is stored.
+            Saveregistrysetting("msprojectfilename", OBJProject.FullName)
 
 
             OBJMilestonesTemp = GetObject(filepath)
