@@ -112,6 +112,10 @@ Partial Module MPCRefreshMain
         IgnoreTimes = Getregistrysetting("IgnoreTimes", CStr(0))
 
         If ProjectInterfaceType = "refreshmulti" Or ProjectInterfaceType = "refreshmultipserver" Then AppendNewTasks = 0
+        ' As the refresh page's Load sets it: read for a refresh list, else cleared, so a refresh
+        ' does not match symbols by the nicknames of an earlier refresh list.
+        iAresymbolstaggedwithNickname = 0
+        If ProjectInterfaceType = "refreshmulti" Or ProjectInterfaceType = "refreshmultipserver" Then iAresymbolstaggedwithNickname = Getregistrysettinginteger("iAresymbolstaggedwithNickname", "0")
 
         iReportProjectTasksNotMatched = Getregistrysetting("iReportProjectTasksNotMatched", CStr(0)) 'reportmismatch
         iRefreshOnlyVisibleTasks = Getregistrysetting("IRefreshOnlyVisibleTasks", CStr(0)) 'refreshonlyvisible

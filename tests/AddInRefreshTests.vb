@@ -1,0 +1,143 @@
+' Refreshing a saved chart from the add-in's refresh page (FormRefreshScreen): the chart chosen as
+' the ribbon's "Refresh Milestones" opens it, the options ticked on the page, Finish, the refresh
+' report shown after it; single refresh, multi refresh over the chart's refresh list, and new
+' Project tasks appended at the bottom or merged onto a row (FormAppendTaskOptions).
+Imports Microsoft.Office.Interop
+Imports System.Text.RegularExpressions
+Imports ProjectAddIn1
+
+Public Class AddInRefreshTests
+
+    ''' <summary>Simple.xml with a task's XML changed (or a task added after it), saved under a new name.</summary>
+    Private Shared Function ScheduleWith(ByVal name As String, ByVal change As Func(Of String, String, String)) As String
+        Dim xml As String = IO.File.ReadAllText(BrasaFenSettingsTests.SamplePath("Simple.xml"))
+        For Each t As Match In Regex.Matches(xml, "<Task>.*?</Task>", RegexOptions.Singleline)
+            Dim uid As String = Regex.Match(t.Value, "<UID>(\d+)</UID>").Groups(1).Value
+            xml = xml.Replace(t.Value, change(uid, t.Value))
+        Next
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), name)
+        IO.File.WriteAllText(path, xml)
+        Return path
+    End Function
+
+    ''' <summary>Pack offices (9) moved by two days and 80% done.</summary>
+    Private Shared Function PackOfficesLater(ByVal uid As String, ByVal task As String) As String
+        If uid <> "9" Then Return task
+        Return task.Replace("2024-03-20T08:00:00</Start>", "2024-03-22T08:00:00</Start>").Replace("2024-03-27T17:00:00</Finish>", "2024-03-29T17:00:00</Finish>").Replace("<PercentComplete>50<", "<PercentComplete>80<")
+    End Function
+
+    ''' <summary>A new milestone, Hand over keys (14), after Office open, its Number1 given.</summary>
+    Private Shared Function HandOverKeysAdded(ByVal number1 As Integer) As Func(Of String, String, String)
+        Return Function(uid, task)
+                   If uid <> "13" Then Return task
+                   Dim added As String = task.Replace("<UID>13<", "<UID>14<").Replace("<ID>13<", "<ID>14<").Replace("Office open", "Hand over keys").Replace("2024-04-04T17:00:00", "2024-04-05T17:00:00")
+                   added = Regex.Replace(added, "(<FieldID>188743767</FieldID>\s*<Value>)0<", "${1}" & number1 & "<")
+                   Return task & added
+               End Function
+    End Function
+
+    ''' <summary>A Gantt chart of every task of Simple.xml, saved; its text is given to edit before saving.</summary>
+    Private Shared Function SavedChart(ByVal name As String, Optional ByVal edit As Func(Of String, String) = Nothing) As String
+        BrasaFenSettingsTests.SaveGanttChoice("all tasks", 20)
+        Dim made As Object = BrasaFenSettingsTests.MakeChart(BrasaFenSettingsTests.OpenSample("Simple.xml"))
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), name)
+        made.SaveAs(file)
+        made.close("nosave")
+        If edit IsNot Nothing Then IO.File.WriteAllText(file, edit(IO.File.ReadAllText(file)))
+        Return file
+    End Function
+
+    ''' <summary>
+    ''' Project runs the add-in on the schedule; the ribbon's Refresh Milestones, once the chart file
+    ''' is chosen in its dialog, opens the chart and the refresh page (Ribbon1.RefreshChart_Click).
+    ''' Every box on the page is then cleared but those given. Returns the chart.
+    ''' </summary>
+    Private Shared Function OpenRefreshPage(ByVal schedule As String, ByVal chartfile As String, ParamArray ticked As CheckBox()) As Object
+        Dim app As New MSProject.Application
+        app.FileOpenEx(schedule)
+        Dim addin As New MilestonesProjectAddIn
+        addin.Application = app
+        addin.Startup()
+        MPCWizMain.ProjectInterfaceType = "refresh"
+        CommonFunctions1.OBJProject = app.ActiveProject
+        CommonFunctions1.Saveregistrysetting("refreshreportstring", "Refresh Results: None")
+        CommonFunctions1.Saveregistrysetting("ProjectInterfacetype", "refresh")
+        CommonFunctions1.Saveregistrysetting("msprojectfilename", app.ActiveProject.FullName)
+        CommonFunctions1.OBJMilestonesTemp = ProjectAddIn1.StandInGetObjectModule.GetObject(chartfile)
+        If Len(CommonFunctions1.OBJMilestonesTemp.GetProjectRefreshList()) > 10 Then CommonFunctions1.Saveregistrysetting("ProjectInterfacetype", "refreshmulti")
+        CommonFunctions1.FormRefreshScreenx = New FormRefreshScreen
+        CommonFunctions1.FormRefreshScreenx.Show()
+        Return CommonFunctions1.OBJMilestonesTemp
+    End Function
+
+    Private Shared Sub Tick(ByVal page As FormRefreshScreen, ByVal boxes As Func(Of FormRefreshScreen, CheckBox()))
+        Dim all As New Stack(Of Control)({page})
+        While all.Count > 0
+            Dim c As Control = all.Pop()
+            If TypeOf c Is CheckBox Then CType(c, CheckBox).Checked = False
+            For Each child As Control In c.Controls
+                all.Push(child)
+            Next
+        End While
+        For Each box As CheckBox In boxes(page)
+            box.Checked = True
+        Next
+    End Sub
+
+    ''' <summary>Finish on the refresh page; returns the text of the refresh report shown, then closes it.</summary>
+    Private Shared Function Finish() As String
+        CommonFunctions1.FormRefreshScreenx.WIZFINISHBUTTON.PerformClick()
+        Dim report As FormRefreshReport = Application.OpenForms.OfType(Of FormRefreshReport)().Last()
+        Dim text As String = report.RefreshReportRTB.Text
+        report.Close()
+        Return text
+    End Function
+
+    ''' <summary>The row of the chart tagged with a task's unique id, and its symbols' dates by date type.</summary>
+    Private Shared Function DatesOnRow(ByVal chart As Object, ByVal row As Integer) As Dictionary(Of String, String)
+        Dim dates As New Dictionary(Of String, String)
+        For k As Integer = 1 To CInt(chart.getnumberofsymbolsinline(row))
+            dates(Split(chart.getsymbolproperty(row, k, "symboltag"), ",")(1)) = chart.getsymbolproperty(row, k, "Date")
+        Next
+        Return dates
+    End Function
+
+    <Fact>
+    Public Sub FinishRefreshesTheChartAndShowsTheReport()
+        Dim chart As Object = OpenRefreshPage(ScheduleWith("SimpleLater.xml", AddressOf PackOfficesLater), SavedChart("AddInRefresh.mlq"))
+        Tick(CommonFunctions1.FormRefreshScreenx, Function(p) {p.CHKRefreshPC, p.CHKReportMissingProjectTasks})
+
+        Dim report As String = Finish()
+
+        Dim row As Integer = BrasaFenSettingsTests.RowIds(chart).IndexOf("9") + 1
+        Assert.Equal("03/22/2024", DatesOnRow(chart, row)("start"))
+        Assert.Equal("03/29/2024", DatesOnRow(chart, row)("finish"))
+        Assert.Equal(80.0, CDbl(chart.getpercentcomplete(row)))
+        Assert.Contains("Start Date change  | Pack offices | Old date: 03/20/2024 08:00| New date: 03/22/2024 08:00", report)
+        Assert.Contains("Old: 50% New: 80%", report)
+        Assert.Contains("2 date(s) changed", report)
+    End Sub
+
+    <Fact>
+    Public Sub MultiRefreshTakesEachRowFromTheScheduleOfItsNickname()
+        ' Gather requirements (3) moved in the schedule nicknamed ONE; Pack offices (9) moved in
+        ' both, its row tagged TWO, whose schedule comes first on the refresh list.
+        Dim one As String = ScheduleWith("SimpleOne.xml", Function(uid, task) If(uid = "3" Or uid = "9", New Regex("<Finish>[^<]*<").Replace(task, "<Finish>2024-04-03T17:00:00<", 1), task))
+        Dim two As String = ScheduleWith("SimpleTwo.xml", AddressOf PackOfficesLater)
+        Dim chartfile As String = SavedChart("AddInRefreshMulti.mlq",
+            Function(text) Regex.Replace(text, "^(symbol (\d+) \d+ symboltag=.*)$", Function(m) m.Groups(1).Value & If(CInt(m.Groups(2).Value) < 8, "ONE", "TWO"), RegexOptions.Multiline) &
+                           "setting chart.refreshlist=<TWO>" & two & "||||<ONE>" & one & "||||" & vbLf)
+        Dim chart As Object = OpenRefreshPage(BrasaFenSettingsTests.SamplePath("Simple.xml"), chartfile)
+        Tick(CommonFunctions1.FormRefreshScreenx, Function(p) {})
+
+        Dim report As String = Finish()
+
+        Dim ids As List(Of String) = BrasaFenSettingsTests.RowIds(chart)
+        Assert.Equal("04/03/2024", DatesOnRow(chart, ids.IndexOf("3") + 1)("finish"))
+        Assert.Equal("03/08/2024", DatesOnRow(chart, ids.IndexOf("3") + 1)("baselinefinish"))
+        Assert.Equal("03/29/2024", DatesOnRow(chart, ids.IndexOf("9") + 1)("finish"))
+        Assert.Matches("(?s)Refreshing with: SIMPLETWO.XML.*Pack offices.*Refreshing with: SIMPLEONE.XML.*Gather requirements", report)
+        Assert.DoesNotContain("Old date: 03/27/2024 17:00| New date: 04/03/2024", report)
+    End Sub
+
+End Class
