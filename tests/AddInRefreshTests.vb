@@ -140,4 +140,53 @@ Public Class AddInRefreshTests
         Assert.DoesNotContain("Old date: 03/27/2024 17:00| New date: 04/03/2024", report)
     End Sub
 
+    ''' <summary>Customize on the refresh page, the append options chosen, OK back to the refresh page.</summary>
+    Private Shared Sub ChooseAppendOptions(ByVal choose As Action(Of FormAppendTaskOptions))
+        CommonFunctions1.FormRefreshScreenx.BTNCustomize.PerformClick()
+        Dim options As FormAppendTaskOptions = CommonFunctions1.FormAppendTaskOptionsx
+        Assert.True(options.Visible)
+        choose(options)
+        options.WIZFINISHBUTTON.PerformClick()
+        Assert.True(CommonFunctions1.FormRefreshScreenx.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub NewTaskIsAppendedAtTheBottom()
+        Dim chart As Object = OpenRefreshPage(ScheduleWith("SimpleAdded.xml", HandOverKeysAdded(0)), SavedChart("AddInAppend.mlq"))
+        Tick(CommonFunctions1.FormRefreshScreenx, Function(p) {p.CHKAppendTasks})
+        ChooseAppendOptions(Sub(o)
+                                o.RBAppendAllTasks.Checked = True
+                                o.RBAppendAtBottom.Checked = True
+                            End Sub)
+
+        Finish()
+
+        Dim ids As List(Of String) = BrasaFenSettingsTests.RowIds(chart)
+        Assert.Equal(14, ids.Count)
+        Assert.Equal("14", ids(13))
+        Assert.Equal("04/05/2024", DatesOnRow(chart, 14)("finish"))
+    End Sub
+
+    <Fact>
+    Public Sub NewFlaggedTaskIsMergedOntoTheRowItsNumberGives()
+        Dim chart As Object = OpenRefreshPage(ScheduleWith("SimpleMerged.xml", HandOverKeysAdded(4)), SavedChart("AddInMerge.mlq"))
+        Tick(CommonFunctions1.FormRefreshScreenx, Function(p) {p.CHKAppendTasks})
+        ChooseAppendOptions(Sub(o)
+                                o.RBAppendTasksWithFlag.Checked = True
+                                o.CBFlagged.Text = "Flag2"
+                                o.RBAddorMergeonSpecifiedRow.Checked = True
+                                o.CBMilestonesRowToAppend.Text = "Number 1"
+                            End Sub)
+        Finish()
+
+        Dim ids As List(Of String) = BrasaFenSettingsTests.RowIds(chart)
+        Assert.Equal(13, ids.Count)
+        Dim tags As New List(Of String)
+        For k As Integer = 1 To CInt(chart.getnumberofsymbolsinline(4))
+            tags.Add(Split(chart.getsymbolproperty(4, k, "symboltag"), ",")(0))
+        Next
+        Assert.Contains("4", tags)
+        Assert.Contains("14", tags)
+    End Sub
+
 End Class

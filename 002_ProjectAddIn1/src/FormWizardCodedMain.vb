@@ -1349,13 +1349,12 @@ Public Class FormWizardCodedMain
     Private Sub CBcodedtype_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBcodedtype.SelectedIndexChanged
         fnname = "frmCoded_customtype_SelectedIndexChanged"
         Logthis("selectindexchanged", " ------")
-        bNeedToGetTemplate = True
-        ' bNeedToGetTemplate is set before this guard. A selection made while Load fills the form
-        ' still marks the template for reloading, even though the rest of the handler is skipped
-        ' until bCodedInitialized is True.
+        ' bNeedToGetTemplate is set after this guard: set by the designer's selection when the form
+        ' is made at start, it made the next page shown load a template over the open chart.
         If bCodedInitialized = False Then
             Exit Sub
         End If
+        bNeedToGetTemplate = True
         Try
             fnname = "customtype_SelectedIndexChanged"
 
