@@ -159,9 +159,10 @@ Public Class AddInRefreshTests
                                 o.RBAppendAtBottom.Checked = True
                             End Sub)
 
-        Finish()
+        Dim report As String = Finish()
 
         Dim ids As List(Of String) = BrasaFenSettingsTests.RowIds(chart)
+        Assert.Contains("1 Tasks appended", report)
         Assert.Equal(14, ids.Count)
         Assert.Equal("14", ids(13))
         Assert.Equal("04/05/2024", DatesOnRow(chart, 14)("finish"))
@@ -177,9 +178,11 @@ Public Class AddInRefreshTests
                                 o.RBAddorMergeonSpecifiedRow.Checked = True
                                 o.CBMilestonesRowToAppend.Text = "Number 1"
                             End Sub)
-        Finish()
+
+        Dim report As String = Finish()
 
         Dim ids As List(Of String) = BrasaFenSettingsTests.RowIds(chart)
+        Assert.Contains("Merged onto row 4: Hand over keys", report)
         Assert.Equal(13, ids.Count)
         Dim tags As New List(Of String)
         For k As Integer = 1 To CInt(chart.getnumberofsymbolsinline(4))
