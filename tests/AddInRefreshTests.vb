@@ -50,9 +50,9 @@ Public Class AddInRefreshTests
     ''' <summary>
     ''' Project runs the add-in on the schedule; the ribbon's Refresh Milestones, once the chart file
     ''' is chosen in its dialog, opens the chart and the refresh page (Ribbon1.RefreshChart_Click).
-    ''' Every box on the page is then cleared but those given. Returns the chart.
+    ''' Returns the chart.
     ''' </summary>
-    Private Shared Function OpenRefreshPage(ByVal schedule As String, ByVal chartfile As String, ParamArray ticked As CheckBox()) As Object
+    Private Shared Function OpenRefreshPage(ByVal schedule As String, ByVal chartfile As String) As Object
         Dim app As New MSProject.Application
         app.FileOpenEx(schedule)
         Dim addin As New MilestonesProjectAddIn
@@ -70,6 +70,7 @@ Public Class AddInRefreshTests
         Return CommonFunctions1.OBJMilestonesTemp
     End Function
 
+    ''' <summary>Every box on the page cleared, then those given ticked.</summary>
     Private Shared Sub Tick(ByVal page As FormRefreshScreen, ByVal boxes As Func(Of FormRefreshScreen, CheckBox()))
         Dim all As New Stack(Of Control)({page})
         While all.Count > 0
@@ -93,7 +94,7 @@ Public Class AddInRefreshTests
         Return text
     End Function
 
-    ''' <summary>The row of the chart tagged with a task's unique id, and its symbols' dates by date type.</summary>
+    ''' <summary>The dates of a row's symbols by the date type in their tag (start, finish ...).</summary>
     Private Shared Function DatesOnRow(ByVal chart As Object, ByVal row As Integer) As Dictionary(Of String, String)
         Dim dates As New Dictionary(Of String, String)
         For k As Integer = 1 To CInt(chart.getnumberofsymbolsinline(row))
