@@ -12,6 +12,7 @@ Public Class RibbonJobTests
     ''' user sets the ribbon's two boxes, which keep their state from the last session.
     ''' </summary>
     Private Shared Function StartAddIn(ByVal sample As String, Optional ByVal powerpoint As Boolean = False, Optional ByVal lastcustomtemplate As Boolean = False) As Ribbon1
+        AddInSession.Clean()
         Dim app As New MSProject.Application
         app.FileOpenEx(BrasaFenSettingsTests.SamplePath(sample))
         Dim addin As New MilestonesProjectAddIn
@@ -53,6 +54,8 @@ Public Class RibbonJobTests
         AddInFormsTests.KeepingTheSettings(
             Sub()
                 Dim ribbon As Ribbon1 = StartAddIn("Simple.xml")
+                ' A page closed earlier in the session has cleaned up the add-in's pages.
+                MPCWizMain.cleanupandend()
                 Dim project As MSProject.Project = CommonFunctions1.OBJProject
                 project.Application.ActiveSelection.Tasks = New MSProject.Tasks({BrasaFenSettingsTests.TaskByUid(project, 3), BrasaFenSettingsTests.TaskByUid(project, 9)})
                 ribbon.Whattoshow.PerformTextChanged("selected tasks")

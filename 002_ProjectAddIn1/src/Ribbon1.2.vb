@@ -232,6 +232,8 @@ Public Class Ribbon1
 
         ' Any failure while copying the choice to the main form is ignored, and the run goes on.
         Try
+            ' After a clean-up the pages are made anew first, so the new main page gets the choice.
+            If FormMainWindowx Is Nothing Then getallwindows()
             FormMainWindowx.CBFlagged.Text = Whattoshow.Text
         Catch ex As Exception
 
