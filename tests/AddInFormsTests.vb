@@ -127,6 +127,7 @@ Public Class AddInFormsTests
     ''' and opened the chart, which is returned.
     ''' </summary>
     Private Shared Function StartAddIn() As Object
+        AddInSession.Clean()
         Dim app As New Microsoft.Office.Interop.MSProject.Application
         app.FileOpenEx(BrasaFenSettingsTests.SamplePath("Simple.xml"))
         Dim addin As New MilestonesProjectAddIn

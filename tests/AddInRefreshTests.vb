@@ -53,6 +53,7 @@ Public Class AddInRefreshTests
     ''' Returns the chart.
     ''' </summary>
     Private Shared Function OpenRefreshPage(ByVal schedule As String, ByVal chartfile As String) As Object
+        AddInSession.Clean()
         Dim app As New MSProject.Application
         app.FileOpenEx(schedule)
         Dim addin As New MilestonesProjectAddIn

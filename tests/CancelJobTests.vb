@@ -7,6 +7,7 @@ Public Class CancelJobTests
 
     <Fact>
     Public Sub ANewChartAfterACancelAndAClose()
+        AddInSession.Clean()
         Dim ribbon As Ribbon1 = ProjectHost.StartAddIn(BrasaFenSettingsTests.SamplePath("Simple.xml"))
         BrasaFenSettingsTests.SaveGanttChoice("all tasks", 20)
         ribbon.CreateMilestones.PerformClick()

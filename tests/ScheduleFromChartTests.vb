@@ -49,6 +49,7 @@ Public Class ScheduleFromChartTests
 
     <Fact>
     Public Sub ScheduleFromASavedChartHasATaskPerRowWithItsDatesAndOutline()
+        AddInSession.Clean()
         Dim ribbon As Ribbon1 = ProjectHost.StartAddIn(BrasaFenSettingsTests.SamplePath("Simple.xml"))
         Dim sample As MSProject.Project = CommonFunctions1.OBJProject
         Dim file As String = SavedChart(sample)

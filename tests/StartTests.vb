@@ -8,6 +8,7 @@ Public Class StartTests
     Public Sub RibbonLoadListsTheTaskChoicesAndStoresTheStartSettings()
         ' A saved flag choice is kept and shown; anything else is stored as "alltasks".
         BrasaFenSettingsTests.Store("Selectionflag", "flag  3")
+        AddInSession.Clean()
         Dim ribbon As ProjectAddIn1.Ribbon1 = ProjectHost.StartAddIn(BrasaFenSettingsTests.SamplePath("Simple.xml"))
 
         Dim labels As List(Of String) = ribbon.Whattoshow.Items.Select(Function(i) i.Label).ToList()

@@ -1,3 +1,23 @@
 ' The add-in and the engine keep their state in module fields and in the settings store, so
 ' the tests run one at a time.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>What every test of the add-in starts from, whatever test ran before it.</summary>
+Friend Module AddInSession
+
+    ''' <summary>
+    ''' The add-in as after the user closed its pages: the pages an earlier test left open are
+    ''' disposed (an open page still gets the window system's events), the program's own clean-up
+    ''' releases the pages and the chart (cleanupandend), and the pages are made anew as the
+    ''' ribbon's buttons make them (getallwindows).
+    ''' </summary>
+    Friend Sub Clean()
+        Dim addin As Reflection.Assembly = GetType(ProjectAddIn1.CommonFunctions1).Assembly
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Assembly Is addin).ToList()
+            f.Dispose()
+        Next
+        ProjectAddIn1.MPCWizMain.cleanupandend()
+        ProjectAddIn1.CommonFunctions1.getallwindows()
+    End Sub
+
+End Module
