@@ -8,8 +8,9 @@ Public Class CancelJobTests
     <Fact>
     Public Sub ANewChartAfterACancelAndAClose()
         AddInSession.Clean()
-        Dim ribbon As Ribbon1 = ProjectHost.StartAddIn(BrasaFenSettingsTests.SamplePath("Simple.xml"))
+        ' Stored before the ribbon loads, which shows the task choice stored last.
         BrasaFenSettingsTests.SaveGanttChoice("all tasks", 20)
+        Dim ribbon As Ribbon1 = ProjectHost.StartAddIn(BrasaFenSettingsTests.SamplePath("Simple.xml"))
         ribbon.CreateMilestones.PerformClick()
         CommonFunctions1.FormMainWindowx.BTNWizard.PerformClick()
         Dim preview As Object = CommonFunctions1.OBJMilestonesTemp
