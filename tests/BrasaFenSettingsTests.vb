@@ -51,6 +51,8 @@ Public Class BrasaFenSettingsTests
     End Sub
 
     Friend Shared Function MakeChart(ByVal project As MSProject.Project) As Object
+        ' No page an earlier test left open reacts to the events the engine lets through.
+        AddInSession.Clean()
         Dim chart As Object = CreateObject("Milestones")
         Dim engine As New BrasaFen.BrasaFen.MiilesProjMain
         engine.Makeschedule(project, chart)
