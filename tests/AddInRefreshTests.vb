@@ -7,6 +7,22 @@ Imports System.Text.RegularExpressions
 Imports ProjectAddIn1
 
 Public Class AddInRefreshTests
+    Implements IDisposable
+
+    ''' <summary>
+    ''' Closing the report ends the session (cleanupandend drops the add-in's pages); the pages are
+    ''' put back as they were for the tests that follow, but for the two the refresh makes anew.
+    ''' </summary>
+    Private ReadOnly pages As Dictionary(Of Reflection.FieldInfo, Object) = GetType(CommonFunctions1).GetFields().Where(Function(f) GetType(Form).IsAssignableFrom(f.FieldType)).ToDictionary(Function(f) f, Function(f) f.GetValue(Nothing))
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each page In pages
+            If page.Key.Name <> "FormRefreshScreenx" And page.Key.Name <> "FormAppendTaskOptionsx" Then page.Key.SetValue(Nothing, page.Value)
+        Next
+    End Sub
+
+    ''' <summary>The schedules and charts made here, in a folder of this run's own (others run the same tests beside it).</summary>
+    Private Shared ReadOnly Folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "AddInRefreshTests" & Process.GetCurrentProcess().Id)).FullName
 
     ''' <summary>Simple.xml with a task's XML changed (or a task added after it), saved under a new name.</summary>
     Private Shared Function ScheduleWith(ByVal name As String, ByVal change As Func(Of String, String, String)) As String
@@ -15,7 +31,7 @@ Public Class AddInRefreshTests
             Dim uid As String = Regex.Match(t.Value, "<UID>(\d+)</UID>").Groups(1).Value
             xml = xml.Replace(t.Value, change(uid, t.Value))
         Next
-        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), name)
+        Dim path As String = IO.Path.Combine(Folder, name)
         IO.File.WriteAllText(path, xml)
         Return path
     End Function
@@ -40,7 +56,7 @@ Public Class AddInRefreshTests
     Private Shared Function SavedChart(ByVal name As String, Optional ByVal edit As Func(Of String, String) = Nothing) As String
         BrasaFenSettingsTests.SaveGanttChoice("all tasks", 20)
         Dim made As Object = BrasaFenSettingsTests.MakeChart(BrasaFenSettingsTests.OpenSample("Simple.xml"))
-        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), name)
+        Dim file As String = IO.Path.Combine(Folder, name)
         made.SaveAs(file)
         made.close("nosave")
         If edit IsNot Nothing Then IO.File.WriteAllText(file, edit(IO.File.ReadAllText(file)))
@@ -48,25 +64,26 @@ Public Class AddInRefreshTests
     End Function
 
     ''' <summary>
-    ''' Project runs the add-in on the schedule; the ribbon's Refresh Milestones, once the chart file
-    ''' is chosen in its dialog, opens the chart and the refresh page (Ribbon1.RefreshChart_Click).
-    ''' Returns the chart.
+    ''' Project runs the add-in on the schedule; the ribbon's Refresh Milestones, the chart file
+    ''' typed in its file dialog and Open, opens the chart and the refresh page. Returns the chart.
     ''' </summary>
     Private Shared Function OpenRefreshPage(ByVal schedule As String, ByVal chartfile As String) As Object
-        Dim app As New MSProject.Application
-        app.FileOpenEx(schedule)
-        Dim addin As New MilestonesProjectAddIn
-        addin.Application = app
-        addin.Startup()
-        MPCWizMain.ProjectInterfaceType = "refresh"
-        CommonFunctions1.OBJProject = app.ActiveProject
-        CommonFunctions1.Saveregistrysetting("refreshreportstring", "Refresh Results: None")
-        CommonFunctions1.Saveregistrysetting("ProjectInterfacetype", "refresh")
-        CommonFunctions1.Saveregistrysetting("msprojectfilename", app.ActiveProject.FullName)
-        CommonFunctions1.OBJMilestonesTemp = ProjectAddIn1.StandInGetObjectModule.GetObject(chartfile)
-        If Len(CommonFunctions1.OBJMilestonesTemp.GetProjectRefreshList()) > 10 Then CommonFunctions1.Saveregistrysetting("ProjectInterfacetype", "refreshmulti")
-        CommonFunctions1.FormRefreshScreenx = New FormRefreshScreen
-        CommonFunctions1.FormRefreshScreenx.Show()
+        Dim ribbon As Ribbon1 = ProjectHost.StartAddIn(schedule)
+        Dim answer As New Timer With {.Interval = 50}
+        AddHandler answer.Tick, Sub()
+                                    Dim dialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Text = ribbon.OpenFileDialog1.Title)
+                                    If dialog Is Nothing Then Return
+                                    answer.Stop()
+                                    Dim all As New List(Of Control)({dialog})
+                                    For i As Integer = 0 To Integer.MaxValue
+                                        If i >= all.Count Then Exit For
+                                        all.AddRange(all(i).Controls.Cast(Of Control)())
+                                    Next
+                                    all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = chartfile
+                                    all.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                                End Sub
+        answer.Start()
+        ribbon.RefreshChart.PerformClick()
         Return CommonFunctions1.OBJMilestonesTemp
     End Function
 
