@@ -122,7 +122,8 @@ Public Class AddInRefreshTests
 
     <Fact>
     Public Sub FinishRefreshesTheChartAndShowsTheReport()
-        Dim chart As Object = OpenRefreshPage(ScheduleWith("SimpleLater.xml", AddressOf PackOfficesLater), SavedChart("AddInRefresh.mlq"))
+        Dim chartfile As String = SavedChart("AddInRefresh.mlq")
+        Dim chart As Object = OpenRefreshPage(ScheduleWith("SimpleLater.xml", AddressOf PackOfficesLater), chartfile)
         Tick(CommonFunctions1.FormRefreshScreenx, Function(p) {p.CHKRefreshPC, p.CHKReportMissingProjectTasks})
 
         Dim report As String = Finish()
@@ -134,6 +135,15 @@ Public Class AddInRefreshTests
         Assert.Contains("Start Date change  | Pack offices | Old date: 03/20/2024 08:00| New date: 03/22/2024 08:00", report)
         Assert.Contains("Old: 50% New: 80%", report)
         Assert.Contains("2 date(s) changed", report)
+
+        ' Refreshed again from the schedule as it was: the report tells of this refresh only.
+        OpenRefreshPage(BrasaFenSettingsTests.SamplePath("Simple.xml"), chartfile)
+        report = Finish()
+        Assert.Equal("03/20/2024", DatesOnRow(chart, row)("start"))
+        Assert.Contains("UniqueID: 9 (Pack offices)", report)
+        Assert.Contains("Old date: 03/22/2024| New date: 03/20/2024", report)
+        Assert.Contains("2 date(s) changed", report)
+        Assert.DoesNotContain("New date: 03/22/2024", report)
     End Sub
 
     <Fact>

@@ -27,6 +27,12 @@ Partial Module MPCRefreshMain
 
         formstatusformx.Show()
         MoveTheForm(formstatusformx)
+        ' Counted and reported for this schedule only (a refresh list adds the counts up in
+        ' multiNsymbolsChanged), so each changed task gets its heading again.
+        dateschanged = 0
+        nTasksAppended = 0
+        nTasksMerged = 0
+        refreshreportlastUniqueID = ""
 
         ProjectStartDate = CDate(Objproject.Start)
         ProjectFinishDate = CDate(Objproject.Finish)

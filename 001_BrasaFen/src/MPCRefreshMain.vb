@@ -116,6 +116,8 @@ Partial Module MPCRefreshMain
         ' does not match symbols by the nicknames of an earlier refresh list.
         iAresymbolstaggedwithNickname = 0
         If ProjectInterfaceType = "refreshmulti" Or ProjectInterfaceType = "refreshmultipserver" Then iAresymbolstaggedwithNickname = Getregistrysettinginteger("iAresymbolstaggedwithNickname", "0")
+        ' Each refresh reports only itself, as the add-in's "Refresh Results: None" starts it.
+        refreshstringxxx = ""
 
         iReportProjectTasksNotMatched = Getregistrysetting("iReportProjectTasksNotMatched", CStr(0)) 'reportmismatch
         iRefreshOnlyVisibleTasks = Getregistrysetting("IRefreshOnlyVisibleTasks", CStr(0)) 'refreshonlyvisible
