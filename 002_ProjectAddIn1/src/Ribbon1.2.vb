@@ -227,14 +227,6 @@ Public Class Ribbon1
         ' "selectedtasks" and "flag  3" as "flag3".
         Saveregistrysetting("Selectionflag", LCase(Replace(Whattoshow.Text, " ", "")))
 
-        ' Any failure while copying the choice to the main form is ignored, and the run goes on.
-        Try
-            FormMainWindowx.CBFlagged.Text = Whattoshow.Text
-        Catch ex As Exception
-
-        End Try
-
-
         If LastSettings.Checked = True Then
             WhichMain = "customtemplate"
             Saveregistrysetting("whichmain", WhichMain)
@@ -255,6 +247,13 @@ Public Class Ribbon1
 
         Else
             If FormMainWindowx Is Nothing Then getallwindows()
+            ' The choice is copied once the main form exists (an earlier run may have cleared the
+            ' pages). Any failure while copying is ignored, and the run goes on.
+            Try
+                FormMainWindowx.CBFlagged.Text = Whattoshow.Text
+            Catch ex As Exception
+
+            End Try
             FormMainWindowx.Show()
             FormMainWindowx.BringToFront()
             updatepic(FormMainWindowx)
