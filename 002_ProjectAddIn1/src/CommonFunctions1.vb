@@ -196,6 +196,8 @@ Partial Public Module CommonFunctions1
         If FormOpenMilestonesSchedulex Is Nothing Then FormOpenMilestonesSchedulex = New FormOpenMilestonesSchedule
 
         If FormMainWindowx Is Nothing Then FormMainWindowx = New FormMainWindow
+        If FormWizardStoplightsx Is Nothing Then FormWizardStoplightsx = New FormWizardStoplights
+        If FormWizardDataGraph2x Is Nothing Then FormWizardDataGraph2x = New FormWizardDataGraph2
 
 
         If FormWizardAddTextx Is Nothing Then FormWizardAddTextx = New FormWizardAddText

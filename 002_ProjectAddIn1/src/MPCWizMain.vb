@@ -508,6 +508,9 @@ Module MPCWizMain
         FormWizardChartTypessummaryoptionsx = Nothing
         FormWizardChooseColumnsx = Nothing
         FormWizardChooseSymbologyx = Nothing
+        ' The page made next time starts uninitialized, so its set numbers draw no preview before
+        ' its Load.
+        bChooseSymbologyInitialized = False
         FormWizardCodedMainx = Nothing
         FormWizardCodedSymbolsNewx = Nothing
         FormWizardColorThemex = Nothing
