@@ -123,8 +123,9 @@ Public Class AddInFormsTests
     End Sub
 
     ''' <summary>
-    ''' Project has the add-in loaded with a schedule open; the ribbon has taken the active project
-    ''' and opened the chart, which is returned.
+    ''' Project has the add-in loaded with a schedule open; the ribbon has taken the active project,
+    ''' made the wizard's pages (an earlier run may have cleared them) and opened the chart, which
+    ''' is returned.
     ''' </summary>
     Private Shared Function StartAddIn() As Object
         Dim app As New Microsoft.Office.Interop.MSProject.Application
@@ -133,6 +134,7 @@ Public Class AddInFormsTests
         addin.Application = app
         addin.Startup()
         CommonFunctions1.OBJProject = app.ActiveProject
+        CommonFunctions1.getallwindows()
         CommonFunctions1.GetMilestones()
         Return CommonFunctions1.OBJMilestonesTemp
     End Function

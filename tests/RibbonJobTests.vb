@@ -8,17 +8,13 @@ Imports ProjectAddIn1
 Public Class RibbonJobTests
 
     ''' <summary>
-    ''' Project opens the schedule, starts the add-in and loads its ribbon (ProjectHost's steps); the
-    ''' user sets the ribbon's two boxes, which keep their state from the last session.
+    ''' Project opens the schedule, starts the add-in and loads its ribbon, as ProjectHost does, after
+    ''' closing an earlier one (its Close clears the wizard's pages, as closing a page does); the user
+    ''' sets the ribbon's two boxes, which keep their state from the last session.
     ''' </summary>
     Private Shared Function StartAddIn(ByVal sample As String, Optional ByVal powerpoint As Boolean = False, Optional ByVal lastcustomtemplate As Boolean = False) As Ribbon1
-        Dim app As New MSProject.Application
-        app.FileOpenEx(BrasaFenSettingsTests.SamplePath(sample))
-        Dim addin As New MilestonesProjectAddIn
-        addin.Application = app
-        addin.Startup()
-        Dim ribbon As New Ribbon1
-        ribbon.PerformLoad()
+        MPCWizMain.cleanupandend()
+        Dim ribbon As Ribbon1 = ProjectHost.StartAddIn(BrasaFenSettingsTests.SamplePath(sample))
         If ribbon.CHKPpt.Checked <> powerpoint Then ribbon.CHKPpt.PerformClick()
         If ribbon.LastSettings.Checked <> lastcustomtemplate Then ribbon.LastSettings.PerformClick()
         Return ribbon
