@@ -151,6 +151,8 @@ Public Class Ribbon1
 
             filepath = OpenFileDialog1.FileName
             OBJProject = Globals.MilestonesProjectAddIn.Application.ActiveProject
+            ' The refresh page refreshes from this schedule only when its file name is stored.
+            Saveregistrysetting("msprojectfilename", OBJProject.FullName)
 
 
             OBJMilestonesTemp = GetObject(filepath)
@@ -196,6 +198,7 @@ Public Class Ribbon1
         End If
 
 
+        If FormMainWindowx Is Nothing Then getallwindows()
         FormMainWindowx.Show()
         FormMainWindowx.BringToFront()
 
@@ -303,7 +306,7 @@ Public Class Ribbon1
 
     End Sub
 
-    Private Sub OpenMilestonesChart_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub OpenMilestonesChart_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button1.Click
         Dim filepath As String
         Dim iNumberOpen As Integer
 
@@ -348,7 +351,7 @@ Public Class Ribbon1
                 Saveregistrysetting("ProjectInterfacetype", "refreshmulti")
             End If
             Try
-
+                If FormOpenMilestonesSchedulex Is Nothing Then getallwindows()
                 FormOpenMilestonesSchedulex.Showtheform(OBJProject, OBJMilestonesTemp)
             Catch ex As Exception
 
