@@ -7,8 +7,9 @@ Public Class CancelJobTests
 
     <Fact>
     Public Sub ANewChartAfterACancelAndAClose()
-        Dim ribbon As Ribbon1 = ProjectHost.StartAddIn(BrasaFenSettingsTests.SamplePath("Simple.xml"))
+        ' Stored before Project starts: the ribbon shows the stored choice of tasks and hands it on.
         BrasaFenSettingsTests.SaveGanttChoice("all tasks", 20)
+        Dim ribbon As Ribbon1 = ProjectHost.StartAddIn(BrasaFenSettingsTests.SamplePath("Simple.xml"))
         ribbon.CreateMilestones.PerformClick()
         CommonFunctions1.FormMainWindowx.BTNWizard.PerformClick()
         Dim preview As Object = CommonFunctions1.OBJMilestonesTemp

@@ -74,7 +74,7 @@ Public Class RibbonJobTests
     Public Sub LastCustomTemplateMakesTheChartWithoutTheWizard()
         AddInFormsTests.KeepingTheSettings(
             Sub()
-                DeleteSetting("milestones", "milespc", "currentcustomtemplate")
+                If GetSetting("milestones", "milespc", "currentcustomtemplate") <> "" Then DeleteSetting("milestones", "milespc", "currentcustomtemplate")
                 Dim ribbon As Ribbon1 = StartAddIn("Simple.xml", lastcustomtemplate:=True)
                 ribbon.Whattoshow.PerformTextChanged("all tasks")
 
