@@ -2,7 +2,8 @@
 ' line in the Project stand-in, starts the add-in as Project would, creates its ribbon, raises
 ' Load and shows the ribbon as a window. A click or an edit on the window raises that control's
 ' event; closing the window raises the ribbon's Close and ends the program. The window also lists
-' the schedule's tasks: the ones picked there are Project's selection (ActiveSelection.Tasks).
+' the schedule's tasks: the ones picked there are Project's selection (ActiveSelection.Tasks); and
+' Project's File > Save As for the active schedule, written as Project XML.
 Imports Microsoft.Office.Tools.Ribbon
 Imports ProjectAddIn1
 
@@ -44,6 +45,7 @@ Public Module ProjectHost
             Next
         Next
         Window.Controls.Add(TaskList(Microsoft.Office.Interop.MSProject.Application.Current, Top))
+        Window.Controls.Add(SaveButton(Microsoft.Office.Interop.MSProject.Application.Current, Top))
         Window.ClientSize = New Size(Window.Controls.Cast(Of Control).Max(Function(C) C.Right) + 8, Top)
         Return Window
     End Function
@@ -75,6 +77,17 @@ Public Module ProjectHost
         Box.Size = New Size(Math.Max(Left, 200), 60)
         Top = Box.Bottom + 8
         Return Box
+    End Function
+
+    ''' <summary>Project's File > Save As: writes the active schedule (the one last opened or made) as Project XML.</summary>
+    Private Function SaveButton(ByVal ProjectApp As Microsoft.Office.Interop.MSProject.Application, ByRef Top As Integer) As Control
+        Dim B As New Button With {.Text = "Save active schedule as...", .AutoSize = True, .Left = 8, .Top = Top}
+        AddHandler B.Click, Sub()
+                                Dim Dialog As New SaveFileDialog With {.Filter = "Project XML (*.xml)|*.xml", .FileName = ProjectApp.ActiveProject.Name}
+                                If Dialog.ShowDialog() = DialogResult.OK Then ProjectApp.FileSaveAs(Dialog.FileName)
+                            End Sub
+        Top = B.Bottom + 8
+        Return B
     End Function
 
     Private Function ControlFor(ByVal Item As RibbonControl) As Control
