@@ -126,7 +126,7 @@ Public Class AddInFormsTests
     ''' Project has the add-in loaded with a schedule open; the ribbon has taken the active project
     ''' and opened the chart, which is returned.
     ''' </summary>
-    Private Shared Function StartAddIn() As Object
+    Friend Shared Function StartAddIn() As Object
         Dim app As New Microsoft.Office.Interop.MSProject.Application
         app.FileOpenEx(BrasaFenSettingsTests.SamplePath("Simple.xml"))
         Dim addin As New MilestonesProjectAddIn
@@ -141,7 +141,7 @@ Public Class AddInFormsTests
     ''' The pages write their choices to the settings store, which the other tests share; the store
     ''' is put back as it was.
     ''' </summary>
-    Private Shared Sub KeepingTheSettings(ByVal action As Action)
+    Friend Shared Sub KeepingTheSettings(ByVal action As Action)
         Dim saved As New Dictionary(Of String, String)
         Dim before As String(,) = GetAllSettings("milestones", "milespc")
         For i = 0 To If(before Is Nothing, -1, before.GetUpperBound(0))

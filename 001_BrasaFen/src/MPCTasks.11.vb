@@ -7,6 +7,11 @@ Partial Module MPCTasks
     ''' by bar 3 when the task has a baseline. Symbol texts and notes come from the chosen fields,
     ''' the line gets the task's percent complete, and with icriticaltasksRed a critical task's
     ''' symbols are red. Summary tasks are left out when iAddProjectSummaryBars is 0.
+    ''' The custom symbology style puts out the task's custom constructs instead. The second custom
+    ''' style adds the optional symbols 1 to 8 (toolbox symbols 19 to 26) at the dates of the fields
+    ''' chosen for them, optional bar k (toolbox bar 9 + k) joining symbols 2k-1 and 2k when shown;
+    ''' with "this symbology only" (iOptionalSymbology 2) they replace the normal and baseline
+    ''' symbols, and a status field chosen for them sets the line's percent complete.
     ''' </summary>
     Public Sub PutOutSingleRowOfSymbology(ByRef tsk As Microsoft.Office.Interop.MSProject.Task, ByRef taskno As Integer, ObjProject As Microsoft.Office.Interop.MSProject.Project, ByVal ObjMilestones As Object)
         FNname = "PutOutSingleRowOfSymbology"
@@ -16,12 +21,21 @@ Partial Module MPCTasks
         Dim scount As Integer
         Dim k As Integer
         Dim percentcompletenumber As Double
+        Dim optionalsymbology As Boolean
+        Dim optionaldates(8) As Date
+        Dim optionalvalid(9) As Boolean
         Logthis("1", "PutOutSingleRowOfSymbology", ObjMilestones)
         Try
             StartSymbolNoteString = ""
             FinishSymbolNoteString = ""
             errortext = "start, taskno: " & taskno
             If tsk.Summary = True And iAddProjectSummaryBars = 0 Then GoTo finish
+            If ptemplatename = "ganttbars-customsymbology" Then
+                PutOutSingleRowOfCustomSymbology(tsk, currenttask, ObjProject, ObjMilestones)
+                NTotalTasksImported += 1
+                GoTo finish
+            End If
+            optionalsymbology = (ptemplatename = "ganttbars-customsymbology2" Or ptemplatename = "ganttbars-custom")
 
             TaskValue = GetTaskValue(tsk, projectrefreshvariable, ObjProject, ObjMilestones)
             CheckEarlyLateDates(tsk.Start)
@@ -35,6 +49,7 @@ Partial Module MPCTasks
             TempFinishSymtext3 = GetSymbolNoteorText(FinishSymbolTextLine3, tsk, ObjProject, ObjMilestones)
 
             errortext = "symbols"
+            If optionalsymbology And iOptionalSymbology = 2 Then GoTo optionalsymbols
             If tsk.Milestone = True And tsk.Summary = False Then
                 milesdatestring = FormatTheDateStringShort(ObjMilestones, tsk.Finish)
                 symbolnotestring = GetSymbolTagString(TaskValue, "finish", StartSymbolTextLine1, StartSymbolTextLine2, StartSymbolTextLine3, FinishSymbolNoteField)
@@ -66,6 +81,27 @@ Partial Module MPCTasks
                 ObjMilestones.AddSymbol(currenttask, milesdatestring, 6, 0, 0, 0, 0, 1, Hour(tsk.BaselineFinish), Minute(tsk.BaselineFinish), "", "", "", symbolnotestring)
             End If
 
+optionalsymbols:
+            If optionalsymbology Then
+                errortext = "optional symbols"
+                For k = 1 To 8
+                    If Len(ganttoptionalsymbolsField(k)) > 0 And FixedUpText(ganttoptionalsymbolsField(k)) <> "none" Then
+                        optionaldates(k) = GetTaskValueDate(tsk, ganttoptionalsymbolsField(k), ObjProject, ObjMilestones)
+                        optionalvalid(k) = BGetTaskValueDateValid
+                    End If
+                Next k
+                For k = 1 To 8
+                    If optionalvalid(k) Then
+                        scount = SmartStringToInt(ObjMilestones.GetNumberOfSymbolsInLine(currenttask), 0)
+                        bartype = 0
+                        If k Mod 2 = 1 AndAlso optionalvalid(k + 1) AndAlso GanttShowOptionalBar((k + 1) \ 2) = 1 Then bartype = 9 + (k + 1) \ 2
+                        milesdatestring = FormatTheDateStringShort(ObjMilestones, optionaldates(k))
+                        symbolnotestring = GetSymbolTagString(TaskValue, ganttoptionalsymbolsField(k), ganttoptionalSymbolText(k), "none", "none", "none")
+                        ObjMilestones.AddSymbol(currenttask, milesdatestring, 18 + k, bartype, If(bartype > 0, scount + 2, 0), 0, 0, 1, Hour(optionaldates(k)), Minute(optionaldates(k)), GetSymbolNoteorText(ganttoptionalSymbolText(k), tsk, ObjProject, ObjMilestones), "", "", symbolnotestring)
+                    End If
+                Next k
+            End If
+
             errortext = "notes"
             If StartSymbolNoteField <> "none" Then
                 StartSymbolNoteString = GetTaskValue(tsk, StartSymbolNoteField, ObjProject, ObjMilestones)
@@ -81,6 +117,19 @@ Partial Module MPCTasks
             percentcompletenumber = Smartstringtodouble(tsk.PercentComplete)
             If percentcompletenumber >= 0 And percentcompletenumber <= 100 Then
                 ObjMilestones.setpercentcomplete(currenttask, percentcompletenumber)
+            End If
+            If optionalsymbology Then
+                ' A date field for status: the line is complete up to that date.
+                If Len(ganttoptionalsymbolsdatestatusfield) > 0 And FixedUpText(ganttoptionalsymbolsdatestatusfield) <> "none" Then
+                    optionaldates(0) = GetTaskValueDate(tsk, ganttoptionalsymbolsdatestatusfield, ObjProject, ObjMilestones)
+                    If BGetTaskValueDateValid And tsk.Finish > tsk.Start Then
+                        percentcompletenumber = 100 * DateDiff("n", tsk.Start, optionaldates(0)) / DateDiff("n", tsk.Start, tsk.Finish)
+                        If percentcompletenumber < 0 Then percentcompletenumber = 0
+                        If percentcompletenumber > 100 Then percentcompletenumber = 100
+                        ObjMilestones.setpercentcomplete(currenttask, percentcompletenumber)
+                    End If
+                End If
+                MilesSetPercentCompleteCustom(tsk, ObjProject, ObjMilestones)
             End If
 
             If icriticaltasksRed = 1 And tsk.Critical = True Then

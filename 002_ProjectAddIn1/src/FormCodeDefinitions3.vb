@@ -536,7 +536,7 @@ Public Class FormCodeDefinitions3
             ' match the cleared controls without waiting for OK.
             For k = 1 To 30
                 tempstring = "codedcolor" & k
-                Saveregistrysetting("tempstring", "0")
+                Saveregistrysetting(tempstring, "0")
 
                 codedcode(k) = ""
                 codedtitle(k) = ""
@@ -587,12 +587,14 @@ Public Class FormCodeDefinitions3
         End If
 
         Dim msg As Integer
-        msg = MsgBox("Are you sure you want to save these settings as " + CBListOfSets.Text + " ?", MsgBoxStyle.YesNo)
+        msg = MsgBox("Are you sure you want to delete the settings for " + CBListOfSets.Text + " ?", MsgBoxStyle.YesNo)
         If msg = vbNo Then
             Exit Sub
         End If
         Dim Sname As String
         Sname = CBListOfSets.Text
+        Deletefilter(Sname)
+        CBListOfSets.Items.Remove(Sname)
 
 
     End Sub
