@@ -86,6 +86,8 @@ Public Class SymbologyJobTests
                 bar.WIZFINISHBUTTON.PerformClick()
                 constructs.WIZOKBUTTON.PerformClick()
                 Assert.Equal("start,finish,baselinestart,baselinefinish,Deadline,none,none", CommonFunctions1.Getregistrysetting("CCDateFieldString", ""))
+                ' The chart is made as in a later session, from the saved settings alone.
+                Array.Clear(MPCWizMain.CCDateField, 0, 11)
                 choice.WIZFINISHBUTTON.PerformClick()
 
                 Dim open = SymbolsOfTask(chart, "13")

@@ -31,6 +31,7 @@ Partial Module MPCTasks
             errortext = "start, taskno: " & taskno
             If tsk.Summary = True And iAddProjectSummaryBars = 0 Then GoTo finish
             If ptemplatename = "ganttbars-customsymbology" Then
+                Getcustomconstructsettings()
                 PutOutSingleRowOfCustomSymbology(tsk, currenttask, ObjProject, ObjMilestones)
                 NTotalTasksImported += 1
                 GoTo finish
