@@ -37,9 +37,10 @@ Public Class SymbologyJobTests
     Public Sub OptionalSymbologyPutsTheChosenSymbolsBarsAndStatusOnTheChart()
         AddInFormsTests.KeepingTheSettings(
             Sub()
-                Dim chart As MilestonesChart = CType(AddInFormsTests.StartAddIn(), MilestonesChart)
+                AddInFormsTests.StartAddIn()
                 ChooseSymbology("Gantt bars - custom symbology 2").BTNOptionalSymbols.PerformClick()
                 Dim page As FormOptionalSymbology = CommonFunctions1.FormOptionalSymbologyx
+                page.RBShowOptionAndNormal.Checked = True
                 page.CBGanttOptionalSymbolsField1.Text = "Baseline Start"
                 page.CBganttoptionalSymbolText1.Text = "Name"
                 page.CBGanttOptionalSymbolsField2.Text = "Baseline Finish"
@@ -47,6 +48,7 @@ Public Class SymbologyJobTests
                 page.CHKGanttShowOptionalBar2.Checked = False
                 page.CHKDateFieldForStatus.Checked = True
                 page.CBGanttDateStatusField.Text = "Baseline Finish"
+                Dim chart As MilestonesChart = CType(CommonFunctions1.OBJMilestonesTemp, MilestonesChart)
                 page.WIZFINISHBUTTON.PerformClick()
 
                 ' Sign contract: 3/14 8:00 to 3/19 17:00, baseline finish 3/15 17:00.
@@ -69,7 +71,9 @@ Public Class SymbologyJobTests
     Public Sub CustomConstructsChosenPerDateFieldAreDrawnOnTheChart()
         AddInFormsTests.KeepingTheSettings(
             Sub()
-                Dim chart As MilestonesChart = CType(AddInFormsTests.StartAddIn(), MilestonesChart)
+                AddInFormsTests.StartAddIn()
+                ' No refresh in this session: the constructs page returns to the wizard.
+                MPCWizMain.ProjectInterfaceType = ""
                 Dim choice As FormWizardChooseSymbology = ChooseSymbology("Gantt bars - custom symbology")
                 choice.BTNOptionalSymbols.PerformClick()
                 Dim constructs As FormCustomConstructs = CommonFunctions1.FormCustomConstructsx
@@ -88,6 +92,7 @@ Public Class SymbologyJobTests
                 Assert.Equal("start,finish,baselinestart,baselinefinish,Deadline,none,none", CommonFunctions1.Getregistrysetting("CCDateFieldString", ""))
                 ' The chart is made as in a later session, from the saved settings alone.
                 Array.Clear(MPCWizMain.CCDateField, 0, 11)
+                Dim chart As MilestonesChart = CType(CommonFunctions1.OBJMilestonesTemp, MilestonesChart)
                 choice.WIZFINISHBUTTON.PerformClick()
 
                 Dim open = SymbolsOfTask(chart, "13")
@@ -108,7 +113,7 @@ Public Class SymbologyJobTests
     Public Sub CodeNamesAndColoursSetOnTheColorsPageAreUsedByTheCodedChart()
         AddInFormsTests.KeepingTheSettings(
             Sub()
-                Dim chart As MilestonesChart = CType(AddInFormsTests.StartAddIn(), MilestonesChart)
+                AddInFormsTests.StartAddIn()
                 ' No codes saved yet.
                 Array.Clear(MPCCodedFunctions.codedcode, 0, 31) : Array.Clear(MPCCodedFunctions.codedtitle, 0, 31)
                 MPCCodedFunctions.CurrentCodesGetSet(2)
@@ -124,6 +129,7 @@ Public Class SymbologyJobTests
                 CommonFunctions1.FormCodeDefinitions3Morex.TBcodedtitle16.Text = "Movers"
                 CommonFunctions1.FormCodeDefinitions3Morex.WIZBACKBUTTON.PerformClick()
                 colors.WIZOKBUTTON.PerformClick()
+                Dim chart As MilestonesChart = CType(CommonFunctions1.OBJMilestonesTemp, MilestonesChart)
                 coded.WIZFINISHBUTTON.PerformClick()
 
                 Dim titles = chart.Lines.Select(Function(l) If(l.Cells.ContainsKey(1), l.Cells(1), "")).ToList()
@@ -131,6 +137,8 @@ Public Class SymbologyJobTests
                 Dim office = chart.Lines(titles.IndexOf("Project office")).Symbols
                 Assert.Equal(CStr(RGB(255, 0, 0)), office(0)("symbolcolor"))
                 Assert.Equal(CStr(RGB(0, 0, 255)), chart.Lines(titles.IndexOf("Facilities")).Symbols(0)("symbolcolor"))
+                ' The engine keeps the codes it read; the other tests' charts are made without them.
+                Array.Clear(BrasaFen.MPCCodedFunctions.codedcode, 0, 31) : Array.Clear(BrasaFen.MPCCodedFunctions.codedtitle, 0, 31)
             End Sub)
     End Sub
 
@@ -143,7 +151,7 @@ Public Class SymbologyJobTests
     Public Sub ColourSetsAreSavedRetrievedAndDeletedByName()
         AddInFormsTests.KeepingTheSettings(
             Sub()
-                DeleteSetting("milestones", "milespc", "codedsavedsets")
+                CommonFunctions1.Saveregistrysetting("codedsavedsets", "")
                 MPCCodedFunctions.GetListOfCodedSavedSets()
                 MPCCodedFunctions.codedcode(1) = "PM" : MPCCodedFunctions.codedtitle(1) = "Project office" : MPCCodedFunctions.codedcolor(1) = RGB(255, 0, 0)
                 MPCCodedFunctions.codedcode(30) = "ML" : MPCCodedFunctions.codedtoolboxrow(30) = 4

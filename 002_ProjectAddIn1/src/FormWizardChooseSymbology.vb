@@ -201,9 +201,7 @@ Partial Public Class FormWizardChooseSymbology
         ' The three arrays are read at indexes 1 to 10, so each needs an upper bound of at least
         ' 10.
         For i As Integer = 1 To 10
-            ' The key keeps a literal "1" before the index, so i = 3 reads
-            ' "ganttoptionalSymbolText13" and i = 10 reads "ganttoptionalSymbolText110".
-            CommonFunctions1.tempstring = "ganttoptionalSymbolText1" & i
+            CommonFunctions1.tempstring = "ganttoptionalSymbolText" & i
             MPCWizMain.ganttoptionalSymbolText(i) = CommonFunctions1.Getregistrysetting(CommonFunctions1.tempstring, "none")
 
             CommonFunctions1.tempstring = "GanttOptionalSymbolsType" & i
