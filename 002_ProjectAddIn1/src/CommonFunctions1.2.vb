@@ -34,6 +34,8 @@ Partial Public Module CommonFunctions1
 			Select Case Formname.Name
 				Case "FormWizardCustomTemplate"
 					If MPCWizMain.bcustom1Initialized Then FormWizardCustomTemplatex.Picture3.Image = CurrentImage
+				Case "FormWizardCustomOptions"
+					If MPCWizMain.bCustomOptionsInitialized Then FormWizardCustomOptionsx.Picture2.Image = CurrentImage
 				Case "FormWizardChooseSymbology"
 					If MPCWizMain.bChooseSymbologyInitialized Then FormWizardChooseSymbologyx.Schedulepic.Image = CurrentImage
 				Case "FormWizardDatagraphs"

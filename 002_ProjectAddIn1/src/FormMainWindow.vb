@@ -8,6 +8,11 @@ Public Class FormMainWindow
     Private Sub FormMainWindow_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         MoveTheForm(Me)
         Addenterprisefieldstoflaglist()
+        ' The field lists the wizard pages fill their combos from, as the refresh page makes them.
+        FieldArrayList = getarraylist()
+        Valuesetarraylist = GetValueSetArrayList()
+        DateArrayList = GetDatearrayList()
+        numberfieldlist = GetNumberArrayList()
     End Sub
 
     ''' <summary>
