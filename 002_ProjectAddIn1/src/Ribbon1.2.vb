@@ -196,6 +196,7 @@ Public Class Ribbon1
         End If
 
 
+        If FormMainWindowx Is Nothing Then getallwindows()
         FormMainWindowx.Show()
         FormMainWindowx.BringToFront()
 
@@ -304,7 +305,7 @@ Public Class Ribbon1
 
     End Sub
 
-    Private Sub OpenMilestonesChart_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub OpenMilestonesChart_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button1.Click
         Dim filepath As String
         Dim iNumberOpen As Integer
 
@@ -349,7 +350,7 @@ Public Class Ribbon1
                 Saveregistrysetting("ProjectInterfacetype", "refreshmulti")
             End If
             Try
-
+                If FormOpenMilestonesSchedulex Is Nothing Then getallwindows()
                 FormOpenMilestonesSchedulex.Showtheform(OBJProject, OBJMilestonesTemp)
             Catch ex As Exception
 
