@@ -20,6 +20,8 @@ Public Class FormWizardCustomOptions
         MoveTheForm(Me)
         Try
             Dim x As Object
+            ' The page can be the first of its branch, before any page has opened the chart.
+            If OBJMilestonesTemp Is Nothing Then Call GetMilestones()
             x = OBJMilestonesTemp
 
             ' Held False while the boxes and radio buttons are filled, so their TextChanged and

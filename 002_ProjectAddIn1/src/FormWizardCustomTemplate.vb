@@ -55,11 +55,11 @@ Public Class FormWizardCustomTemplate
 
         Try
             ' Attempt to set the list so that it contains the correct file name.
-            If nCustomTemplates > 0 Then
+            If nCustomTemplates > -1 Then
                 ' An entry of five characters or fewer at this index is not loaded. The first
                 ' entry is loaded instead.
-                If Len(customtemplatex(nCustomTemplates - 1)) > 5 Then
-                    OBJMilestonesTemp.loadfile(customtemplatex(nCustomTemplates - 1))
+                If Len(customtemplatex(nCustomTemplates)) > 5 Then
+                    OBJMilestonesTemp.loadfile(customtemplatex(nCustomTemplates))
                 Else
                     OBJMilestonesTemp.loadfile(customtemplatex(0))
                 End If
@@ -82,8 +82,8 @@ Public Class FormWizardCustomTemplate
             ' matches a list item can then run SelectedIndexChanged in full.
             bCustom1Initialized = True
             Call updatepic(Me)
-            If nCustomTemplates > 0 Then
-                lastcustomtemplate = customtemplatex(nCustomTemplates - 1)
+            If nCustomTemplates > -1 Then
+                lastcustomtemplate = customtemplatex(nCustomTemplates)
             End If
             ' The stored value is a full path and only the file name is shown. For example,
             ' "d\a.xml" has length 7 with the last "\" at position 2, so Right keeps 5 characters,
