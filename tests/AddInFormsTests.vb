@@ -123,10 +123,12 @@ Public Class AddInFormsTests
     End Sub
 
     ''' <summary>
-    ''' Project has the add-in loaded with a schedule open; the ribbon has taken the active project
-    ''' and opened the chart, which is returned.
+    ''' Project has the add-in loaded with a schedule open (what an earlier test left open closed
+    ''' first, as Project's close does); the ribbon has taken the active project, opened the chart,
+    ''' which is returned, and made the pages.
     ''' </summary>
     Private Shared Function StartAddIn() As Object
+        MPCWizMain.cleanupandend()
         Dim app As New Microsoft.Office.Interop.MSProject.Application
         app.FileOpenEx(BrasaFenSettingsTests.SamplePath("Simple.xml"))
         Dim addin As New MilestonesProjectAddIn
@@ -134,6 +136,7 @@ Public Class AddInFormsTests
         addin.Startup()
         CommonFunctions1.OBJProject = app.ActiveProject
         CommonFunctions1.GetMilestones()
+        CommonFunctions1.getallwindows()
         Return CommonFunctions1.OBJMilestonesTemp
     End Function
 
