@@ -7,8 +7,9 @@ Public Class CancelJobTests
 
     <Fact>
     Public Sub ANewChartAfterACancelAndAClose()
-        Dim ribbon As Ribbon1 = ProjectHost.StartAddIn(BrasaFenSettingsTests.SamplePath("Simple.xml"))
+        ' All tasks stored before the ribbon loads, which shows the stored choice.
         BrasaFenSettingsTests.SaveGanttChoice("all tasks", 20)
+        Dim ribbon As Ribbon1 = ProjectHost.StartAddIn(BrasaFenSettingsTests.SamplePath("Simple.xml"))
         ribbon.CreateMilestones.PerformClick()
         CommonFunctions1.FormMainWindowx.BTNWizard.PerformClick()
         Dim preview As Object = CommonFunctions1.OBJMilestonesTemp

@@ -231,6 +231,8 @@ Public Class Ribbon1
         Saveregistrysetting("Selectionflag", LCase(Replace(Whattoshow.Text, " ", "")))
 
         ' Any failure while copying the choice to the main form is ignored, and the run goes on.
+        ' After a clean-up the main form is made anew first, so it still gets the choice.
+        If FormMainWindowx Is Nothing Then getallwindows()
         Try
             FormMainWindowx.CBFlagged.Text = Whattoshow.Text
         Catch ex As Exception
