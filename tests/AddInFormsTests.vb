@@ -123,10 +123,12 @@ Public Class AddInFormsTests
     End Sub
 
     ''' <summary>
-    ''' Project has the add-in loaded with a schedule open; the ribbon has taken the active project
-    ''' and opened the chart, which is returned.
+    ''' Project has the add-in loaded with a schedule open (what an earlier test left open closed
+    ''' first, as Project's close does); the ribbon has taken the active project, opened the chart,
+    ''' which is returned, and made the wizard's pages.
     ''' </summary>
-    Private Shared Function StartAddIn() As Object
+    Friend Shared Function StartAddIn() As Object
+        MPCWizMain.cleanupandend()
         Dim app As New Microsoft.Office.Interop.MSProject.Application
         app.FileOpenEx(BrasaFenSettingsTests.SamplePath("Simple.xml"))
         Dim addin As New MilestonesProjectAddIn
@@ -134,6 +136,7 @@ Public Class AddInFormsTests
         addin.Startup()
         CommonFunctions1.OBJProject = app.ActiveProject
         CommonFunctions1.GetMilestones()
+        CommonFunctions1.getallwindows()
         Return CommonFunctions1.OBJMilestonesTemp
     End Function
 
@@ -141,7 +144,7 @@ Public Class AddInFormsTests
     ''' The pages write their choices to the settings store, which the other tests share; the store
     ''' is put back as it was.
     ''' </summary>
-    Private Shared Sub KeepingTheSettings(ByVal action As Action)
+    Friend Shared Sub KeepingTheSettings(ByVal action As Action)
         Dim saved As New Dictionary(Of String, String)
         Dim before As String(,) = GetAllSettings("milestones", "milespc")
         For i = 0 To If(before Is Nothing, -1, before.GetUpperBound(0))

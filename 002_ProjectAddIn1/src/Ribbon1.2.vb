@@ -198,6 +198,7 @@ Public Class Ribbon1
         End If
 
 
+        If FormMainWindowx Is Nothing Then getallwindows()
         FormMainWindowx.Show()
         FormMainWindowx.BringToFront()
 
@@ -229,14 +230,6 @@ Public Class Ribbon1
         ' "selectedtasks" and "flag  3" as "flag3".
         Saveregistrysetting("Selectionflag", LCase(Replace(Whattoshow.Text, " ", "")))
 
-        ' Any failure while copying the choice to the main form is ignored, and the run goes on.
-        Try
-            FormMainWindowx.CBFlagged.Text = Whattoshow.Text
-        Catch ex As Exception
-
-        End Try
-
-
         If LastSettings.Checked = True Then
             WhichMain = "customtemplate"
             Saveregistrysetting("whichmain", WhichMain)
@@ -257,6 +250,13 @@ Public Class Ribbon1
 
         Else
             If FormMainWindowx Is Nothing Then getallwindows()
+            ' The choice is copied once the main form exists (an earlier run may have cleared the
+            ' pages). Any failure while copying is ignored, and the run goes on.
+            Try
+                FormMainWindowx.CBFlagged.Text = Whattoshow.Text
+            Catch ex As Exception
+
+            End Try
             FormMainWindowx.Show()
             FormMainWindowx.BringToFront()
             updatepic(FormMainWindowx)
@@ -306,7 +306,7 @@ Public Class Ribbon1
 
     End Sub
 
-    Private Sub OpenMilestonesChart_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
+    Private Sub OpenMilestonesChart_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button1.Click
         Dim filepath As String
         Dim iNumberOpen As Integer
 
@@ -351,7 +351,7 @@ Public Class Ribbon1
                 Saveregistrysetting("ProjectInterfacetype", "refreshmulti")
             End If
             Try
-
+                If FormOpenMilestonesSchedulex Is Nothing Then getallwindows()
                 FormOpenMilestonesSchedulex.Showtheform(OBJProject, OBJMilestonesTemp)
             Catch ex As Exception
 
