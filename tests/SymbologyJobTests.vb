@@ -137,8 +137,9 @@ Public Class SymbologyJobTests
                 Dim office = chart.Lines(titles.IndexOf("Project office")).Symbols
                 Assert.Equal(CStr(RGB(255, 0, 0)), office(0)("symbolcolor"))
                 Assert.Equal(CStr(RGB(0, 0, 255)), chart.Lines(titles.IndexOf("Facilities")).Symbols(0)("symbolcolor"))
-                ' The engine keeps the codes it read; the other tests' charts are made without them.
+                ' The add-in and the engine keep the codes they read; the other tests' charts are made without them.
                 Array.Clear(BrasaFen.MPCCodedFunctions.codedcode, 0, 31) : Array.Clear(BrasaFen.MPCCodedFunctions.codedtitle, 0, 31)
+                Array.Clear(MPCCodedFunctions.codedcode, 0, 31) : Array.Clear(MPCCodedFunctions.codedtitle, 0, 31)
             End Sub)
     End Sub
 
