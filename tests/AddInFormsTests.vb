@@ -127,7 +127,7 @@ Public Class AddInFormsTests
     ''' made the wizard's pages (an earlier run may have cleared them) and opened the chart, which
     ''' is returned.
     ''' </summary>
-    Friend Shared Function StartAddIn() As Object
+    Private Shared Function StartAddIn() As Object
         Dim app As New Microsoft.Office.Interop.MSProject.Application
         app.FileOpenEx(BrasaFenSettingsTests.SamplePath("Simple.xml"))
         Dim addin As New MilestonesProjectAddIn

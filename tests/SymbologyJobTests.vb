@@ -14,9 +14,16 @@ Public Class SymbologyJobTests
         Return line.Symbols.ToDictionary(Function(s) s("symboltype"))
     End Function
 
-    ''' <summary>The wizard's first page, one of its ways to make a chart clicked.</summary>
+    ''' <summary>
+    ''' Project with the sample open and the add-in started; all tasks, Make Milestones chart on the
+    ''' ribbon, then one of the wizard's ways to make a chart.
+    ''' </summary>
     Private Shared Sub ChooseOnTheMainWindow(ByVal way As Func(Of FormMainWindow, Button))
-        CommonFunctions1.FormMainWindowx.Show()
+        Dim ribbon As Ribbon1 = ProjectHost.StartAddIn(BrasaFenSettingsTests.SamplePath("Simple.xml"))
+        If ribbon.LastSettings.Checked Then ribbon.LastSettings.PerformClick()
+        If ribbon.CHKPpt.Checked Then ribbon.CHKPpt.PerformClick()
+        ribbon.Whattoshow.PerformTextChanged("all tasks")
+        ribbon.CreateMilestones.PerformClick()
         way(CommonFunctions1.FormMainWindowx).PerformClick()
     End Sub
 
@@ -37,7 +44,6 @@ Public Class SymbologyJobTests
     Public Sub OptionalSymbologyPutsTheChosenSymbolsBarsAndStatusOnTheChart()
         AddInFormsTests.KeepingTheSettings(
             Sub()
-                AddInFormsTests.StartAddIn()
                 ChooseSymbology("Gantt bars - custom symbology 2").BTNOptionalSymbols.PerformClick()
                 Dim page As FormOptionalSymbology = CommonFunctions1.FormOptionalSymbologyx
                 page.RBShowOptionAndNormal.Checked = True
@@ -71,7 +77,6 @@ Public Class SymbologyJobTests
     Public Sub CustomConstructsChosenPerDateFieldAreDrawnOnTheChart()
         AddInFormsTests.KeepingTheSettings(
             Sub()
-                AddInFormsTests.StartAddIn()
                 ' No refresh in this session: the constructs page returns to the wizard.
                 MPCWizMain.ProjectInterfaceType = ""
                 Dim choice As FormWizardChooseSymbology = ChooseSymbology("Gantt bars - custom symbology")
@@ -113,7 +118,6 @@ Public Class SymbologyJobTests
     Public Sub CodeNamesAndColoursSetOnTheColorsPageAreUsedByTheCodedChart()
         AddInFormsTests.KeepingTheSettings(
             Sub()
-                AddInFormsTests.StartAddIn()
                 ' No codes saved yet.
                 Array.Clear(MPCCodedFunctions.codedcode, 0, 31) : Array.Clear(MPCCodedFunctions.codedtitle, 0, 31)
                 MPCCodedFunctions.CurrentCodesGetSet(2)
@@ -137,7 +141,8 @@ Public Class SymbologyJobTests
                 Dim office = chart.Lines(titles.IndexOf("Project office")).Symbols
                 Assert.Equal(CStr(RGB(255, 0, 0)), office(0)("symbolcolor"))
                 Assert.Equal(CStr(RGB(0, 0, 255)), chart.Lines(titles.IndexOf("Facilities")).Symbols(0)("symbolcolor"))
-                ' The engine keeps the codes it read; the other tests' charts are made without them.
+                ' The add-in and the engine keep the codes in memory; the other tests' charts are made without them.
+                Array.Clear(MPCCodedFunctions.codedcode, 0, 31) : Array.Clear(MPCCodedFunctions.codedtitle, 0, 31)
                 Array.Clear(BrasaFen.MPCCodedFunctions.codedcode, 0, 31) : Array.Clear(BrasaFen.MPCCodedFunctions.codedtitle, 0, 31)
             End Sub)
     End Sub
