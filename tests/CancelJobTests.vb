@@ -8,7 +8,7 @@ Public Class CancelJobTests
     <Fact>
     Public Sub ANewChartAfterACancelAndAClose()
         AddInSession.Clean()
-        ' Stored before the ribbon loads, which shows the task choice stored last.
+        ' Stored before Project starts: the ribbon shows the stored choice of tasks and hands it on.
         BrasaFenSettingsTests.SaveGanttChoice("all tasks", 20)
         Dim ribbon As Ribbon1 = ProjectHost.StartAddIn(BrasaFenSettingsTests.SamplePath("Simple.xml"))
         ribbon.CreateMilestones.PerformClick()

@@ -8,18 +8,13 @@ Imports ProjectAddIn1
 Public Class RibbonJobTests
 
     ''' <summary>
-    ''' Project opens the schedule, starts the add-in and loads its ribbon (ProjectHost's steps); the
-    ''' user sets the ribbon's two boxes, which keep their state from the last session.
+    ''' Project opens the schedule, starts the add-in and loads its ribbon, as ProjectHost does, after
+    ''' closing an earlier one (its Close clears the wizard's pages, as closing a page does); the user
+    ''' sets the ribbon's two boxes, which keep their state from the last session.
     ''' </summary>
     Private Shared Function StartAddIn(ByVal sample As String, Optional ByVal powerpoint As Boolean = False, Optional ByVal lastcustomtemplate As Boolean = False) As Ribbon1
         AddInSession.Clean()
-        Dim app As New MSProject.Application
-        app.FileOpenEx(BrasaFenSettingsTests.SamplePath(sample))
-        Dim addin As New MilestonesProjectAddIn
-        addin.Application = app
-        addin.Startup()
-        Dim ribbon As New Ribbon1
-        ribbon.PerformLoad()
+        Dim ribbon As Ribbon1 = ProjectHost.StartAddIn(BrasaFenSettingsTests.SamplePath(sample))
         If ribbon.CHKPpt.Checked <> powerpoint Then ribbon.CHKPpt.PerformClick()
         If ribbon.LastSettings.Checked <> lastcustomtemplate Then ribbon.LastSettings.PerformClick()
         Return ribbon
@@ -54,8 +49,6 @@ Public Class RibbonJobTests
         AddInFormsTests.KeepingTheSettings(
             Sub()
                 Dim ribbon As Ribbon1 = StartAddIn("Simple.xml")
-                ' A page closed earlier in the session has cleaned up the add-in's pages.
-                MPCWizMain.cleanupandend()
                 Dim project As MSProject.Project = CommonFunctions1.OBJProject
                 project.Application.ActiveSelection.Tasks = New MSProject.Tasks({BrasaFenSettingsTests.TaskByUid(project, 3), BrasaFenSettingsTests.TaskByUid(project, 9)})
                 ribbon.Whattoshow.PerformTextChanged("selected tasks")

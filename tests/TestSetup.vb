@@ -7,9 +7,9 @@ Friend Module AddInSession
 
     ''' <summary>
     ''' The add-in as after the user closed its pages: the pages an earlier test left open are
-    ''' disposed (an open page still gets the window system's events), the program's own clean-up
-    ''' releases the pages and the chart (cleanupandend), and the pages are made anew as the
-    ''' ribbon's buttons make them (getallwindows).
+    ''' disposed (an open page still gets the window system's events, which the engine lets through
+    ''' with DoEvents), and the program's own clean-up releases the pages and the chart
+    ''' (cleanupandend); the ribbon's buttons make the pages anew (getallwindows).
     ''' </summary>
     Friend Sub Clean()
         Dim addin As Reflection.Assembly = GetType(ProjectAddIn1.CommonFunctions1).Assembly
@@ -17,7 +17,6 @@ Friend Module AddInSession
             f.Dispose()
         Next
         ProjectAddIn1.MPCWizMain.cleanupandend()
-        ProjectAddIn1.CommonFunctions1.getallwindows()
     End Sub
 
 End Module
