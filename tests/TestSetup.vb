@@ -9,7 +9,9 @@ Friend Module AddInSession
     ''' The add-in as after the user closed its pages: the pages an earlier test left open are
     ''' disposed (an open page still gets the window system's events, which the engine lets through
     ''' with DoEvents), and the program's own clean-up releases the pages and the chart
-    ''' (cleanupandend); the ribbon's buttons make the pages anew (getallwindows).
+    ''' (cleanupandend); the ribbon's buttons make the pages anew (getallwindows). The wizard's
+    ''' symbology type an earlier test's wizard chart left in memory is dropped, as in a new Project
+    ''' session: the built-in branch's title page goes on by it (a custom one skips the text page).
     ''' </summary>
     Friend Sub Clean()
         Dim addin As Reflection.Assembly = GetType(ProjectAddIn1.CommonFunctions1).Assembly
@@ -17,6 +19,7 @@ Friend Module AddInSession
             f.Dispose()
         Next
         ProjectAddIn1.MPCWizMain.cleanupandend()
+        ProjectAddIn1.MPCWizMain.WizardSymbologyType = Nothing
     End Sub
 
 End Module
