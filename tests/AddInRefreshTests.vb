@@ -7,19 +7,6 @@ Imports System.Text.RegularExpressions
 Imports ProjectAddIn1
 
 Public Class AddInRefreshTests
-    Implements IDisposable
-
-    ''' <summary>
-    ''' Closing the report ends the session (cleanupandend drops the add-in's pages); the pages are
-    ''' put back as they were for the tests that follow, but for the two the refresh makes anew.
-    ''' </summary>
-    Private ReadOnly pages As Dictionary(Of Reflection.FieldInfo, Object) = GetType(CommonFunctions1).GetFields().Where(Function(f) GetType(Form).IsAssignableFrom(f.FieldType)).ToDictionary(Function(f) f, Function(f) f.GetValue(Nothing))
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each page In pages
-            If page.Key.Name <> "FormRefreshScreenx" And page.Key.Name <> "FormAppendTaskOptionsx" Then page.Key.SetValue(Nothing, page.Value)
-        Next
-    End Sub
 
     ''' <summary>The schedules and charts made here, in a folder of this run's own (others run the same tests beside it).</summary>
     Private Shared ReadOnly Folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "AddInRefreshTests" & Process.GetCurrentProcess().Id)).FullName
@@ -64,10 +51,12 @@ Public Class AddInRefreshTests
     End Function
 
     ''' <summary>
-    ''' Project runs the add-in on the schedule; the ribbon's Refresh Milestones, the chart file
-    ''' typed in its file dialog and Open, opens the chart and the refresh page. Returns the chart.
+    ''' Project runs the add-in on the schedule (what an earlier test left open closed first, as
+    ''' Project's close does); the ribbon's Refresh Milestones, the chart file typed in its file
+    ''' dialog and Open, opens the chart and the refresh page. Returns the chart.
     ''' </summary>
     Private Shared Function OpenRefreshPage(ByVal schedule As String, ByVal chartfile As String) As Object
+        MPCWizMain.cleanupandend()
         Dim ribbon As Ribbon1 = ProjectHost.StartAddIn(schedule)
         Dim answer As New Timer With {.Interval = 50}
         AddHandler answer.Tick, Sub()
