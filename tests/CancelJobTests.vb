@@ -13,7 +13,9 @@ Public Class CancelJobTests
         ribbon.CreateMilestones.PerformClick()
         CommonFunctions1.FormMainWindowx.BTNWizard.PerformClick()
         Dim preview As Object = CommonFunctions1.OBJMilestonesTemp
-        ' The preview pictures and a temporary text file as the add-in makes them.
+        ' The preview pictures and a temporary text file as the add-in makes them (the pages draw
+        ' their pictures when shown, once the window messages are handled).
+        Application.DoEvents()
         Dim tempfiles As New List(Of String)(IO.Directory.GetFiles(IO.Path.GetTempPath(), "*.emf"))
         tempfiles.Add(CommonFunctions1.MakeTempFileName("txt"))
         Assert.True(tempfiles.Count > 1)

@@ -42,6 +42,7 @@ Public Class WizardJobTests
 
     ''' <summary>Clicks a button of the page showing, as the user does.</summary>
     Private Sub Click(ByVal button As Button)
+        Application.DoEvents()
         Dim page As Form = button.FindForm()
         Assert.True(page.Visible AndAlso button.Visible AndAlso button.Enabled, page.Name & "." & button.Name & " cannot be clicked")
         Dim chart As MilestonesChart = CommonFunctions1.OBJMilestonesTemp
