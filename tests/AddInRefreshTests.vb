@@ -72,6 +72,8 @@ Public Class AddInRefreshTests
                                     all.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
                                 End Sub
         answer.Start()
+        ' The file dialog opens in the chart's folder, not in one Mono's dialog remembers from an earlier run.
+        ribbon.OpenFileDialog1.InitialDirectory = Folder
         ribbon.RefreshChart.PerformClick()
         Return CommonFunctions1.OBJMilestonesTemp
     End Function

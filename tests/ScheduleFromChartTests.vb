@@ -57,6 +57,8 @@ Public Class ScheduleFromChartTests
         MPCWizMain.cleanupandend()
 
         ' The user cancels on the page once, then opens the chart again and creates the schedule.
+        ' The file dialog opens in the chart's folder, not in one Mono's dialog remembers from an earlier run.
+        ribbon.OpenFileDialog1.InitialDirectory = IO.Path.GetDirectoryName(file)
         AnswerFileDialog(file)
         ribbon.Button1.PerformClick()
         Assert.True(CommonFunctions1.FormOpenMilestonesSchedulex.Visible)
