@@ -278,24 +278,30 @@ Public Class WizardJobTests
     End Function
 
     ''' <summary>
-    ''' On the build-your-own page the symbology decides the family: milestones put each task's
-    ''' finish on its row, the space saver packs the Gantt bars onto shared rows.
+    ''' On the build-your-own page the symbology decides the family: the space saver packs the
+    ''' Gantt bars onto shared rows; milestones, made after it in the same session, put each task's
+    ''' finish on its row, the columns page's boxes that the space saver turned off on again.
     ''' </summary>
     <Fact>
     Public Sub BuildYourOwnSymbologyDecidesTheFamilyOfChart()
         Dim chart As MilestonesChart = StartWizard(Function(m) m.BTNWizard)
-        CommonFunctions1.FormWizardChooseSymbologyx.CBsymbology.Text = "Milestones - finish dates"
-        Click(CommonFunctions1.FormWizardChooseSymbologyx.WIZFINISHBUTTON)
-        Assert.Empty(WorkingTasks.Except(Symbols(chart, "finish")))
-        Assert.Empty(WorkingTasks.Intersect(Symbols(chart, "start")))
-        Ribbon.PerformClose()
-
-        chart = StartWizard(Function(m) m.BTNWizard)
         CommonFunctions1.FormWizardChooseSymbologyx.CBsymbology.Text = "Gantt bars - spacesaver"
         Click(CommonFunctions1.FormWizardChooseSymbologyx.WIZNEXTBUTTON)
         Click(CommonFunctions1.FormWizardChooseColumnsx.WIZFINISHBUTTON)
         Assert.InRange(chart.Lines.Count, 1, 8)
         Assert.Equal(WorkingTasks, Symbols(chart, "start"))
+
+        Ribbon.CreateMilestones.PerformClick()
+        Click(CommonFunctions1.FormMainWindowx.BTNWizard)
+        chart = CommonFunctions1.OBJMilestonesTemp
+        CommonFunctions1.FormWizardChooseSymbologyx.CBsymbology.Text = "Milestones - finish dates"
+        Click(CommonFunctions1.FormWizardChooseSymbologyx.WIZNEXTBUTTON)
+        Click(CommonFunctions1.FormWizardSymbologyOptionsx.WIZNEXTBUTTON)
+        Assert.True(CommonFunctions1.FormWizardChooseColumnsx.CBcolumnleft1.Enabled)
+        Click(CommonFunctions1.FormWizardChooseColumnsx.WIZNEXTBUTTON)
+        Click(CommonFunctions1.FormWizardDataGraphsx.WIZFINISHBUTTON)
+        Assert.Empty(WorkingTasks.Except(Symbols(chart, "finish")))
+        Assert.Empty(WorkingTasks.Intersect(Symbols(chart, "start")))
         Ribbon.PerformClose()
     End Sub
 

@@ -1117,7 +1117,7 @@ getcoreinfo:
                 bShowColorCriticalRedControl = False
                 bShowDependenciesControl = False
                 DisableOrEnableColumnFields(1)
-            Case "milestones-finishdates"
+            Case "milestones-finishdates", "finishdates"
                 bShowStartTextControl1 = False
                 bShowStartTextControl2 = False
                 bShowStartTextControl3 = False
