@@ -266,6 +266,12 @@ Public Class WizardJobTests
         chart = MakeBuiltIn("Summary", "Presentation Timeline")
         Assert.Equal(WorkingTasks, Symbols(chart, "finish"))
         Assert.InRange(chart.Lines.Count, 1, 2)
+
+        ' Scatter Chart finished from its first page: each point carries its task's name.
+        chart = MakeBuiltIn("Milestone", "Scatter Chart")
+        Dim points As List(Of Dictionary(Of String, String)) = chart.Lines.SelectMany(Function(l) l.Symbols).ToList()
+        Assert.Equal(WorkingTasks, Symbols(chart, "finish"))
+        Assert.All(points, Sub(p) Assert.Equal(CStr(BrasaFenSettingsTests.TaskByUid(CommonFunctions1.OBJProject, CInt(Split(p("symboltag"), ",")(0))).Name), p("symboltext1")))
     End Sub
 
     Private Function MakeBuiltIn(ByVal category As String, ByVal template As String) As MilestonesChart

@@ -497,8 +497,9 @@ Module MPCSummaryGraphs
 
     ''' <summary>
     ''' Scatters the finish symbols of the kept non-summary tasks over the rows by outline level
-    ''' (level 1 on row 1, level 2 on row 2 ...), each labelled by PutOutSymbolText with its text
-    ''' position taken in turn from 1 to 6 so neighbouring labels alternate.
+    ''' (level 1 on row 1, level 2 on row 2 ...), each labelled by PutOutSymbolText with the start
+    ''' symbol text (the Scatter Chart choice sets it to the name), its text position taken in turn
+    ''' from 1 to 6 so neighbouring labels alternate.
     ''' </summary>
     Public Sub PutOutTasksScatter(ByVal ObjProject As Microsoft.Office.Interop.MSProject.Project, ByVal ObjMilestones As Object)
         Dim ntask As Integer
@@ -512,8 +513,8 @@ Module MPCSummaryGraphs
                 ntask = ntask + 1
                 nrow = TSK.OutlineLevel
                 uniqueidstring = GetTaskValue(TSK, projectrefreshvariable, ObjProject, ObjMilestones)
-                tagstring = GetSymbolTagString(uniqueidstring, "finish", FinishSymbolTextLine1, "none", "none", FinishSymbolNoteField)
-                symtext = GetSymbolNoteorText(FinishSymbolTextLine1, TSK, ObjProject, ObjMilestones)
+                tagstring = GetSymbolTagString(uniqueidstring, "finish", StartSymbolTextLine1, "none", "none", FinishSymbolNoteField)
+                symtext = GetSymbolNoteorText(StartSymbolTextLine1, TSK, ObjProject, ObjMilestones)
                 Setthecurrentpagefortask(nrow, ObjMilestones)
                 ObjMilestones.AddSymbol(nrow, FormatTheDateStringShort(ObjMilestones, TSK.Finish), 1, 0, 0, 0, 0, 0, Hour(TSK.Finish), Minute(TSK.Finish), "", "", "", tagstring)
                 PutOutSymbolText(nrow, currentsymbol, symtext, (ntask - 1) Mod 6 + 1, ObjProject, ObjMilestones)
