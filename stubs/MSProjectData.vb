@@ -5,15 +5,21 @@
 ' Field constants. Custom fields use the FieldID numbers that MSPDI files carry in
 ' Task/ExtendedAttribute/FieldID, so a file's custom values land in the right field:
 '   Text1..Text10    188743731, 734, 737, 740, 743, 746, 747, 748, 749, 750
-'   Text11..Text30   188743997 .. 188744016 (the stand-in has Text11..20 and Text25)
+'   Text11..Text30   188743997 .. 188744016
 '   Start1..Start5   188743732, 735, 738, 741, 744     Start6..Start10   188743962, 964, 966, 968, 970
 '   Finish1..Finish5 188743733, 736, 739, 742, 745     Finish6..Finish10 188743963, 965, 967, 969, 971
 '   Flag1..Flag10    188743752 .. 188743761            Flag11..Flag20    188743972 .. 188743981
 '   Number1..Number5 188743767 .. 188743771            Number6..Number20 188743982 .. 188743996
 '   Date1..Date10    188743945 .. 188743954
-' Built-in fields (Name, Start, Duration, Baseline1Start ...) get this stand-in's own numbers from
-' 188744500 up, in the order of BuiltIns below. Money in MSPDI Cost elements is in cents; BCWS, BCWP
-' and ACWP are read as written. Durations and work are minutes in memory, PT..H..M..S in the file.
+'   Cost1..Cost3     188743786 .. 788                  Cost4..Cost10     188743938 .. 188743944
+'   Duration1..3     188743783 .. 785                  Duration4..10     188743955 .. 188743961
+'   OutlineCode1..10 188744096, 098 .. 188744114
+' Built-in fields (Name, Start, Duration ...) get this stand-in's own numbers from 188744500 up, in
+' the order of BuiltIns below, the baselines' (BaselineStart, Baseline1Cost ...) from 188744700 up.
+' Money in MSPDI Cost elements (and custom cost values) is in cents; BCWS, BCWP and ACWP are read as
+' written. Durations and work are minutes in memory, PT..H..M..S in the file; LevelingDelay is
+' tenths of minutes there. Names the add-in offers for a field under another name (Cumulative Cost,
+' CVP ...) are the field's other names.
 
 Imports System.Globalization
 Imports System.Xml.Linq
@@ -24,10 +30,23 @@ Namespace Microsoft.Office.Interop.MSProject
 
         Private ReadOnly BuiltIns As String() = {"Name", "UniqueID", "ID", "OutlineLevel", "WBS", "Notes", "HyperlinkAddress",
             "Active", "Summary", "Milestone", "Critical", "Estimated", "PercentComplete", "PhysicalPercentComplete",
-            "PercentWorkComplete", "Start", "Finish", "Duration", "ActualStart", "ActualFinish", "BaselineStart", "BaselineFinish",
-            "Cost", "BaselineCost", "ACWP", "BCWP", "BCWS", "CV", "SV", "CostVariance", "Work", "ActualWork", "StartVariance",
+            "PercentWorkComplete", "Start", "Finish", "Duration", "ActualStart", "ActualFinish",
+            "Cost", "ACWP", "BCWP", "BCWS", "CV", "SV", "CostVariance", "Work", "ActualWork", "StartVariance",
             "FinishVariance", "Status", "ConstraintDate", "Created", "Deadline", "EarlyStart", "EarlyFinish", "LateStart",
-            "LateFinish", "Resume", "Stop", "UniqueIDSuccessors"}
+            "LateFinish", "Resume", "Stop", "UniqueIDSuccessors",
+            "ActualCost", "ActualDuration", "ActualFixedCost", "ActualOvertimeCost", "ActualOvertimeWork", "Confirmed",
+            "ConstraintType", "Contact", "CPI", "CVPercent", "DeliverableStart", "DeliverableFinish", "DurationVariance", "EAC",
+            "EarnedValueMethod", "EffortDriven", "ExternalTask", "FinishSlack", "FixedCost", "FixedCostAccrual", "FreeSlack",
+            "Hyperlink", "HyperlinkHref", "HyperlinkSubAddress", "LevelIndividualAssignments", "LevelingCanSplit",
+            "LevelingDelay", "Marked", "Objects", "Overallocated", "OvertimeCost", "OvertimeWork", "Predecessors",
+            "PreleveledStart", "PreleveledFinish", "Priority", "Project", "Recurring", "RegularWork", "RemainingCost",
+            "RemainingDuration", "RemainingOvertimeCost", "RemainingOvertimeWork", "RemainingWork", "ResourceGroup",
+            "ResourceInitials", "ResourceNames", "ResponsePending", "Rollup", "SPI", "StartSlack", "Successors", "SVPercent",
+            "TCPI", "TeamStatusPending", "TotalSlack", "UniqueIDPredecessors", "VAC", "WBSPredecessors", "WBSSuccessors",
+            "WorkVariance"}
+        Private ReadOnly OtherNames As String() = {"CumulativeCost:Cost", "CumulativeWork:Work", "CVP:CVPercent",
+            "SVP:SVPercent", "CumulativePercentComplete:PercentComplete", "Overallocation:Overallocated"}
+        Private ReadOnly BaselineFields As String() = {"Start", "Finish", "Cost", "Duration", "Work", "DeliverableStart", "DeliverableFinish"}
 
         Private ReadOnly IdByName As New Dictionary(Of String, Integer)
         Private ReadOnly NameById As New Dictionary(Of Integer, String)
@@ -41,9 +60,10 @@ Namespace Microsoft.Office.Interop.MSProject
             For i = 0 To BuiltIns.Length - 1
                 AddField(BuiltIns(i), 188744500 + i)
             Next
-            For i = 1 To 10
-                AddField("Baseline" & i & "Start", 188744600 + 2 * i)
-                AddField("Baseline" & i & "Finish", 188744601 + 2 * i)
+            For i = 0 To 10
+                For k = 0 To BaselineFields.Length - 1
+                    AddField("Baseline" & If(i = 0, "", CStr(i)) & BaselineFields(k), 188744700 + 10 * i + k)
+                Next
             Next
             Dim t1to10 As Integer() = {731, 734, 737, 740, 743, 746, 747, 748, 749, 750}
             Dim s1to5 As Integer() = {732, 735, 738, 741, 744}
@@ -53,14 +73,21 @@ Namespace Microsoft.Office.Interop.MSProject
                 AddField("Finish" & i, If(i <= 5, 188743001 + s1to5(i - 1), 188743963 + 2 * (i - 6)))
                 AddField("Flag" & i, 188743751 + i)
                 AddField("Date" & i, 188743944 + i)
+                AddField("Cost" & i, If(i <= 3, 188743785 + i, 188743934 + i))
+                AddField("Duration" & i, If(i <= 3, 188743782 + i, 188743951 + i))
+                AddField("OutlineCode" & i, 188744094 + 2 * i)
+            Next
+            For i = 11 To 30
+                AddField("Text" & i, 188743986 + i)
             Next
             For i = 11 To 20
-                AddField("Text" & i, 188743986 + i)
                 AddField("Flag" & i, 188743961 + i)
             Next
-            AddField("Text25", 188744011)
             For i = 1 To 20
                 AddField("Number" & i, If(i <= 5, 188743766 + i, 188743976 + i))
+            Next
+            For Each pair In OtherNames
+                IdByName(LCase(Split(pair, ":")(0))) = IdByName(LCase(Split(pair, ":")(1)))
             Next
         End Sub
 
@@ -104,12 +131,29 @@ Namespace Microsoft.Office.Interop.MSProject
             End Select
         End Function
 
+        ''' <summary>The field's kind: d date, b yes/no, s text, m duration and w work (minutes),
+        ''' c money, n number.</summary>
+        Function Kind(name As String) As String
+            Dim n As String = LCase(name)
+            If IsDate(n) Then Return "d"
+            If n.StartsWith("flag") OrElse {"milestone", "critical", "active", "estimated", "confirmed", "effortdriven", "externaltask",
+                "levelindividualassignments", "levelingcansplit", "marked", "overallocated", "recurring", "responsepending", "rollup",
+                "teamstatuspending"}.Contains(n) Then Return "b"
+            If n.StartsWith("text") OrElse n.StartsWith("outlinecode") OrElse n.StartsWith("hyperlink") OrElse n.StartsWith("resource") OrElse
+                n.EndsWith("predecessors") OrElse n.EndsWith("successors") OrElse {"name", "notes", "wbs", "contact", "project"}.Contains(n) Then Return "s"
+            If n.Contains("duration") OrElse n.EndsWith("slack") OrElse n = "levelingdelay" Then Return "m"
+            If n.EndsWith("work") OrElse n = "workvariance" Then Return "w"
+            If n.Contains("cost") AndAlso n <> "fixedcostaccrual" Then Return "c"
+            Return "n"
+        End Function
+
         ''' <summary>A value for the field's kind: date, yes/no, text or number.</summary>
         Function Convert(name As String, v As Object) As Object
-            Dim n As String = LCase(name)
-            If IsDate(n) Then Return ToDateObj(v)
-            If n.StartsWith("flag") OrElse {"milestone", "critical", "active", "estimated"}.Contains(n) Then Return ToBool(v)
-            If n.StartsWith("text") OrElse {"name", "notes", "wbs", "hyperlinkaddress"}.Contains(n) Then Return CStr(v)
+            Select Case Kind(name)
+                Case "d" : Return ToDateObj(v)
+                Case "b" : Return ToBool(v)
+                Case "s" : Return CStr(v)
+            End Select
             If v Is Nothing OrElse Trim(CStr(v)) = "" Then Return 0.0
             Return CDbl(v)
         End Function
@@ -261,7 +305,7 @@ Namespace Microsoft.Office.Interop.MSProject
         End Function
 
         ''' <summary>Copies the listed child elements into the task's values (kind: d date, n number,
-        ''' c cents, m minutes, b yes/no, s text).</summary>
+        ''' c cents, m minutes, t tenths of minutes, b yes/no, s text).</summary>
         Private Sub Take(el As XElement, t As Task, pairs As String)
             For Each p In pairs.Split(","c)
                 Dim bits As String() = p.Trim.Split(":"c)
@@ -273,6 +317,7 @@ Namespace Microsoft.Office.Interop.MSProject
                     Case "n" : t.F(key) = Num(s)
                     Case "c" : t.F(key) = Num(s) / 100
                     Case "m" : t.F(key) = Minutes(s)
+                    Case "t" : t.F(key) = Num(s) / 10
                     Case "b" : t.F(key) = Bool(s)
                     Case Else : t.F(key) = s
                 End Select
@@ -325,7 +370,12 @@ Namespace Microsoft.Office.Interop.MSProject
                      "Milestone:b, Critical:b, Estimated:b, PercentComplete:n, PercentWorkComplete:n, PhysicalPercentComplete:n, " &
                      "Start:d, Finish:d, Duration:m, ActualStart:d, ActualFinish:d, EarlyStart:d, EarlyFinish:d, LateStart:d, " &
                      "LateFinish:d, ConstraintDate:d, Deadline:d, CreateDate:d:created, Resume:d, Stop:d, Cost:c, BCWS:n, " &
-                     "BCWP:n, ACWP:n, Work:m, ActualWork:m")
+                     "BCWP:n, ACWP:n, Work:m, ActualWork:m, ActualCost:c, ActualDuration:m, ActualOvertimeCost:c, " &
+                     "ActualOvertimeWork:m, Contact:s, ConstraintType:n, EarnedValueMethod:n, EffortDriven:b, ExternalTask:b, " &
+                     "FixedCost:c, FixedCostAccrual:n, Hyperlink:s, HyperlinkSubAddress:s, LevelAssignments:b:levelindividualassignments, " &
+                     "LevelingCanSplit:b, LevelingDelay:t, OverAllocated:b, OvertimeCost:c, OvertimeWork:m, PreLeveledStart:d, " &
+                     "PreLeveledFinish:d, Priority:n, Recurring:b, RegularWork:m, RemainingCost:c, RemainingDuration:m, " &
+                     "RemainingOvertimeCost:c, RemainingOvertimeWork:m, RemainingWork:m, Rollup:b")
                 For Each k In {"start", "finish"}
                     For Each w In {"early", "late"}
                         If Not t.F.ContainsKey(w & k) AndAlso t.F.ContainsKey(k) Then t.F(w & k) = t.F(k)
@@ -335,8 +385,8 @@ Namespace Microsoft.Office.Interop.MSProject
                 For Each bl In el.Elements(ns + "Baseline")
                     Dim nr As String = V(bl, "Number")
                     Dim pre As String = "baseline" & If(nr = "0" OrElse nr Is Nothing, "", nr)
-                    Take(bl, t, "Start:d:" & pre & "start, Finish:d:" & pre & "finish")
-                    If pre = "baseline" Then Take(bl, t, "Cost:c:baselinecost")
+                    Take(bl, t, "Start:d:" & pre & "start, Finish:d:" & pre & "finish, Cost:c:" & pre & "cost, Duration:m:" &
+                         pre & "duration, Work:m:" & pre & "work")
                 Next
                 For Each pl In el.Elements(ns + "PredecessorLink")
                     t.PredecessorUIDs.Add(CInt(V(pl, "PredecessorUID")))
@@ -345,22 +395,22 @@ Namespace Microsoft.Office.Interop.MSProject
                     Dim nm As String = Fields.FieldName(CInt(V(ea, "FieldID")))
                     s = V(ea, "Value")
                     If nm Is Nothing OrElse s Is Nothing Then Continue For
-                    If Fields.IsDate(nm) Then
-                        t.F(nm) = Dt(s)
-                    ElseIf LCase(nm).StartsWith("flag") Then
-                        t.F(nm) = Bool(s)
-                    ElseIf LCase(nm).StartsWith("number") Then
-                        t.F(nm) = Num(s)
-                    Else
-                        t.F(nm) = s
-                    End If
+                    Select Case Fields.Kind(nm)
+                        Case "d" : t.F(nm) = Dt(s)
+                        Case "b" : t.F(nm) = Bool(s)
+                        Case "n" : t.F(nm) = Num(s)
+                        Case "c" : t.F(nm) = Num(s) / 100
+                        Case "m" : t.F(nm) = Minutes(s)
+                        Case Else : t.F(nm) = s
+                    End Select
                 Next
                 If uid <> 0 Then p.TaskList.Add(t)
             Next
 
             For Each el In root.Elements(ns + "Resources").Elements(ns + "Resource")
                 If V(el, "UID") = "0" OrElse String.IsNullOrEmpty(V(el, "Name")) Then Continue For
-                Dim r As New Resource(p) With {.UID = CInt(V(el, "UID")), .mName = V(el, "Name")}
+                Dim r As New Resource(p) With {.UID = CInt(V(el, "UID")), .mName = V(el, "Name"),
+                                               .Initials = If(V(el, "Initials"), ""), .Group = If(V(el, "Group"), "")}
                 s = V(el, "OverAllocated") : If s IsNot Nothing Then r.mOverallocated = Bool(s)
                 s = If(V(el, "PeakUnits"), V(el, "MaxUnits")) : If s IsNot Nothing Then r.mPeakUnits = Num(s)
                 s = V(el, "Cost") : If s IsNot Nothing Then r.FileCost = Num(s) / 100

@@ -90,8 +90,75 @@ Namespace Microsoft.Office.Interop.MSProject
         ''' <summary>The value from the file, else the children's sum for a summary, else the leaf's own.</summary>
         Private Function Rolled(key As String, leaf As Func(Of Double)) As Double
             If F.ContainsKey(key) Then Return N(key)
-            If Summary Then Return Children().Sum(Function(c) CDbl(CallByName(c, key, CallType.Get)))
+            If Summary Then Return Children().Sum(Function(c) CDbl(c.Value(key)))
             Return leaf()
+        End Function
+
+        Private Function Nv(key As String) As Double
+            Return CDbl(Value(key))
+        End Function
+
+        ''' <summary>Working minutes from a to b where both are dates, else 0.</summary>
+        Private Function Slack(a As Object, b As Object) As Double
+            If TypeOf a Is Date AndAlso TypeOf b Is Date Then Return WorkMinutes(CDate(a), CDate(b))
+            Return 0
+        End Function
+
+        Private Function Joined(items As IEnumerable(Of String)) As String
+            Return String.Join(Proj.App.ListSeparator, items.Where(Function(x) x <> "").Distinct())
+        End Function
+
+        ''' <summary>A field by name: the task's property where it has one; else what Project computes from
+        ''' the other fields, preferring the file's value where Project keeps one; else the file's value
+        ''' (a summary without one adds up its subtasks' money and work), or the empty value of a new task.</summary>
+        Friend Function Value(name As String) As Object
+            If GetType(Task).GetProperties().Any(Function(p) LCase(p.Name) = LCase(name)) Then Return CallByName(Me, name, CallType.Get)
+            Dim k As String = LCase(name), done As Double = PercentComplete / 100
+            Dim preds As IEnumerable(Of Task) = Proj.TaskList.Where(Function(t) PredecessorUIDs.Contains(t.UniqueID))
+            Dim succs As IEnumerable(Of Task) = Proj.TaskList.Where(Function(t) t.PredecessorUIDs.Contains(UniqueID))
+            Dim res As IEnumerable(Of Resource) = Proj.AssignmentList.Where(Function(a) a.TaskUniqueID = UniqueID).
+                Select(Function(a) Proj.ResourceList.First(Function(r) r.UID = a.ResourceUID))
+            Select Case k
+                Case "actualcost" : Return Rolled(k, Function() Cost * done)
+                Case "actualduration" : Return If(F.ContainsKey(k), N(k), Duration * done)
+                Case "actualfixedcost" : Return Nv("fixedcost") * Choose(CInt(Nv("fixedcostaccrual")), Math.Ceiling(done), Math.Floor(done), done)
+                Case "remainingcost" : Return Rolled(k, Function() Cost - Nv("actualcost"))
+                Case "remainingduration" : Return If(F.ContainsKey(k), N(k), Duration - Nv("actualduration"))
+                Case "remainingwork" : Return Rolled(k, Function() Work - ActualWork)
+                Case "remainingovertimecost" : Return Rolled(k, Function() Nv("overtimecost") - Nv("actualovertimecost"))
+                Case "remainingovertimework" : Return Rolled(k, Function() Nv("overtimework") - Nv("actualovertimework"))
+                Case "regularwork" : Return Rolled(k, Function() Work - Nv("overtimework"))
+                Case "durationvariance" : Return Duration - Nv("baselineduration")
+                Case "workvariance" : Return Work - Nv("baselinework")
+                Case "cpi" : Return If(ACWP = 0, 0, BCWP / ACWP)
+                Case "spi" : Return If(BCWS = 0, 0, BCWP / BCWS)
+                Case "cvpercent" : Return If(BCWP = 0, 0, CV / BCWP * 100)
+                Case "svpercent" : Return If(BCWS = 0, 0, SV / BCWS * 100)
+                Case "eac" : Return If(Nv("cpi") = 0, Cost, ACWP + (BaselineCost - BCWP) / Nv("cpi"))
+                Case "vac" : Return BaselineCost - Nv("eac")
+                Case "tcpi" : Return If(BaselineCost = ACWP, 0, (BaselineCost - BCWP) / (BaselineCost - ACWP))
+                Case "startslack" : Return Slack(EarlyStart, LateStart)
+                Case "finishslack" : Return Slack(EarlyFinish, LateFinish)
+                Case "totalslack" : Return Math.Min(Nv("startslack"), Nv("finishslack"))
+                Case "freeslack" : Return succs.Select(Function(t) Slack(EarlyFinish, t.EarlyStart)).Concat({Nv("totalslack")}).Min()
+                Case "predecessors" : Return Joined(preds.Select(Function(t) CStr(t.ID)))
+                Case "successors" : Return Joined(succs.Select(Function(t) CStr(t.ID)))
+                Case "uniqueidpredecessors" : Return Joined(preds.Select(Function(t) CStr(t.UniqueID)))
+                Case "wbspredecessors" : Return Joined(preds.Select(Function(t) t.WBS))
+                Case "wbssuccessors" : Return Joined(succs.Select(Function(t) t.WBS))
+                Case "resourcenames" : Return Joined(res.Select(Function(r) r.Name))
+                Case "resourceinitials" : Return Joined(res.Select(Function(r) r.Initials))
+                Case "resourcegroup" : Return Joined(res.Select(Function(r) r.Group))
+                Case "hyperlinkhref" : Return HyperlinkAddress & If(S("hyperlinksubaddress") = "", "", "#" & S("hyperlinksubaddress"))
+                Case "fixedcostaccrual" : Return If(F.ContainsKey(k), N(k), 3)
+            End Select
+            Select Case Fields.Kind(k)
+                Case "d" : Return D(k)
+                Case "b" : Return B(k)
+                Case "s" : Return S(k)
+                Case "c", "w" : If Fields.IdOf(k) >= 188744500 AndAlso k <> "fixedcost" Then Return Rolled(k, Function() 0)
+            End Select
+            Return N(k)
         End Function
 
         Public ReadOnly Property Name As String
@@ -303,10 +370,10 @@ Namespace Microsoft.Office.Interop.MSProject
             End Get
         End Property
 
-        ''' <summary>Actual cost: a leaf without one in the file spends Cost in step with % complete.</summary>
+        ''' <summary>The actual cost (a leaf without one in the file spends Cost in step with % complete).</summary>
         Public ReadOnly Property ACWP As Double
             Get
-                Return Rolled("acwp", Function() Cost * PercentComplete / 100)
+                Return Rolled("acwp", Function() Nv("actualcost"))
             End Get
         End Property
 
@@ -409,12 +476,18 @@ Namespace Microsoft.Office.Interop.MSProject
         Public Function GetField(FieldID As Integer) As String
             Dim nm As String = Fields.FieldName(FieldID)
             If nm Is Nothing Then Throw New ArgumentException("The field is not valid: " & FieldID)
-            Dim v As Object = CallByName(Me, nm, CallType.Get)
+            Dim v As Object = Value(nm)
             Select Case nm
-                Case "Duration" : Return Fields.FormatDuration(CDbl(v), CInt(Proj.DefaultDurationUnits), Proj.HoursPerDay)
-                Case "Work", "ActualWork" : Return Fields.FormatDuration(CDbl(v), 5, Proj.HoursPerDay)
-                Case "PercentComplete", "PhysicalPercentComplete", "PercentWorkComplete" : Return CStr(v) & "%"
+                Case "PercentComplete", "PhysicalPercentComplete", "PercentWorkComplete", "CVPercent", "SVPercent" : Return CStr(Math.Round(CDbl(v))) & "%"
                 Case "Status" : Return {"Complete", "On Schedule", "Late", "Future Task"}(CInt(v))
+                Case "ConstraintType" : Return {"As Soon As Possible", "As Late As Possible", "Must Start On", "Must Finish On",
+                    "Start No Earlier Than", "Start No Later Than", "Finish No Earlier Than", "Finish No Later Than"}(CInt(v))
+                Case "EarnedValueMethod" : Return {"% Complete", "Physical % Complete"}(CInt(v))
+                Case "FixedCostAccrual" : Return {"", "Start", "End", "Prorated"}(CInt(v))
+            End Select
+            Select Case Fields.Kind(nm)
+                Case "m" : Return Fields.FormatDuration(CDbl(v), CInt(Proj.DefaultDurationUnits), Proj.HoursPerDay)
+                Case "w" : Return Fields.FormatDuration(CDbl(v), 5, Proj.HoursPerDay)
             End Select
             If TypeOf v Is Date Then Return CDate(v).ToString("g")
             If TypeOf v Is Boolean Then Return If(CBool(v), "Yes", "No")
@@ -426,7 +499,7 @@ Namespace Microsoft.Office.Interop.MSProject
         Public Sub SetField(FieldID As Integer, Value As String)
             Dim nm As String = Fields.FieldName(FieldID)
             If nm Is Nothing Then Throw New ArgumentException("The field is not valid: " & FieldID)
-            If GetType(Task).GetProperty(nm).CanWrite Then
+            If GetType(Task).GetProperty(nm)?.CanWrite Then
                 CallByName(Me, nm, CallType.Let, If(nm = "PercentComplete", Replace(Value, "%", ""), Value))
             Else
                 F(nm) = Fields.Convert(nm, Value)
@@ -1116,6 +1189,7 @@ Namespace Microsoft.Office.Interop.MSProject
         Friend ReadOnly Proj As Project
         Friend UID As Integer
         Friend FileCost, FileWork As Object
+        Friend Initials, Group As String
         Friend Sub New(p As Project)
             Proj = p
         End Sub
