@@ -138,6 +138,18 @@ Public Class BrasaFenChartFamilyTests
         Assert.Equal(CDbl(project.ProjectSummaryTask.Cost), ValueSetTotal(chart, "cost"), 0)
     End Sub
 
+    <Fact>
+    Public Sub EarnedValueDashboardShowsEachTasksActualCost()
+        ' Programme.xml: Target architecture (9) done over budget, Core services (16) 70 % done,
+        ' User interface (19) not started.
+        BrasaFenSettingsTests.SaveGanttChoice("all tasks", 20)
+        BrasaFenSettingsTests.Store("ptemplatename", "earnedvaluedashboard")
+        Dim chart As MilestonesChart = CType(BrasaFenSettingsTests.MakeChart(BrasaFenSettingsTests.OpenSample("Programme.xml")), MilestonesChart)
+        Dim ids As List(Of String) = BrasaFenSettingsTests.RowIds(chart)
+        Assert.Equal({"7680", "11088", "0"}, {"9", "16", "19"}.Select(Function(uid) chart.Lines(ids.IndexOf(uid)).Cells(3)))
+        Assert.Equal("5760", chart.Lines(ids.IndexOf("9")).Cells(4))
+    End Sub
+
     Private Shared Function ValueSetTotal(ByVal chart As MilestonesChart, ByVal key As String) As Double
         Return chart.Settings.Where(Function(kv) kv.Key.StartsWith("valueset." & key & ".value.", StringComparison.OrdinalIgnoreCase)).Sum(Function(kv) CDbl(kv.Value))
     End Function

@@ -168,6 +168,23 @@ Public Class BrasaFenSettingsTests
         Assert.False(BrasaFen.CommonFunctions1.BGetTaskValueDateValid)
     End Sub
 
+    <Fact>
+    Public Sub GetTaskValueKnowsEveryFieldTheAddInOffers()
+        Dim project As MSProject.Project = OpenSample("Programme.xml")
+        Dim chart As MilestonesChart = CType(CreateObject("Milestones"), MilestonesChart)
+        BrasaFen.MPCMain.CommonMilesObject = chart
+        BrasaFen.MPCMain.bGettingAssignmentData = False
+        For Each list As ArrayList In {ProjectAddIn1.CommonFunctions1.getarraylist(), ProjectAddIn1.CommonFunctions1.GetNumberArrayList(),
+                                       ProjectAddIn1.CommonFunctions1.GetDatearrayList(), ProjectAddIn1.CommonFunctions1.GetValueSetArrayList()}
+            For Each name As String In list
+                For Each t As MSProject.Task In project.Tasks
+                    BrasaFen.CommonFunctions1.GetTaskValue(t, name, project, chart)
+                Next
+            Next
+        Next
+        Assert.Empty(chart.Log)
+    End Sub
+
     <Theory>
     <InlineData("3.14159 days", "en-US", 3.14)>
     <InlineData("7.", "en-US", 7.0)>
