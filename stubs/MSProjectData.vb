@@ -304,25 +304,30 @@ Namespace Microsoft.Office.Interop.MSProject
             Return s = "1" OrElse LCase(s) = "true"
         End Function
 
-        ''' <summary>Copies the listed child elements into the task's values (kind: d date, n number,
-        ''' c cents, m minutes, t tenths of minutes, b yes/no, s text).</summary>
+        ''' <summary>Copies the listed child elements ("Element:kind[:key]", kinds as Parsed reads
+        ''' them) into the task's values.</summary>
         Private Sub Take(el As XElement, t As Task, pairs As String)
             For Each p In pairs.Split(","c)
                 Dim bits As String() = p.Trim.Split(":"c)
                 Dim s As String = V(el, bits(0))
                 If String.IsNullOrEmpty(s) Then Continue For
-                Dim key As String = LCase(If(bits.Length > 2, bits(2), bits(0)))
-                Select Case bits(1)
-                    Case "d" : t.F(key) = Dt(s)
-                    Case "n" : t.F(key) = Num(s)
-                    Case "c" : t.F(key) = Num(s) / 100
-                    Case "m" : t.F(key) = Minutes(s)
-                    Case "t" : t.F(key) = Num(s) / 10
-                    Case "b" : t.F(key) = Bool(s)
-                    Case Else : t.F(key) = s
-                End Select
+                t.F(LCase(If(bits.Length > 2, bits(2), bits(0)))) = Parsed(bits(1), s)
             Next
         End Sub
+
+        ''' <summary>A file's text as a value of the kind (d date, n number, c cents, m minutes,
+        ''' t tenths of minutes, b yes/no, else text).</summary>
+        Private Function Parsed(kind As String, s As String) As Object
+            Select Case kind
+                Case "d" : Return Dt(s)
+                Case "n" : Return Num(s)
+                Case "c" : Return Num(s) / 100
+                Case "m" : Return Minutes(s)
+                Case "t" : Return Num(s) / 10
+                Case "b" : Return Bool(s)
+                Case Else : Return s
+            End Select
+        End Function
 
         Function Read(path As String, app As Application) As Project
             Dim full As String = IO.Path.GetFullPath(path)
@@ -395,14 +400,7 @@ Namespace Microsoft.Office.Interop.MSProject
                     Dim nm As String = Fields.FieldName(CInt(V(ea, "FieldID")))
                     s = V(ea, "Value")
                     If nm Is Nothing OrElse s Is Nothing Then Continue For
-                    Select Case Fields.Kind(nm)
-                        Case "d" : t.F(nm) = Dt(s)
-                        Case "b" : t.F(nm) = Bool(s)
-                        Case "n" : t.F(nm) = Num(s)
-                        Case "c" : t.F(nm) = Num(s) / 100
-                        Case "m" : t.F(nm) = Minutes(s)
-                        Case Else : t.F(nm) = s
-                    End Select
+                    t.F(nm) = Parsed(Fields.Kind(nm), s)
                 Next
                 If uid <> 0 Then p.TaskList.Add(t)
             Next
