@@ -58,22 +58,7 @@ Public Class AddInRefreshTests
     Private Shared Function OpenRefreshPage(ByVal schedule As String, ByVal chartfile As String) As Object
         AddInSession.Clean()
         Dim ribbon As Ribbon1 = ProjectHost.StartAddIn(schedule)
-        Dim answer As New Timer With {.Interval = 50}
-        AddHandler answer.Tick, Sub()
-                                    Dim dialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Text = ribbon.OpenFileDialog1.Title)
-                                    If dialog Is Nothing Then Return
-                                    answer.Stop()
-                                    Dim all As New List(Of Control)({dialog})
-                                    For i As Integer = 0 To Integer.MaxValue
-                                        If i >= all.Count Then Exit For
-                                        all.AddRange(all(i).Controls.Cast(Of Control)())
-                                    Next
-                                    all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = chartfile
-                                    all.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
-                                End Sub
-        answer.Start()
-        ' The file dialog opens in the chart's folder, not in one Mono's dialog remembers from an earlier run.
-        ribbon.OpenFileDialog1.InitialDirectory = Folder
+        AddInSession.AnswerFileDialog(ribbon.OpenFileDialog1, chartfile)
         ribbon.RefreshChart.PerformClick()
         Return CommonFunctions1.OBJMilestonesTemp
     End Function

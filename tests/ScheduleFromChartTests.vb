@@ -6,27 +6,6 @@ Imports ProjectAddIn1
 
 Public Class ScheduleFromChartTests
 
-    ''' <summary>Answers the next file dialog with the path, as a user types it and presses Open.</summary>
-    Private Shared Sub AnswerFileDialog(ByVal path As String)
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick,
-            Sub()
-                Dim dialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.AcceptButton IsNot Nothing)
-                If dialog Is Nothing Then Exit Sub
-                timer.Stop()
-                Dim controls As New Stack(Of Control)({dialog})
-                Do While controls.Count > 0
-                    Dim c As Control = controls.Pop()
-                    If c.GetType() Is GetType(ComboBox) AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then c.Text = path
-                    For Each child As Control In c.Controls
-                        controls.Push(child)
-                    Next
-                Loop
-                dialog.AcceptButton.PerformClick()
-            End Sub
-        timer.Start()
-    End Sub
-
     ''' <summary>
     ''' A Gantt chart of the schedule made by the engine, with the task name and owner columns that
     ''' the wizard's column page sets on the chart, saved to a file.
@@ -57,13 +36,11 @@ Public Class ScheduleFromChartTests
         MPCWizMain.cleanupandend()
 
         ' The user cancels on the page once, then opens the chart again and creates the schedule.
-        ' The file dialog opens in the chart's folder, not in one Mono's dialog remembers from an earlier run.
-        ribbon.OpenFileDialog1.InitialDirectory = IO.Path.GetDirectoryName(file)
-        AnswerFileDialog(file)
+        AddInSession.AnswerFileDialog(ribbon.OpenFileDialog1, file)
         ribbon.Button1.PerformClick()
         Assert.True(CommonFunctions1.FormOpenMilestonesSchedulex.Visible)
         CommonFunctions1.FormOpenMilestonesSchedulex.WIZCANCELBUTTON.PerformClick()
-        AnswerFileDialog(file)
+        AddInSession.AnswerFileDialog(ribbon.OpenFileDialog1, file)
         ribbon.Button1.PerformClick()
         Dim page As FormOpenMilestonesSchedule = CommonFunctions1.FormOpenMilestonesSchedulex
         Assert.Equal({"Task Name ", "Owner "}, page.CBProjectNameField.Items.Cast(Of String)())

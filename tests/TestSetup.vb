@@ -22,4 +22,30 @@ Friend Module AddInSession
         ProjectAddIn1.MPCWizMain.WizardSymbologyType = Nothing
     End Sub
 
+    ''' <summary>
+    ''' Answers the file dialog, when it next shows, with the path, as a user types it and presses
+    ''' Open. The dialog opens in the file's folder, not in one Mono's dialog remembers from an
+    ''' earlier run (which may be gone).
+    ''' </summary>
+    Friend Sub AnswerFileDialog(ByVal filedialog As FileDialog, ByVal path As String)
+        filedialog.InitialDirectory = IO.Path.GetDirectoryName(path)
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick,
+            Sub()
+                Dim dialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.AcceptButton IsNot Nothing)
+                If dialog Is Nothing Then Exit Sub
+                timer.Stop()
+                Dim controls As New Stack(Of Control)({dialog})
+                Do While controls.Count > 0
+                    Dim c As Control = controls.Pop()
+                    If c.GetType() Is GetType(ComboBox) AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then c.Text = path
+                    For Each child As Control In c.Controls
+                        controls.Push(child)
+                    Next
+                Loop
+                dialog.AcceptButton.PerformClick()
+            End Sub
+        timer.Start()
+    End Sub
+
 End Module
