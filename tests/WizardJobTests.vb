@@ -286,7 +286,8 @@ Public Class WizardJobTests
     ''' <summary>
     ''' On the build-your-own page the symbology decides the family: the space saver packs the
     ''' Gantt bars onto shared rows; milestones, made after it in the same session, put each task's
-    ''' finish on its row, the columns page's boxes that the space saver turned off on again.
+    ''' finish on its row, the columns page's boxes that the space saver turned off on again; started
+    ''' again, the page shows the finish dates stored last and finishes on their template.
     ''' </summary>
     <Fact>
     Public Sub BuildYourOwnSymbologyDecidesTheFamilyOfChart()
@@ -308,6 +309,12 @@ Public Class WizardJobTests
         Click(CommonFunctions1.FormWizardDataGraphsx.WIZFINISHBUTTON)
         Assert.Empty(WorkingTasks.Except(Symbols(chart, "finish")))
         Assert.Empty(WorkingTasks.Intersect(Symbols(chart, "start")))
+        Ribbon.PerformClose()
+
+        chart = StartWizard(Function(m) m.BTNWizard)
+        Assert.Equal("Milestones - finish dates", CommonFunctions1.FormWizardChooseSymbologyx.CBsymbology.Text)
+        Click(CommonFunctions1.FormWizardChooseSymbologyx.WIZFINISHBUTTON)
+        Assert.Contains("setting chart.template=FinishDates" & vbLf, SavedChart(chart))
         Ribbon.PerformClose()
     End Sub
 

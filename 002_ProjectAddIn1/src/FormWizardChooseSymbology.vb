@@ -82,7 +82,7 @@ Partial Public Class FormWizardChooseSymbology
                 Label1.Hide()
                 BTNOptionalSymbols.Hide()
 
-            Case "milestones-finishdates"
+            Case "milestones-finishdates", "finishdates"
                 CBsymbology.Text = "Milestones - Finish Dates"
                 tempfilename = "FinishDates.mlq"
                 ' The Select Case rewrites the type here, and the rewritten value is the one saved
