@@ -88,6 +88,7 @@ Namespace BrasaFen
         End Sub
         Public Sub Removeimage(ByVal name As String)
             If Images.ContainsKey(name) Then
+                Images(name).Dispose()
                 Images.Remove(name)
             End If
         End Sub
@@ -146,7 +147,7 @@ Namespace BrasaFen
 
             Try
                 If Images.ContainsKey(Name) Then
-                    Dim g As Graphics = surface.CreateGraphics()
+                    Using g As Graphics = surface.CreateGraphics()
 
                     ' Each image is drawn at its position, scaled to the given size if one is set
                     If size.IsEmpty Then
@@ -157,6 +158,7 @@ Namespace BrasaFen
                         Dim rect As New Rectangle(Position.X, Position.Y, size.X, size.Y)
                         g.DrawImage(Images(Name), rect)
                     End If
+                    End Using
                 End If
             Catch ex As Exception
 
