@@ -26,6 +26,7 @@ Public Class FormRefreshReport
             Dim pd As PrintDocument = New PrintDocument
             Dim dlg As PrintDialog = New PrintDialog With {.Document = pd}
             dlg.Document = pd
+            AddHandler pd.PrintPage, AddressOf pd_PrintPage
             streamToPrint = New StreamReader(MPCRefreshMain.refreshfilename)
             Try
                 printFont = New Font("Arial", 10)
@@ -37,6 +38,19 @@ Public Class FormRefreshReport
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
+    End Sub
+
+    Private Sub pd_PrintPage(ByVal sender As Object, ByVal ev As PrintPageEventArgs)
+        Dim lineHeight As Single = printFont.GetHeight(ev.Graphics)
+        Dim y As Single = ev.MarginBounds.Top
+        Dim line As String
+        Do While y + lineHeight <= ev.MarginBounds.Bottom OrElse y = ev.MarginBounds.Top
+            line = streamToPrint.ReadLine()
+            If line Is Nothing Then Exit Do
+            ev.Graphics.DrawString(line, printFont, Brushes.Black, ev.MarginBounds.Left, y)
+            y += lineHeight
+        Loop
+        ev.HasMorePages = (streamToPrint.Peek() >= 0)
     End Sub
 
     Private Sub BTNOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BTNOK.Click
