@@ -158,6 +158,7 @@ Module MPCCodedFunctions
             For NN = minbccount To 48
                 ListOfCodedSets(NN) = ListOfCodedSets(NN + 1)
             Next NN
+            ListOfCodedSets(49) = ""
         Else
             ListOfCodedSets(minbccount) = ""
         End If
@@ -405,7 +406,7 @@ UpdateList:
                     numberofcodedcodes = 0
 
                     ' note number of coded codes has also been loaded
-                    numberofcodes = CInt(ValuesArray(0))
+                    numberofcodes = SmartStringToInt(ValuesArray(0), 0)
                     ' At least three codes are needed. Otherwise the count is zeroed and titles,
                     ' symbols, rows and colours are not read.
                     If numberofcodes > 2 Then
@@ -431,7 +432,7 @@ UpdateList:
                     ValuesArray = Strings.Split(filtervalues, ",")
 
                     ' note number of coded codes has also been loaded
-                    numberofcodedcodes = ValuesArray(0)
+                    numberofcodedcodes = SmartStringToInt(ValuesArray(0), 0)
                     If numberofcodedcodes > 2 Then
                         For N = 1 To numberofcodedcodes
                             codedtitle(N) = LTrim(ValuesArray(N)) 'this is a string and can not have null
@@ -443,7 +444,7 @@ UpdateList:
                     ValuesArray = Strings.Split(filtervalues, ",")
 
                     ' note number of coded codes has also been loaded
-                    numberofcodedcodes = ValuesArray(0)
+                    numberofcodedcodes = SmartStringToInt(ValuesArray(0), 0)
                     If numberofcodedcodes > 2 Then
                         For N = 1 To numberofcodedcodes
                             codedtoolboxrow(N) = SmartStringToInt(ValuesArray(N), 1)
@@ -454,7 +455,7 @@ UpdateList:
                     ValuesArray = Strings.Split(filtervalues, ",")
 
                     ' note number of coded codes has also been loaded
-                    numberofcodedcodes = ValuesArray(0)
+                    numberofcodedcodes = SmartStringToInt(ValuesArray(0), 0)
                     If numberofcodedcodes > 2 Then
                         For N = 1 To numberofcodedcodes
                             codedsymbology(N) = LTrim(ValuesArray(N)) 'this is a string and can not have null
@@ -465,7 +466,7 @@ UpdateList:
                     ValuesArray = Strings.Split(filtervalues, ",")
 
                     ' note number of coded codes has also been loaded
-                    numberofcodedcodes = ValuesArray(0)
+                    numberofcodedcodes = SmartStringToInt(ValuesArray(0), 0)
                     If numberofcodedcodes > 2 Then
                         For N = 1 To numberofcodedcodes
                             codedmilestonesrow(N) = SmartStringToInt(ValuesArray(N), 1)
@@ -476,7 +477,7 @@ UpdateList:
                     ValuesArray = Strings.Split(filtervalues, ",")
 
                     ' note number of coded codes has also been loaded
-                    numberofcodedcodes = ValuesArray(0)
+                    numberofcodedcodes = SmartStringToInt(ValuesArray(0), 0)
                     If numberofcodedcodes > 2 Then
                         For N = 1 To numberofcodedcodes
                             codedcolor(N) = SmartStringToInt(ValuesArray(N), 0)
@@ -558,6 +559,8 @@ UpdateList:
             End Select
 
         Catch ex As Exception
+            filtervalues = "E1"
+            Call Logerrormessage(filtervalues, "currentcodegetset")
         End Try
     End Sub
 
