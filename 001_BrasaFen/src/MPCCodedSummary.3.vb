@@ -185,6 +185,7 @@ Partial Module MPCCodedSummary
                     End If
                 Catch exception As Exception
                     Logerrormessage("E3", thisfunction & " " & TaskTest)
+                    GoTo nexttask2
                 End Try
 
                 ' Reset for each task so that times never carry over from the previous task. A
@@ -377,7 +378,7 @@ Partial Module MPCCodedSummary
                             .AddSymbol(currentlinebeingchanged, FormatTheDateString(ObjMilestones, objTask.Finish), symbolheadsequenceposition2, toolboxrow, 0, 1, 0, 1, finishhour, finishmin, "", "", "", leftjustifieddate2Value)
 
                             If percentcomplete >= 0 And percentcomplete <= 100 Then
-                                .setsymbolproperty(currentlinebeingchanged, numberofsymbols + 1, "Percent1Override ", percentcomplete)
+                                .setsymbolproperty(currentlinebeingchanged, numberofsymbols + 1, "Percent1Override", percentcomplete)
                                 Exit Select
                             End If
 
@@ -542,10 +543,10 @@ Partial Module MPCCodedSummary
                                 ' This code puts the baseline on the task's own toolbox row and
                                 ' the current dates one row lower. That is the reverse of cases 4,
                                 ' 8, 10 and 12.
-                                .AddSymbol(currentlinebeingchanged, FormatTheDateString(ObjMilestones, objTask.BaselineStart), symbolstartsequenceposition2, toolboxrow, numberofsymbols + 2, 0, 0, 0, starthourplanned, startminplanned, lefttopText, "", "", starttagValue)
+                                .AddSymbol(currentlinebeingchanged, FormatTheDateString(ObjMilestones, objTask.BaselineStart), symbolstartsequenceposition2, toolboxrow, numberofsymbols + 2, 0, 0, 0, starthourplanned, startminplanned, lefttopText, "", "", varchartwo)
                                 .setsymbolproperty(currentlinebeingchanged, numberofsymbols + 1, "Percent1Override", 100)
 
-                                .AddSymbol(currentlinebeingchanged, FormatTheDateString(ObjMilestones, objTask.BaselineFinish), symbolheadsequenceposition2, toolboxrow, 0, 1, 0, 1, finishhourplanned, finishminplanned, "", "", "", leftjustifieddate2Value)
+                                .AddSymbol(currentlinebeingchanged, FormatTheDateString(ObjMilestones, objTask.BaselineFinish), symbolheadsequenceposition2, toolboxrow, 0, 1, 0, 1, finishhourplanned, finishminplanned, "", "", "", varcharone)
                                 .setsymbolproperty(currentlinebeingchanged, numberofsymbols + 2, "Percent1Override", 100)
 
                                 .AddSymbol(currentlinebeingchanged, FormatTheDateString(ObjMilestones, objTask.Start), symbolstartsequenceposition2 + 2, toolboxrow + 1, 0, 0, 0, 0, starthour, startmin, lefttopText, "", "", starttagValue)
