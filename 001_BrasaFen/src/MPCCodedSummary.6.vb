@@ -51,7 +51,7 @@ Partial Module MPCCodedSummary
             Tasknamecodelist(I) = Trim(LCase$(codedcode(I)))
             Tasknamelist(I) = Trim(LCase$(codedtitle(I)))
         Next
-        numberoftasknames = 30
+        numberoftasknames = numberofcodedcodes
     End Sub
 
     ''' <summary>
@@ -172,7 +172,7 @@ Partial Module MPCCodedSummary
                 End If
             Next arraylistindex
         End If
-        If lowerrowlist < 0 Then Return False
+        If lowerrowlist < 0 OrElse rowlist = "" Then Return False
         If lowersymbollist < 0 Then Return False
 
         Dim rowtouse, symboltouse, toolboxtouse As Integer

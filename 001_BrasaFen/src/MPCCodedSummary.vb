@@ -102,7 +102,7 @@ Partial Module MPCCodedSummary
     Private startnote As String
     Private msgstringsub As String
     ''' <summary>
-    ''' How many code entries GetTaskTitle and GetTaskColor search (GetTitles sets 30).
+    ''' How many code entries GetTaskTitle and GetTaskColor search (GetTitles sets numberofcodedcodes).
     ''' </summary>
     Private numberoftasknames As Integer
 End Module
