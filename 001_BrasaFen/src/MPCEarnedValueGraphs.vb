@@ -85,7 +85,7 @@ Module MPCEarnedValueGraphs
         End If
 
         ' Weekly graphs mark non-working Sundays and Saturdays as work days, while other units
-        ' mark them as off. In both cases a week start of 1 or 6 is then moved to 2.
+        ' mark them as off. In both cases a week start of 1 or 7 is then moved to 2.
         If LCase(GraphUnits) = "weekly" Then
             If workdaycount < 7 Then
                 objGraph.setmiscproperty("worksunday", 1)
@@ -95,7 +95,7 @@ Module MPCEarnedValueGraphs
             End If
             If workdaycount < 6 Then
                 objGraph.setmiscproperty("worksaturday", 1)
-                If weekdaycount = 6 Then
+                If weekdaycount = 7 Then
                     objGraph.setmiscproperty("Weekstartday", 2)
                 End If
             End If
@@ -109,7 +109,7 @@ Module MPCEarnedValueGraphs
             End If
             If workdaycount < 6 Then
                 objGraph.setmiscproperty("worksaturday", 0)
-                If weekdaycount = 6 Then
+                If weekdaycount = 7 Then
                     objGraph.setmiscproperty("Weekstartday", 2)
                 End If
             End If
@@ -647,7 +647,7 @@ finishup:
                 Exit Sub
             End If
             errorcount += 1
-            If errorcount > 5 Then
+            If errorcount > 0 Then
                 DoStandardMessageBox("An error occurred extracting " & vsname & " timescaled values from Microsoft Project.  Possible solution: Save the project's baseline.")
             End If
             bVSerrorshown = True
