@@ -432,7 +432,7 @@ Partial Module MPCMain
                     Call PutOutTasksCoded(ObjProject, ObjMilestonesMain)
                     bsetupthecolumns = False
                     ObjMilestonesMain.setmiscproperty("summaryBarIgnoreFillToStatus", 0)
-                    ObjMilestonesMain.SetHideBaselineSummaryBar("0ff")
+                    ObjMilestonesMain.SetHideBaselineSummaryBar("off")
 
                 Case "codedpresentationtimeline", "birdsonthewire"
                     '9/28/2008  so that coded symbols and codedsymbolswithslips come out the same way with white space before labels
@@ -480,7 +480,7 @@ Partial Module MPCMain
 
                     End Try
                     ObjMilestonesMain.setmiscproperty("summaryBarIgnoreFillToStatus", 0)
-                    ObjMilestonesMain.SetHideBaselineSummaryBar("0ff")
+                    ObjMilestonesMain.SetHideBaselineSummaryBar("off")
                     Call PutOutTasksCodedSymbols(ObjProject, ObjMilestonesMain)
 
                 Case "combination"
@@ -1509,7 +1509,7 @@ Partial Module MPCMain
 
             ObjMilestonesMain.Refresh()
 
-            If WhichMain <> "custom" And WhichMain <> "coded" Then
+            If WhichMain <> "customtemplate" And WhichMain <> "coded" Then
                 Call Setshadowsandhighlights((ObjMilestonesMain))
 
             End If
