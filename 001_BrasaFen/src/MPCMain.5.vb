@@ -65,7 +65,7 @@ Partial Module MPCMain
             End If
             PutOutTitle(ObjProject, ObjMilestones)
             bRefreshable = True
-            ax.SetHideBaselineSummaryBar("0ff")
+            ax.SetHideBaselineSummaryBar("off")
         End If
         If WhichMain = "customtemplate" Then
 
