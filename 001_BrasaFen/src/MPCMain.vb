@@ -455,14 +455,13 @@ Partial Module MPCMain
             End Try
             NewSettingname = "pagesizex"
             default5 = "11."
-            ' CDbl parses the stored text with the current culture's number format, and the
-            ' default "11." converts to 11. Text it cannot convert throws into the outer Catch,
-            ' and then pagesizey is not read at all.
-            pagesizex = CDbl(Getregistrysetting(NewSettingname, default5))
+            ' Smartstringtodouble reads a dot or the culture's separator, and the default "11."
+            ' converts to 11. Text it cannot convert gives -1.
+            pagesizex = Smartstringtodouble(Getregistrysetting(NewSettingname, default5))
 
             default5 = "pagesizey"
             NewSettingname = "8.5"
-            pagesizey = CDbl(Getregistrysetting(default5, NewSettingname))
+            pagesizey = Smartstringtodouble(Getregistrysetting(default5, NewSettingname))
 
         Catch ex As Exception
 
