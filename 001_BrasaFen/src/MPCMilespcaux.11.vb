@@ -57,6 +57,7 @@ Finish:
         If bGettingAssignmentData Then
             value = GetTaskValueAssignmentData(tsk, whichvalue, ObjProject, ObjMilestones)
             If LCase(value) = "na" Then
+                BGetTaskValueDateValid = False
                 GetTaskValueDate = Nothing
             Else
                 GetTaskValueDate = CDate(GetTaskValueAssignmentData(tsk, whichvalue, ObjProject, ObjMilestones))
