@@ -433,6 +433,7 @@ Partial Module MPCMilespcaux
 				Case "fixedcostaccrual"
 					Heading1 = "Fixed Cost"
 					Heading2 = "Accrual"
+					ColumnFormatting = FORMATTEXT
 				Case "flag1"
 					Heading1 = "Flag 1"
 				Case "flag2"
@@ -625,6 +626,7 @@ Partial Module MPCMilespcaux
 				Case "taskoutlinenumber", "outlinenumber"
 					Heading1 = "Outline"
 					Heading2 = "number"
+					ColumnFormatting = FORMATTEXT
 				Case "overallocated"
 					Heading1 = "Overallocated"
 				Case "overtime cost", "overtimecost"

@@ -1255,6 +1255,7 @@ Module MPCMilesPCAux
                 Case "fixedcostaccrual"
                     Heading1 = "Fixed Cost"
                     Heading2 = "Accrual"
+                    ColumnFormatting = 2
                 Case "flag1"
                     Heading1 = "Flag 1"
                 Case "flag2"
@@ -1443,6 +1444,7 @@ Module MPCMilesPCAux
                 Case "taskoutlinenumber", "outlinenumber"
                     Heading1 = "Outline"
                     Heading2 = "number"
+                    ColumnFormatting = 2
                 Case "overallocated"
                     Heading1 = "Overallocated"
                 Case "overtime cost", "overtimecost"
