@@ -130,6 +130,7 @@ Partial Module MPCMilespcaux
             If tmp1 < j Then Exit Sub
             shadetaskrowpercent = SmartStringToInt(tmpArray(j), 0)
             j += 1
+            If tmp1 < j Then Exit Sub
             iAddProjectSummaryBars = SmartStringToInt(tmpArray(j), 0)
             j += 1
             If tmp1 < j Then Exit Sub
@@ -252,6 +253,7 @@ Partial Module MPCMilespcaux
             Next
             For i = 16 To 30
                 j += 1
+                If tmp1 < j Then Exit Sub
                 codedsymbology(i) = tmpArray(j)
             Next
             ' These counts are recomputed only when parsing gets this far; any early exit above

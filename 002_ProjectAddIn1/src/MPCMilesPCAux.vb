@@ -408,7 +408,7 @@ Module MPCMilesPCAux
             If LoopCount < ingtemp1 Then Exit Sub
             shadetaskrowpercent = SmartStringToInt(SArray(ingtemp1), 0)
             ingtemp1 = ingtemp1 + 1
-
+            If LoopCount < ingtemp1 Then Exit Sub
             iAddProjectSummaryBars = SmartStringToInt(SArray(ingtemp1), 0)
 
             ' From here on, ingtemp1 is advanced to the next slot before its value is read. Each
