@@ -79,7 +79,7 @@ skip1:
         ' call throws is not counted and does not advance the slot, so the next column reuses that
         ' slot.
         Try
-            If ColumnLeft(2) > "" And ColumnLeft(2) <> "none" Then
+            If ColumnLeft(2) > " " And ColumnLeft(2) <> "none" Then
                 'insert column
                 columnwidth = 0.7
                 If ColumnLeft(2) = "name" Then
