@@ -59,9 +59,9 @@ Partial Module MPCMilespcaux
                 '===============================================
                 'add percent complete rules 17.5
                 'new line - if more than one bar, set the individual percent complete only
-                If intNormal > 1 Then
+                If intNormal > 0 Then
                     ' Setting 1 marks only the first normal bar, and any other value sets the
-                    ' whole task. Either way the task needs at least two normal bars.
+                    ' whole task. Either way the task needs at least one normal bar.
                     If setpercentcompleteforindividualbars = 1 Then
                         If intFirstBar > 0 Then oMiles.setsymbolproperty(currenttask, intFirstBar, "percent1override", dperc)
                     Else
