@@ -48,6 +48,22 @@ Public Class BrasaFenChartFamilyTests
     End Sub
 
     <Fact>
+    Public Sub DateComparisonDrawsEachDateAtItsOwnTime()
+        Dim chart As MilestonesChart = MakeChart("datecomparison")
+        Dim project As MSProject.Project = BrasaFenSettingsTests.OpenSample("Simple.xml")
+        Dim kinds As New HashSet(Of String)
+        For Each symbol In chart.Lines.SelectMany(Function(l) l.Symbols)
+            Dim tag As String() = Split(symbol("symboltag"), ",")
+            Dim task As MSProject.Task = BrasaFenSettingsTests.TaskByUid(project, CInt(tag(0)))
+            ' The symbol's date and time are those of the task's field its tag names.
+            Dim taskDate As Date = CDate(CallByName(task, tag(1), CallType.Get))
+            Assert.Equal(CStr(taskDate.Hour), symbol("symbolhour"))
+            kinds.Add(tag(1))
+        Next
+        Assert.Superset(New HashSet(Of String)({"baselinestart", "baselinefinish", "actualstart", "actualfinish", "deadline"}), kinds)
+    End Sub
+
+    <Fact>
     Public Sub SummaryGraphsGatherTheTasksOnFewRows()
         Dim chart As MilestonesChart = MakeChart("presentationtimeline")
         Assert.Equal(WorkingTasks, Finishes(chart))

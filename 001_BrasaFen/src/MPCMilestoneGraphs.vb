@@ -395,6 +395,7 @@ finishdates:
             Catch ex As Exception
                 LineString = "E1"
                 Logerrormessage(LineString, "DateComparison")
+                GoTo nextcomparison
             End Try
 
             'summary inorder to handle the summary note correctly.
@@ -444,8 +445,8 @@ finishdates:
             Try
                 Try
                     If MDateChk(tsk.BaselineStart, ObjMilestones) Then
-                        finishhour = Hour(tsk.BaselineStart)
-                        finishminute = Minute(tsk.BaselineStart)
+                        starthour = Hour(tsk.BaselineStart)
+                        startminute = Minute(tsk.BaselineStart)
                     End If
                 Catch ex As Exception
 
@@ -453,8 +454,8 @@ finishdates:
 
                 Try
                     If MDateChk(tsk.BaselineFinish, ObjMilestones) Then
-                        starthour = Hour(tsk.BaselineFinish)
-                        startminute = Minute(tsk.BaselineFinish)
+                        finishhour = Hour(tsk.BaselineFinish)
+                        finishminute = Minute(tsk.BaselineFinish)
                     End If
                 Catch ex As Exception
 
@@ -484,8 +485,8 @@ finishdates:
 
                 Try
                     If MDateChk(tsk.ActualStart, ObjMilestones) Then
-                        finishhour = Hour(tsk.ActualStart)
-                        finishminute = Minute(tsk.ActualStart)
+                        starthour = Hour(tsk.ActualStart)
+                        startminute = Minute(tsk.ActualStart)
                     End If
                 Catch ex As Exception
 
@@ -493,8 +494,8 @@ finishdates:
 
                 Try
                     If MDateChk(tsk.ActualFinish, ObjMilestones) Then
-                        starthour = Hour(tsk.ActualFinish)
-                        startminute = Minute(tsk.ActualFinish)
+                        finishhour = Hour(tsk.ActualFinish)
+                        finishminute = Minute(tsk.ActualFinish)
                     End If
                 Catch ex As Exception
 
@@ -530,7 +531,7 @@ finishdates:
             Try
                 tagstring = GetSymbolTagString(Projecttitle, "deadline", "none", "none", "none", "none")
                 If MDateChk(tsk.Deadline, ObjMilestones) Then
-                    ObjMilestones.AddSymbol(currentrow, FormatTheDateStringShort(ObjMilestones, tsk.Deadline), 9, 0, 0, 0, 0, 0, starthour, startminute, "", "", "", tagstring)
+                    ObjMilestones.AddSymbol(currentrow, FormatTheDateStringShort(ObjMilestones, tsk.Deadline), 9, 0, 0, 0, 0, 0, finishhour, finishminute, "", "", "", tagstring)
                 End If
 
             Catch ex As Exception
@@ -760,6 +761,8 @@ endfinishplusstatus:
                     GoTo nextzerotask
                 End If
                 If s.OutlineLevel > useroutlinelevel Then
+                    currentrow = currentrow - 1
+                    currenttask = currentrow
                     GoTo nextzerotask
                 End If
                 ' Only non-summary milestones are kept. No Active or selection test is applied in
@@ -815,7 +818,7 @@ endfinishplusstatus:
                 If LinesPerPage < 2 Then
                     LinesPerPage = 12 'default value
                 End If
-                TempPage = CInt(((currentrow - 1) / LinesPerPage)) + 1
+                TempPage = CInt(Int((currentrow - 1) / LinesPerPage)) + 1
                 ' The page only moves forward. setcurrentpage is called once each time the row
                 ' passes onto a new page.
                 If TempPage > currentpage Then
@@ -962,7 +965,7 @@ finishjmilestones:
                 If LinesPerPage < 2 Then
                     LinesPerPage = 12 'default value
                 End If
-                TempPage = CInt(((currentrow - 1) / LinesPerPage)) + 1
+                TempPage = CInt(Int((currentrow - 1) / LinesPerPage)) + 1
                 If TempPage > currentpage Then
                     ObjMilestones.setcurrentpage(TempPage)
                     currentpage = TempPage

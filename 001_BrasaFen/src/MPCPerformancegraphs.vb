@@ -612,11 +612,10 @@ nexttask:
                 End Try
                 Try
                     errortext = "newpage"
-                    ' CInt rounds halves to even rather than truncating. With 10 lines per page,
-                    ' rows 1 to 5 stay on page 1, row 6 gives 0.6 → 1 → page 2, and row 15 gives
-                    ' 1.5 → 2 → page 3. A LinesPerPage of 0 makes CInt throw, which is logged as
-                    ' E3 and leaves the page unchanged.
-                    newpage = CInt(currentrow / LinesPerPage) + 1
+                    ' With 10 lines per page, rows 1 to 10 stay on page 1 and row 11 goes to page
+                    ' 2. A LinesPerPage of 0 makes CInt throw, which is logged as E3 and leaves
+                    ' the page unchanged.
+                    newpage = CInt(Int((currentrow - 1) / LinesPerPage)) + 1
                     ' The page only moves forward; a lower result never calls setcurrentpage.
                     If newpage > MPCMain.currentpage Then
                         .setcurrentpage(newpage)
