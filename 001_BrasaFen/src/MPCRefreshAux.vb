@@ -78,6 +78,7 @@ Module MPCRefreshAux
                     Try
                         previoustaskmatchid = ObjMilestones.finduniqueidinsymbol(taskmatchid)
                     Catch ex As Exception
+                        previoustaskmatchid = " "
                         logerrormessage("E1", "AppendTasks")
                     End Try
 
@@ -321,6 +322,7 @@ Module MPCRefreshAux
             End If
             tasksetcount = tasksets.Count
             commpagecount = tasksetcount
+            howmanytasks = tasksetcount
 
             sProject2 = " "
 
@@ -352,6 +354,7 @@ Module MPCRefreshAux
                         sProjectMatch = ObjMilestones.finduniqueidinsymbol(sProject1)
 
                     Catch ex As Exception
+                        sProjectMatch = " "
                         logerrormessage("E1", "ReportProjectTasksNotMatched")
                     End Try
                     ' A match result under 3 characters counts as not found. A task is listed only
