@@ -184,9 +184,9 @@ Partial Module MPCRefreshMain
                         tempnumber = newpctcomp
                         ObjMilestones.setpercentcomplete(UniqueID, tempnumber)
                         diff = Math.Abs(newpctcomp - thispctcomp)
-                        ' A change of 1 point is written but neither reported nor queued for
-                        ' sorting, so 40 to 41 is silent while 40 to 42 is reported.
-                        If diff > 1 Then
+                        ' Any change of 1 point or more is reported and queued for sorting,
+                        ' so 40 to 41 is reported as well as 40 to 42.
+                        If diff > 0 Then
                             refreshoutputstring = "Task row:  " & milestaskno & " UID: " & taskuid & " Old: " & thispctcomp & "% New: " & newpctcomp & "%"
                             WriteOutRefreshRecord(refreshoutputstring, ObjMilestones)
                             Logthis2(refreshoutputstring, ObjMilestones)
