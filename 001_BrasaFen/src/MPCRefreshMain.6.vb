@@ -266,7 +266,7 @@ refreshprojectlabel:
 nexttask:
             Next
         Catch ex As Exception
-
+            Logerrormessage("Pass 1 date refresh stopped at task " & CStr(nstatusbarcounter) & ": " & ex.Message, "RefreshASingleMilestonesSchedule")
         End Try
 
         Logthis("9.6", "refreshasingle", Objmilestones)
