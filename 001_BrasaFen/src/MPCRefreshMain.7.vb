@@ -68,12 +68,11 @@ Partial Module MPCRefreshMain
 
             'build 2014PI9 added registy entry for ms project version
             Try
-                ' If saving fails, the version is forced to 11 and saved again; that second save
-                ' is outside any Try, so its error reaches the caller.
+                ' If saving fails, the error is logged and the detected version is kept.
                 Saveregistrysetting("msprojectversion", CStr(msprojectversion))
             Catch ex0 As Exception
                 Logerrormessage("E3", "GetProjectInformation")
-                GoTo ExitGPI
+                GoTo FinishGPI
             End Try
             GoTo FinishGPI
 ExitGPI:
@@ -284,6 +283,7 @@ g2:
         ' symrefreshindex walks the pairs two fields at a time, so pair n sits at fields 2n-1 and
         ' 2n.
         For jj = 1 To listcount
+            symrefreshindex = (jj - 1) * 2
             'cast as integer to work with the ten digit uniqueid field
             Dim tempuid As Integer
             Dim temptimescale As Integer
