@@ -72,6 +72,7 @@ Partial Module MPCRefreshMain
 					Catch ex As Exception
 
 						Logerrormessage("3", "RefreshFoundTasksBaseline")
+						ifoundtasks = ifoundtasks + 2
 						GoTo nextsymbol
 
 					End Try
@@ -80,23 +81,23 @@ Partial Module MPCRefreshMain
 					thiscolumn = UBound(Strpos)
 					' Fields after index 1 are optional, and missing ones fall back to "name" or
 					' "none".
-					If thiscolumn < 3 Then
+					If thiscolumn < 2 Then
 						SymbolTextfield = "name"
 					Else
 						SymbolTextfield = Strpos(2)
 					End If
-					If thiscolumn < 4 Then
+					If thiscolumn < 3 Then
 						thismatchtype = "none"
 					Else
 						thismatchtype = Strpos(3)
 					End If
 
-					If thiscolumn < 5 Then
+					If thiscolumn < 4 Then
 						ssv = "none"
 					Else
 						ssv = Strpos(4)
 					End If
-					If thiscolumn < 6 Then
+					If thiscolumn < 5 Then
 						svm = "none"
 					Else
 						svm = Strpos(5)
@@ -107,9 +108,9 @@ Partial Module MPCRefreshMain
 						thissymbolnickname = Strpos(6)
 					End If
 
-					' A tag with no comma has no index 1, so this line throws and the outer
-					' handler ends the loop.
-					sbaselines = LCase(Strpos(1))
+					' A tag with no comma has no index 1, so it is treated as not a baseline
+					' symbol.
+					sbaselines = If(thiscolumn < 1, "", LCase(Strpos(1)))
 					' Only symbols whose second tag field starts with "base" in any case are
 					' refreshed. All other symbols still use up their pair.
 					If Left(sbaselines, 4) <> "base" Then
