@@ -142,12 +142,16 @@ Partial Module MPCRefreshMain
 
                     Try
                         Logthis("opening file: " & refreshprojectname, "RefreshfromOneorMoreProjectSchedules", ObjMilestones)
-                        ' If opening fails, Projectx stays Nothing and is still passed to
-                        ' RefreshASingleMilestonesSchedule below.
+                        ' If opening fails, the file is skipped, or Cancel ends the list.
                         Projectx = CommonFunctions1.GetObjectForNamedFile(ObjMilestones, refreshprojectname)
                     Catch
                         Logthis2("File listed on refresh file list is missing: " & refreshprojectname, ObjMilestones)
                         MilesDateXx = MsgBox("File listed on refresh file list is missing: " & refreshprojectname, MsgBoxStyle.OkCancel)
+                        If MilesDateXx = 2 Then
+                            Call CleanupAndEnd2(ObjMilestones)
+                            GoTo oneerror
+                        End If
+                        Continue For
 
 
                     End Try

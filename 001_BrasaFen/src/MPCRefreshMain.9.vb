@@ -158,8 +158,8 @@ Partial Module MPCRefreshMain
                     ' Local files are read from refreshmultifilenames at indexes 0 through
                     ' numberofrefreshfiles - 1.
                     For m = 0 To numberofrefreshfiles - 1
-                        ' Reset on every pass so that, if GetObject fails, the refresh runs
-                        ' against the caller's project rather than the previous list file.
+                        ' Reset on every pass so that the previous list file is never carried
+                        ' over; a file that fails to open is skipped.
                         tempproject = ObjProject
                         Writeoutdebugautomationint("8 - file: " & CStr(m), ObjMilestones)
                         refreshmultifile = refreshmultifilenames(m)
@@ -182,6 +182,11 @@ Partial Module MPCRefreshMain
 
                             Logthis2("File listed on refresh file list is missing: " + refreshmultifile, ObjMilestones)
                             answer = MsgBox("File listed on refresh file list is missing: " + refreshmultifile, vbOKCancel)
+                            If answer = 2 Then
+                                CleanupAndEnd(ObjProject, ObjMilestones)
+                                GoTo skipoutoutrefreshlist
+                            End If
+                            Continue For
                         End Try
 
                         MilesSetStatusMessage("Waiting for Microsoft Project.", "", "", ObjMilestones)
