@@ -186,8 +186,8 @@ Partial Module MPCRefreshMain
             If InStr(refreshsplitnames(0), "SERVERL") > 0 Then iProjectServerList = 1
             If iProjectServerList = 1 Then
                 ' In the server-list layout entry 0 is not parsed. Entries 1 through
-                ' numberofrefreshfiles-1 go into the slots with the same index.
-                For i = 2 To numberofrefreshfiles
+                ' numberofrefreshfiles go into the slots with the same index.
+                For i = 2 To numberofrefreshfiles + 1
                     RestOfString = refreshsplitnames(i - 1)
                     refreshmultispaces = Len(RestOfString)
                     StartPos = InStr(RestOfString, ">")
