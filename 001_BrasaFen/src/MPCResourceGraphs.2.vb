@@ -29,7 +29,7 @@ Partial Module MPCResourceGraphs
         currentrow = 0
         MPCMain.errortext = "start"
         'test is ms project is in Gantt view
-        pos = InStr(1, ObjProject.CurrentView, "gantt")
+        pos = InStr(1, ObjProject.CurrentView, "gantt", CompareMethod.Text)
         Try
             If pos < 1 Then
                 MPCWizFns.ApplyAGanttView(ObjProject, ObjMilestones)
