@@ -462,6 +462,12 @@ Namespace Microsoft.Office.Interop.MSProject
             End Get
         End Property
 
+        Public ReadOnly Property UniqueID(Index As Integer) As Task
+            Get
+                Return _list.First(Function(t) t.UniqueID = Index)
+            End Get
+        End Property
+
         ''' <summary>Appends a task starting at the project start, one day long.</summary>
         Public Function Add(Optional Name As Object = Nothing, Optional Before As Object = Nothing) As Task
             Dim p As Project = If(_proj, Me.Application.ActiveProject)

@@ -105,7 +105,7 @@ Partial Module MPCResourceGraphs
                         If ObjProject.ResourcePoolName <> ObjProject.FullName Then
                             TS = ObjProject.Tasks(taskid)
                         Else
-                            TS = ObjProject.Tasks(taskuniqueid)
+                            TS = ObjProject.Tasks.UniqueID(taskuniqueid)
                         End If
                         If FinishSymbolTextLine1 <> "none" Then
                             colvalue = GetTaskValue(TS, FinishSymbolTextLine1, ObjProject, ObjMilestones)
