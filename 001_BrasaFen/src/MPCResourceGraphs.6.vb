@@ -239,7 +239,7 @@ DONTSETTHEM:
 
                 ' Str puts a leading space before a positive number, so ID 12 is written as " 12".
                 ' A task that throws is skipped without logging.
-                a.Write(Str(TS.UniqueID) & "," & TS.Name)
+                a.Write(Str(TS.UniqueID) & "," & TS.Name & vbCrLf)
 
                 If TS.UniqueID() = 400 Then
 
