@@ -339,6 +339,12 @@ Namespace Microsoft.Office.Interop.MSProject
                 Return mHoursPerDay
             End Get
         End Property
+        Friend mHoursPerWeek As Double = 40
+        Public ReadOnly Property HoursPerWeek As Double
+            Get
+                Return mHoursPerWeek
+            End Get
+        End Property
         Friend mDefaultStartTime As Object = #8:00:00 AM#
         Public ReadOnly Property DefaultStartTime As Object
             Get

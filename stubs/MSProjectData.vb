@@ -344,6 +344,7 @@ Namespace Microsoft.Office.Interop.MSProject
             s = V(root, "StatusDate") : If s IsNot Nothing Then p.mStatusDate = Dt(s)
             s = V(root, "CurrentDate") : If s IsNot Nothing Then p.mCurrentDate = Dt(s)
             s = V(root, "MinutesPerDay") : If s IsNot Nothing Then p.mHoursPerDay = Num(s) / 60
+            s = V(root, "MinutesPerWeek") : If s IsNot Nothing Then p.mHoursPerWeek = Num(s) / 60
             s = V(root, "DurationFormat") : If s IsNot Nothing Then p.DefaultDurationUnits = CType(CInt(s), PjUnit)
             s = V(root, "WorkFormat") : If s IsNot Nothing Then p.mDefaultWorkUnits = CType(1 + 2 * CInt(s), PjUnit)
             s = V(root, "DefaultStartTime") : If s IsNot Nothing Then p.mDefaultStartTime = Date.MinValue.Add(TimeSpan.Parse(s))

@@ -18,7 +18,7 @@ Partial Module MPCResourceGraphs
             ' DateDiff with "d" counts day boundaries, so a finish before the start gives a
             ' negative span.
             datenumx = DateDiff("d", MPCMain.ProjectStartDate, MPCMain.ProjectFinishDate)
-            If datenumx < 30 Then datenumx = 1250
+            If datenumx < 0 Then datenumx = 1250
             ' Thresholds are in days: under 66 is daily, under 365 weekly, under 1250 monthly, and
             ' anything else yearly.
             If datenumx < 66 Then
@@ -74,7 +74,11 @@ Partial Module MPCResourceGraphs
                 ' In every unit case, a flagx of 2 returns the bare number without a unit suffix.
                 Case 3
                     'minutes
-                    GetWorkString = minutesin & " m"
+                    If flagx <> 2 Then
+                        GetWorkString = minutesin & " m"
+                    Else
+                        GetWorkString = minutesin
+                    End If
                     flagy = True
                 Case 5
                     'hours
@@ -102,11 +106,11 @@ Partial Module MPCResourceGraphs
                 Case 9
                     ' weeks
                     If flagx <> 2 Then
-                        convx = minutesin / 60 / MPCMain.HoursPerDay
+                        convx = minutesin / 60 / ObjProject.HoursPerWeek
                         convx = Round(convx, 2)
                         GetWorkString = convx & " w"
                     Else
-                        convx = minutesin / 60 / MPCMain.HoursPerDay
+                        convx = minutesin / 60 / ObjProject.HoursPerWeek
                         convx = Round(convx, 2)
                         GetWorkString = convx
                     End If
@@ -148,7 +152,7 @@ Partial Module MPCResourceGraphs
             If MPCMain.msprojectversion < 10 Or taskuniqueid < 0 Then
                 GetWBSString = ObjProject.Tasks.Item(taskid).WBS
             Else
-                GetWBSString = ObjProject.Tasks(taskuniqueid).WBS
+                GetWBSString = ObjProject.Tasks.UniqueID(taskuniqueid).WBS
             End If
 
         Catch ex As Exception
