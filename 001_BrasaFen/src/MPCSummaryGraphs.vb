@@ -26,19 +26,20 @@ Module MPCSummaryGraphs
     ''' error.
     ''' </summary>
     Public Function Getrowlastdate(ByVal rownumber As Integer, ByVal ObjMilestones As Object) As Date
-        Dim tempdate2, lastdate As Date
+        Dim tempdate2, lastdate, latestraw As Date
         Dim numsymbols, isymbol As Integer
         lastdate = ProjectStartDate
+        latestraw = ProjectStartDate
         Try
             numsymbols = SmartStringToInt(ObjMilestones.getnumberofsymbolsinline(rownumber), 1)
             If numsymbols > 0 Then
                 For isymbol = 1 To numsymbols
                     tempdate2 = ObjMilestones.getsymbolproperty(rownumber, isymbol, "date")
-                    ' DateDiff below zero means tempdate2 is after lastdate. Later symbols are
-                    ' compared with the padded value, so symbols on 1 and 10 March give 21 March,
-                    ' because 10 March is not after 21 March.
-                    If DateDiff("d", tempdate2, lastdate) < 0 Then
-                        lastdate = tempdate2
+                    ' DateDiff below zero means tempdate2 is after latestraw. Later symbols are
+                    ' compared with the unpadded latest date, so symbols on 1 and 10 March give
+                    ' 30 March.
+                    If DateDiff("d", tempdate2, latestraw) < 0 Then
+                        latestraw = tempdate2
                         lastdate = DateAdd("d", 20, tempdate2)
                     End If
                 Next
@@ -114,9 +115,8 @@ Module MPCSummaryGraphs
         ' A schedule height of 10 with row height 0.5 gives 20 lines.
         newlines = SmarterC1INT(contentheight / rowheight)
         If WhichMain <> "customtemplate" Then
-            ' This passes the LinesPerPage value from before this call. The newly computed count
-            ' is stored only on the next line, so the chart receives it on a later call.
-            ObjMilestones.setlinesperpage(LinesPerPage)
+            ' This passes the newly computed count. It is stored in LinesPerPage on the next line.
+            ObjMilestones.setlinesperpage(newlines)
         End If
         LinesPerPage = newlines
         ObjMilestones.setglobalsymbolsize(0.5)
@@ -153,7 +153,7 @@ Module MPCSummaryGraphs
         End If
         newlines = SmarterC1INT(contentheight / rowheight)
         If WhichMain <> "customtemplate" Then
-            ObjMilestones.setlinesperpage(LinesPerPage)
+            ObjMilestones.setlinesperpage(newlines)
         End If
         LinesPerPage = newlines
         ObjMilestones.setglobalsymbolsize(0.5)
