@@ -143,7 +143,7 @@ Partial Module MPCTasks
                 Catch ex As Exception
 
                     If ObjTask Is Nothing Then GoTo addtobar
-                    If Not CBool(ObjTask.Parent) And ObjTask.Subproject = "" Then
+                    If ObjTask.Parent Is Nothing And ObjTask.Subproject = "" Then
                         projno = 1
                     Else
                         If ObjTask.Subproject > "" Then
@@ -349,7 +349,7 @@ Finish:
                         Logerrormessage("E2", "PutOutUnstartedTasks")
                     End Try
                     If ObjTask Is Nothing Then GoTo addtobar
-                    If Not CBool(ObjTask.Parent) And ObjTask.Subproject = "" Then
+                    If ObjTask.Parent Is Nothing And ObjTask.Subproject = "" Then
                         projno = 1
                     Else
                         If ObjTask.Subproject > "" Then
