@@ -151,7 +151,6 @@ Public Sub PutOutSingleTask(ByRef tsk As Task, ByRef taskno As Integer, ByVal Ob
                 Else
                     ObjMilestones.putcell(currenttask, 3, Format(Math.Abs(tsk.SV), "$#,##0.00;($#,##0.00)"))
                 End If
-                ObjMilestones.putcell(currenttask, 3, Format(tsk.SV, "$#,##0.00;($#,##0.00)"))
             Catch ex As Exception
                 Logerrormessage("E2", "putoutsingletask")
                 GoTo FinishUp
