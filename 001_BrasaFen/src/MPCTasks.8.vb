@@ -101,9 +101,9 @@ Partial Module MPCTasks
                         .setsymbolproperty(starttask, tsstartfromsymbol, "VerticalConnectionSymbolIndex", tsstarttosymbol, which)
 
                         If icriticaltasksRed = 1 Then
-                            .setsymbolproperty(starttask, tfstartfromsymbol, "VerticalConnectorType", 2)
+                            .setsymbolproperty(starttask, tsstartfromsymbol, "VerticalConnectorType", 2)
                         Else
-                            .setsymbolproperty(starttask, tfstartfromsymbol, "VerticalConnectorType", 3)
+                            .setsymbolproperty(starttask, tsstartfromsymbol, "VerticalConnectorType", 3)
 
                         End If
 
@@ -118,9 +118,9 @@ Partial Module MPCTasks
                         .setsymbolproperty(starttask, tsstartfromsymbol, "VerticalConnectionLineIndex", targettask, which)
                         .setsymbolproperty(starttask, tsstartfromsymbol, "VerticalConnectionSymbolIndex", tfstarttosymbol, which)
                         If icriticaltasksRed = 1 Then
-                            .setsymbolproperty(starttask, tfstartfromsymbol, "VerticalConnectorType", 2)
+                            .setsymbolproperty(starttask, tsstartfromsymbol, "VerticalConnectorType", 2)
                         Else
-                            .setsymbolproperty(starttask, tfstartfromsymbol, "VerticalConnectorType", 4)
+                            .setsymbolproperty(starttask, tsstartfromsymbol, "VerticalConnectorType", 4)
                         End If
                     Case 4
             '#  SSm  7
