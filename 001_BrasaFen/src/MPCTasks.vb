@@ -342,7 +342,7 @@ SubprojectFromTask:
                 GoTo BlankRow
             End If
 
-            If Not CBool(objtask.Parent) And objtask.Subproject = "" Then
+            If objtask.Parent Is Nothing And objtask.Subproject = "" Then
                 i = 1
             Else
 
