@@ -77,14 +77,14 @@ Partial Module MPCWizFns
         Return twp
     End Function
     ''' <summary>
-    ''' Returns True as soon as IsDate accepts the string. Strings that IsDate rejects go through
+    ''' When IsDate accepts the string, returns whether its year is between 1800 and 3333. Strings that IsDate rejects go through
     ''' the checks below, and any such string that gets past them still returns True.
     ''' </summary>
     Public Function SmarterIsDate(ByVal indate As String, ByVal ObjMilestones As Object) As Boolean
         Dim twb As String
         SmarterIsDate = True
         If IsDate(indate) Then
-            SmarterIsDate = True
+            SmarterIsDate = Not (DatePart("yyyy", indate) < 1800 Or DatePart("yyyy", indate) > 3333)
             Exit Function
         End If
         Try

@@ -1267,7 +1267,7 @@ getcoreinfo:
         Dim validdate As Boolean
         validdate = True
         If IsDate(indate) Then
-            validdate = True
+            validdate = Not (DatePart("yyyy", indate) < 1800 Or DatePart("yyyy", indate) > 3333)
         Else
             Try
                 If indate = "na" Or indate = "NA" Or indate = "" Or Len(indate) < 7 Then
