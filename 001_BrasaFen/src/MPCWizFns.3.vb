@@ -392,7 +392,7 @@ Partial Module MPCWizFns
             Case 17
                 If pagesizey = 11 Then Getpagedimensionsfromsize = "Ansi B(17 by 11 in)"
             Case 22
-                If pagesizey = 27 Then Getpagedimensionsfromsize = "Ansi C(22 by 27 in)"
+                If pagesizey = 17 Then Getpagedimensionsfromsize = "Ansi C(22 by 17 in)"
             Case 34
                 If pagesizey = 22 Then Getpagedimensionsfromsize = "Ansi D(34 by 22 in)"
             Case 44
@@ -402,7 +402,7 @@ Partial Module MPCWizFns
             Case 16.53
                 If pagesizey = 11.69 Then Getpagedimensionsfromsize = "A3(42 by 29.7 cm)"
             Case 23.38
-                If pagesizey = 16.93 Then Getpagedimensionsfromsize = "A2(59.4 by 43 cm)"
+                If pagesizey = 16.53 Then Getpagedimensionsfromsize = "A2(59.4 by 42 cm)"
             Case 33.11
                 If pagesizey = 23.38 Then Getpagedimensionsfromsize = "A1(84.1 by 59.4 cm)"
             Case 46.46
