@@ -127,8 +127,8 @@ Partial Module MPCWizFns
             Settoolboxsymbolproperty(11, "type", BaselineSummaryStartShape(WhichSymbologyToolbox), ObjMilestones)
             Settoolboxsymbolproperty(12, "type", Baselinesummaryfinishshape(WhichSymbologyToolbox), ObjMilestones)
             If baselinesummarysymbollineColor(WhichSymbologyToolbox) > -1 Then
-                Settoolboxsymbolcolor(11, "fillcolor", baselinesummarysymbollineColor(WhichSymbologyToolbox), ObjMilestones)
-                Settoolboxsymbolcolor(12, "fillcolor", baselinesummarysymbollineColor(WhichSymbologyToolbox), ObjMilestones)
+                Settoolboxsymbolcolor(11, "outlinecolor", baselinesummarysymbollineColor(WhichSymbologyToolbox), ObjMilestones)
+                Settoolboxsymbolcolor(12, "outlinecolor", baselinesummarysymbollineColor(WhichSymbologyToolbox), ObjMilestones)
             End If
             ' This baseline summary connector uses > -1 rather than > 0 for its fill pattern, line
             ' pattern and shape. A value of 0 is therefore applied to it.

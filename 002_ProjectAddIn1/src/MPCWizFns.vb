@@ -871,13 +871,13 @@ getcoreinfo:
                 startingindex = 12
                 property2 = "type"
                 Settoolboxsymbolproperty(startingindex, property2, Baselinesummaryfinishshape(WhichSymbologyToolbox))
-                ' The line-colour array feeds the fill of symbols 11 and 12.
+                ' The line-colour array feeds the outline of symbols 11 and 12.
                 If baselinesummarysymbollineColor(WhichSymbologyToolbox) > -1 Then
                     startingindex = 11
-                    property2 = "fillcolor"
+                    property2 = "outlinecolor"
                     Settoolboxsymbolcolor(startingindex, property2, baselinesummarysymbollineColor(WhichSymbologyToolbox))
                     startingindex = 12
-                    property2 = "fillcolor"
+                    property2 = "outlinecolor"
                     Settoolboxsymbolcolor(startingindex, property2, baselinesummarysymbollineColor(WhichSymbologyToolbox))
                 End If
 
