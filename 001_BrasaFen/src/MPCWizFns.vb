@@ -63,7 +63,7 @@ Partial Module MPCWizFns
     ''' <summary>
     ''' Splits notes longer than 140 characters into 140-character pieces, each ending in vbCrLf,
     ''' including the last piece. Notes of 140 characters or fewer come back unchanged. For example,
-    ''' 300 characters gives 300/140 = 2.14, plus 0.5 rounds to 3 pieces: characters 1-140, 141-280
+    ''' 300 characters gives 300/140 = 2.14, rounded up to 3 pieces: characters 1-140, 141-280
     ''' and 281-300.
     ''' </summary>
     Function Fixupsymbolnote(ByVal symbolnotetoconvert As String) As String
@@ -84,9 +84,8 @@ Partial Module MPCWizFns
             If numofchars > 140 Then
                 Fixupsymbolnote = ""
                 numloops = numofchars / 140
-                ' Adding 0.5 before rounding turns the piece count into a ceiling for typical
-                ' lengths.
-                lastloop = CInt(Math.Round(CSng(numloops + 0.5)))
+                ' Rounding up gives the piece count.
+                lastloop = CInt(Math.Ceiling(numloops))
                 For loopcounter = 1 To lastloop
                     If loopcounter = lastloop Then
                         ' On the last pass this holds the count of characters left, not a start
