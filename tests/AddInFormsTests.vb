@@ -92,6 +92,24 @@ Public Class AddInFormsTests
     ''' columns is widened to the columns plus 3 inches.
     ''' </summary>
     <Fact>
+    Public Sub EnterpriseFieldsFoundAreListedOnceAfterTheOthers()
+        KeepingTheSettings(
+            Sub()
+                StartAddIn()
+                ' Two fields found on the server: slots 0 and 1, the count being the last slot.
+                MPCWizMain.enterprisefields(0) = "Region"
+                MPCWizMain.enterprisefields(1) = "Phase code"
+                MPCWizMain.enterprisefieldcount = 1
+                Dim page As New FormGetEnterpriseFieldsStatus
+                page.Show()
+                page.WIZFINISHBUTTON.PerformClick()
+                Dim fields As ArrayList = CommonFunctions1.getarraylist()
+                Assert.Equal({"------Enterprise------", "Region", "Phase code"}, fields.Cast(Of String)().Skip(fields.Count - 3))
+                page.Dispose()
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PaperSizeGivesThePageSizeTheEngineReads()
         KeepingTheSettings(
             Sub()

@@ -316,7 +316,7 @@ Partial Public Module CommonFunctions1
             ' it takes a position like any field name.
             arr.Add("------Enterprise------")
 
-            For i As Integer = 0 To MPCWizMain.enterprisefieldcount
+            For i As Integer = 1 To MPCWizMain.enterprisefieldcount
                 arr.Add(MPCWizMain.enterprisefields(i))
             Next
         End If
