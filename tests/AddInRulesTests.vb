@@ -16,7 +16,8 @@ Public Class AddInRulesTests
     <InlineData("3.14159 days", 3.14)>
     <InlineData("12.5", 12.5)>
     <InlineData("7.", 7.0)>
-    <InlineData("3 days", -1.0)>
+    <InlineData("3 days", 3.0)>
+    <InlineData("days", -1.0)>
     Public Sub SmartstringtodoubleKeepsTwoDecimalsAndGivesMinusOneOnText(ByVal text As String, ByVal expected As Double)
         Assert.Equal(expected, CommonFunctions1.Smartstringtodouble(text), 6)
     End Sub

@@ -189,7 +189,7 @@ Public Class BrasaFenSettingsTests
     <InlineData("3.14159 days", "en-US", 3.14)>
     <InlineData("7.", "en-US", 7.0)>
     <InlineData("2.5", "de-DE", 2.5)>
-    <InlineData("3 days", "en-US", -1.0)>
+    <InlineData("3 days", "en-US", 3.0)>
     Public Sub SmartstringtodoubleKeepsTwoDecimalsWhateverTheCulture(ByVal text As String, ByVal culture As String, ByVal expected As Double)
         Dim before = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(culture)

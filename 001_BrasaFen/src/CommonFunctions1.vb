@@ -76,12 +76,15 @@ Module CommonFunctions1
             fnname = "smartstringtodouble"
 
             instring = instringx
-            ' Only the first "." is considered. With no dot the text goes to CDbl as it is, so "3
-            ' days" fails and returns -1.
+            ' Only the first "." is considered. With no dot, trailing text is dropped until the
+            ' rest is numeric, so "3 days" gives 3.
             nindex = InStr(instringx, ".")
 
             If nindex = 0 Then
-                'nothing to do
+                'drop trailing text such as a unit
+                Do While Len(instring) > 0 AndAlso Not IsNumeric(instring)
+                    instring = Microsoft.VisualBasic.Left(instring, Len(instring) - 1)
+                Loop
 
             Else
                 nindex = InStr(instringx, ".")

@@ -153,10 +153,10 @@ Partial Public Module CommonFunctions1
                 nlengthresult = symbolnotelength / 140
 
                 Dim ndeterminearrowindex As Integer
-                ' Rounds len/140 + 0.5 to get the chunk count. For a 300-character note, 300/140 +
-                ' 0.5 = 2.64, which gives 3 chunks of 140, 140 and 20 characters. Math.Round
-                ' rounds halves to even, so a 280-character note gives 2.5 and 2 chunks.
-                Dim x As Double = Math.Round(CType(nlengthresult + 0.5, Single))
+                ' Rounds len/140 up to get the chunk count. For a 300-character note, 300/140 =
+                ' 2.14, which gives 3 chunks of 140, 140 and 20 characters. A 280-character note
+                ' gives exactly 2 chunks.
+                Dim x As Double = Math.Ceiling(nlengthresult)
                 Dim nCount As Integer = CInt(x)
 
                 For index As Integer = 1 To nCount
@@ -417,12 +417,15 @@ Partial Public Module CommonFunctions1
             fnname = "smartstringtodouble"
 
             instring = instringx
-            ' Only the first "." is considered. With no dot the text goes to CDbl as it is, so "3
-            ' days" fails and returns -1.
+            ' Only the first "." is considered. With no dot, trailing text is dropped until the
+            ' rest is numeric, so "3 days" gives 3.
             nindex = InStr(instringx, ".")
 
             If nindex = 0 Then
-                'nothing to do
+                'drop trailing text such as a unit
+                Do While Len(instring) > 0 AndAlso Not IsNumeric(instring)
+                    instring = Microsoft.VisualBasic.Left(instring, Len(instring) - 1)
+                Loop
 
             Else
                 nindex = InStr(instringx, ".")
@@ -566,9 +569,8 @@ Partial Public Module CommonFunctions1
 
         mycombo.Items.Clear()
 
-        ' Reads item 1, so the list needs at least two entries or this throws before the combo is
-        ' filled.
-        showmessage("item in the list" & TheMasterList(1))
+        ' Reads item 1 only when the list has at least two entries.
+        If listcount > 1 Then showmessage("item in the list" & TheMasterList(1))
 
 
         ' Entry 0 of the master list is never shown. "none" takes its place and items 1 onward
