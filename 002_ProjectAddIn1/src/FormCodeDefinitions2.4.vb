@@ -238,7 +238,9 @@ Partial Public Class FormCodeDefinitions2
             ' Image.FromFile keeps the bitmap file locked for as long as the returned image is
             ' alive. A missing file or a bad index raises here, is only logged, and leaves the
             ' previous preview on screen.
+            Dim oldImage As Image = PICComboRow1.Image
             PICComboRow1.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox1_ValueChanged")
         End Try
@@ -250,9 +252,9 @@ Partial Public Class FormCodeDefinitions2
             If Not bFormCodedSelect2Initialized Then Exit Sub
             ' Row 2's preview is loaded from UPDOWNToolbox2's own value.
             Toolbox_Row = CInt(UPDOWNToolbox2.Value)
+            Dim oldImage As Image = PICComboRow2.Image
             PICComboRow2.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            Toolbox_Row = CInt(UPDOWNToolbox1.Value)
-            PICComboRow1.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox2_ValueChanged")
         End Try
@@ -263,7 +265,9 @@ Partial Public Class FormCodeDefinitions2
         Try
             If Not bFormCodedSelect2Initialized Then Exit Sub
             Toolbox_Row = CInt(UPDOWNToolbox3.Value)
+            Dim oldImage As Image = PICComboRow3.Image
             PICComboRow3.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox3_ValueChanged")
         End Try
@@ -274,7 +278,9 @@ Partial Public Class FormCodeDefinitions2
         Try
             If Not bFormCodedSelect2Initialized Then Exit Sub
             Toolbox_Row = CInt(UPDOWNToolbox4.Value)
+            Dim oldImage As Image = PICComboRow4.Image
             PICComboRow4.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox4_ValueChanged")
         End Try
@@ -285,7 +291,9 @@ Partial Public Class FormCodeDefinitions2
         Try
             If Not bFormCodedSelect2Initialized Then Exit Sub
             Toolbox_Row = CInt(UPDOWNToolbox5.Value)
+            Dim oldImage As Image = PICComboRow5.Image
             PICComboRow5.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox5_ValueChanged")
         End Try
@@ -296,7 +304,9 @@ Partial Public Class FormCodeDefinitions2
         Try
             If Not bFormCodedSelect2Initialized Then Exit Sub
             Toolbox_Row = CInt(UPDOWNToolbox6.Value)
+            Dim oldImage As Image = PICComboRow6.Image
             PICComboRow6.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox6_ValueChanged")
         End Try
@@ -307,7 +317,9 @@ Partial Public Class FormCodeDefinitions2
         Try
             If Not bFormCodedSelect2Initialized Then Exit Sub
             Toolbox_Row = CInt(UPDOWNToolbox7.Value)
+            Dim oldImage As Image = PICComboRow7.Image
             PICComboRow7.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox7_ValueChanged")
         End Try
@@ -318,7 +330,9 @@ Partial Public Class FormCodeDefinitions2
         Try
             If Not bFormCodedSelect2Initialized Then Exit Sub
             Toolbox_Row = CInt(UPDOWNToolbox8.Value)
+            Dim oldImage As Image = PICComboRow8.Image
             PICComboRow8.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox8_ValueChanged")
         End Try
@@ -329,7 +343,9 @@ Partial Public Class FormCodeDefinitions2
         Try
             If Not bFormCodedSelect2Initialized Then Exit Sub
             Toolbox_Row = CInt(UPDOWNToolbox9.Value)
+            Dim oldImage As Image = PICComboRow9.Image
             PICComboRow9.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox9_ValueChanged")
         End Try
@@ -340,7 +356,9 @@ Partial Public Class FormCodeDefinitions2
         Try
             If Not bFormCodedSelect2Initialized Then Exit Sub
             Toolbox_Row = CInt(UPDOWNToolbox10.Value)
+            Dim oldImage As Image = PICComboRow10.Image
             PICComboRow10.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox10_ValueChanged")
         End Try
@@ -351,7 +369,9 @@ Partial Public Class FormCodeDefinitions2
         Try
             If Not bFormCodedSelect2Initialized Then Exit Sub
             Toolbox_Row = CInt(UPDOWNToolbox11.Value)
+            Dim oldImage As Image = PICComboRow11.Image
             PICComboRow11.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox11_ValueChanged")
         End Try
@@ -362,7 +382,9 @@ Partial Public Class FormCodeDefinitions2
         Try
             If Not bFormCodedSelect2Initialized Then Exit Sub
             Toolbox_Row = CInt(UPDOWNToolbox12.Value)
+            Dim oldImage As Image = PICComboRow12.Image
             PICComboRow12.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox12_ValueChanged")
         End Try
@@ -373,7 +395,9 @@ Partial Public Class FormCodeDefinitions2
         Try
             If Not bFormCodedSelect2Initialized Then Exit Sub
             Toolbox_Row = CInt(UPDOWNToolbox13.Value)
+            Dim oldImage As Image = PICComboRow13.Image
             PICComboRow13.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox13_ValueChanged")
         End Try
@@ -384,7 +408,9 @@ Partial Public Class FormCodeDefinitions2
         Try
             If Not bFormCodedSelect2Initialized Then Exit Sub
             Toolbox_Row = CInt(UPDOWNToolbox14.Value)
+            Dim oldImage As Image = PICComboRow14.Image
             PICComboRow14.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox14_ValueChanged")
         End Try
@@ -395,7 +421,9 @@ Partial Public Class FormCodeDefinitions2
         Try
             If Not bFormCodedSelect2Initialized Then Exit Sub
             Toolbox_Row = CInt(UPDOWNToolbox15.Value)
+            Dim oldImage As Image = PICComboRow15.Image
             PICComboRow15.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox15_ValueChanged")
         End Try
