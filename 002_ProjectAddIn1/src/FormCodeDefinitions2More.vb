@@ -191,7 +191,9 @@ Public Class FormCodeDefinitions2More
             ' Image.FromFile keeps the file open for as long as the Image exists. A missing file
             ' or an unreadable image throws, and the catch below then leaves the previous picture
             ' in place.
+            Dim previousImage As Image = PICComboRow16.Image
             PICComboRow16.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If previousImage IsNot Nothing Then previousImage.Dispose()
         Catch ex As Exception
             ' The exception is logged and swallowed, so a bad preview never stops the wizard. The
             ' second argument is the text that identifies this handler in the log.
@@ -208,7 +210,9 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox17.Value)
+            Dim previousImage As Image = PICComboRow17.Image
             PICComboRow17.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If previousImage IsNot Nothing Then previousImage.Dispose()
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox17_ValueChanged")
         End Try
@@ -223,7 +227,9 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox18.Value)
+            Dim previousImage As Image = PICComboRow18.Image
             PICComboRow18.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If previousImage IsNot Nothing Then previousImage.Dispose()
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox18_ValueChanged")
         End Try
@@ -238,7 +244,9 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox19.Value)
+            Dim previousImage As Image = PICComboRow19.Image
             PICComboRow19.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If previousImage IsNot Nothing Then previousImage.Dispose()
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox19_ValueChanged")
         End Try
@@ -253,7 +261,9 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox20.Value)
+            Dim previousImage As Image = PICComboRow20.Image
             PICComboRow20.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If previousImage IsNot Nothing Then previousImage.Dispose()
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox20_ValueChanged")
         End Try
@@ -268,7 +278,9 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox21.Value)
+            Dim previousImage As Image = PICComboRow21.Image
             PICComboRow21.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If previousImage IsNot Nothing Then previousImage.Dispose()
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox21_ValueChanged")
         End Try
@@ -283,7 +295,9 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox22.Value)
+            Dim previousImage As Image = PICComboRow22.Image
             PICComboRow22.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If previousImage IsNot Nothing Then previousImage.Dispose()
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox22_ValueChanged")
         End Try
@@ -298,7 +312,9 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox23.Value)
+            Dim previousImage As Image = PICComboRow23.Image
             PICComboRow23.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If previousImage IsNot Nothing Then previousImage.Dispose()
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox23_ValueChanged")
         End Try
@@ -313,7 +329,9 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox24.Value)
+            Dim previousImage As Image = PICComboRow24.Image
             PICComboRow24.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If previousImage IsNot Nothing Then previousImage.Dispose()
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox24_ValueChanged")
         End Try
@@ -328,7 +346,9 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox25.Value)
+            Dim previousImage As Image = PICComboRow25.Image
             PICComboRow25.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If previousImage IsNot Nothing Then previousImage.Dispose()
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox25_ValueChanged")
         End Try
@@ -343,7 +363,9 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox26.Value)
+            Dim previousImage As Image = PICComboRow26.Image
             PICComboRow26.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If previousImage IsNot Nothing Then previousImage.Dispose()
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox26_ValueChanged")
         End Try
@@ -358,7 +380,9 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox27.Value)
+            Dim previousImage As Image = PICComboRow27.Image
             PICComboRow27.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If previousImage IsNot Nothing Then previousImage.Dispose()
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox27_ValueChanged")
         End Try
@@ -373,7 +397,9 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox28.Value)
+            Dim previousImage As Image = PICComboRow28.Image
             PICComboRow28.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If previousImage IsNot Nothing Then previousImage.Dispose()
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox28_ValueChanged")
         End Try
@@ -388,7 +414,9 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox29.Value)
+            Dim previousImage As Image = PICComboRow29.Image
             PICComboRow29.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If previousImage IsNot Nothing Then previousImage.Dispose()
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox29_ValueChanged")
         End Try
@@ -403,7 +431,9 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox30.Value)
+            Dim previousImage As Image = PICComboRow30.Image
             PICComboRow30.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            If previousImage IsNot Nothing Then previousImage.Dispose()
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox30_ValueChanged")
         End Try
