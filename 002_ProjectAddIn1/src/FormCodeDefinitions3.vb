@@ -219,6 +219,7 @@ Public Class FormCodeDefinitions3
 
     Private Sub SetcontrolsforCodedDefinition3()
         Try
+            If FormCodeDefinitions3Morex Is Nothing Then FormCodeDefinitions3Morex = New FormCodeDefinitions3More()
 
             TBcodedcode1.Text = codedcode(1)
             TBcodedcode2.Text = codedcode(2)
@@ -445,6 +446,7 @@ Public Class FormCodeDefinitions3
         TBcodedcode13.Text = ""
         TBcodedcode14.Text = ""
         TBcodedcode15.Text = ""
+        If FormCodeDefinitions3Morex Is Nothing Then FormCodeDefinitions3Morex = New FormCodeDefinitions3More()
         FormCodeDefinitions3Morex.TBcodedcode16.Text = ""
         FormCodeDefinitions3Morex.TBcodedcode17.Text = ""
         FormCodeDefinitions3Morex.TBcodedcode18.Text = ""
@@ -496,41 +498,40 @@ Public Class FormCodeDefinitions3
         SubKeyName = ""
 
         Try
-            ' RGB(255, 255, 255) is 16777215, which is &H00FFFFFF. Color.FromArgb reads the top
-            ' byte as alpha, so each reset button gets white with alpha 0. A later ToArgb then
-            ' stores 16777215, not the -1 that an opaque white gives.
-            BTNColor1.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor2.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor3.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor4.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor5.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor6.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor7.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor8.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor9.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor10.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor11.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor12.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor13.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor14.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor15.BackColor = Color.FromArgb(RGB(255, 255, 255))
+            ' Color.FromArgb with three components sets alpha to 255, so each reset button gets
+            ' opaque white. A later ToArgb then stores -1.
+            BTNColor1.BackColor = Color.FromArgb(255, 255, 255)
+            BTNColor2.BackColor = Color.FromArgb(255, 255, 255)
+            BTNColor3.BackColor = Color.FromArgb(255, 255, 255)
+            BTNColor4.BackColor = Color.FromArgb(255, 255, 255)
+            BTNColor5.BackColor = Color.FromArgb(255, 255, 255)
+            BTNColor6.BackColor = Color.FromArgb(255, 255, 255)
+            BTNColor7.BackColor = Color.FromArgb(255, 255, 255)
+            BTNColor8.BackColor = Color.FromArgb(255, 255, 255)
+            BTNColor9.BackColor = Color.FromArgb(255, 255, 255)
+            BTNColor10.BackColor = Color.FromArgb(255, 255, 255)
+            BTNColor11.BackColor = Color.FromArgb(255, 255, 255)
+            BTNColor12.BackColor = Color.FromArgb(255, 255, 255)
+            BTNColor13.BackColor = Color.FromArgb(255, 255, 255)
+            BTNColor14.BackColor = Color.FromArgb(255, 255, 255)
+            BTNColor15.BackColor = Color.FromArgb(255, 255, 255)
 
             '16 to 30
-            FormCodeDefinitions3Morex.BTNColor16.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3Morex.BTNColor17.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3Morex.BTNColor18.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3Morex.BTNColor19.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3Morex.BTNColor20.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3Morex.BTNColor21.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3Morex.BTNColor22.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3Morex.BTNColor23.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3Morex.BTNColor24.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3Morex.BTNColor25.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3Morex.BTNColor26.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3Morex.BTNColor27.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3Morex.BTNColor28.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3Morex.BTNColor29.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3Morex.BTNColor30.BackColor = Color.FromArgb(RGB(255, 255, 255))
+            FormCodeDefinitions3Morex.BTNColor16.BackColor = Color.FromArgb(255, 255, 255)
+            FormCodeDefinitions3Morex.BTNColor17.BackColor = Color.FromArgb(255, 255, 255)
+            FormCodeDefinitions3Morex.BTNColor18.BackColor = Color.FromArgb(255, 255, 255)
+            FormCodeDefinitions3Morex.BTNColor19.BackColor = Color.FromArgb(255, 255, 255)
+            FormCodeDefinitions3Morex.BTNColor20.BackColor = Color.FromArgb(255, 255, 255)
+            FormCodeDefinitions3Morex.BTNColor21.BackColor = Color.FromArgb(255, 255, 255)
+            FormCodeDefinitions3Morex.BTNColor22.BackColor = Color.FromArgb(255, 255, 255)
+            FormCodeDefinitions3Morex.BTNColor23.BackColor = Color.FromArgb(255, 255, 255)
+            FormCodeDefinitions3Morex.BTNColor24.BackColor = Color.FromArgb(255, 255, 255)
+            FormCodeDefinitions3Morex.BTNColor25.BackColor = Color.FromArgb(255, 255, 255)
+            FormCodeDefinitions3Morex.BTNColor26.BackColor = Color.FromArgb(255, 255, 255)
+            FormCodeDefinitions3Morex.BTNColor27.BackColor = Color.FromArgb(255, 255, 255)
+            FormCodeDefinitions3Morex.BTNColor28.BackColor = Color.FromArgb(255, 255, 255)
+            FormCodeDefinitions3Morex.BTNColor29.BackColor = Color.FromArgb(255, 255, 255)
+            FormCodeDefinitions3Morex.BTNColor30.BackColor = Color.FromArgb(255, 255, 255)
 
             ' The shared code and title arrays are emptied as well as the text boxes, so they
             ' match the cleared controls without waiting for OK.
