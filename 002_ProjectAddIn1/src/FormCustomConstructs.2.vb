@@ -52,8 +52,8 @@ Partial Public Class FormCustomConstructs
     ''' </summary>
     Public Sub SetSymbolProperties()
         ' Any exception, such as a missing bitmap file or a value outside an up-down control's
-        ' range, ends the loading silently. Controls after the failing line keep their earlier
-        ' values.
+        ' range, ends the loading and is logged. Controls after the failing line keep their
+        ' earlier values.
         Try
             ' Only the value 1 ticks the percent-complete box.
             If CCPercentComplete(WhichCustomConstructSymbol) = 1 Then
@@ -62,8 +62,10 @@ Partial Public Class FormCustomConstructs
                 FormCustomConstructsChooseSymbolx.CHKSetPercentComplete.Checked = False
             End If
 
-            ' Image.FromFile keeps the bitmap file open while the image is in use.
-            FormCustomConstructsChooseSymbolx.SymbolImage.Image = Image.FromFile(SymbolBitmapNames(CCSymShape(WhichCustomConstructSymbol)))
+            ' The bitmap is copied into memory, so the file is not kept open.
+            Dim oldImage As Image = FormCustomConstructsChooseSymbolx.SymbolImage.Image
+            FormCustomConstructsChooseSymbolx.SymbolImage.Image = LoadImageCopy(SymbolBitmapNames(CCSymShape(WhichCustomConstructSymbol)))
+            If oldImage IsNot Nothing Then oldImage.Dispose()
             FormCustomConstructsChooseSymbolx.UpdownCustomSymbolShape.Value = CCSymShape(WhichCustomConstructSymbol)
             FormCustomConstructsChooseSymbolx.CBDateField.Text = CCDateField(WhichCustomConstructSymbol)
             FormCustomConstructsChooseSymbolx.CBcustomSymbolText1.Text = CCSymText1(WhichCustomConstructSymbol)
@@ -78,7 +80,7 @@ Partial Public Class FormCustomConstructs
                 FormCustomConstructsChooseSymbolx.UpDownOverrideLevel.Value = CCLevel(WhichCustomConstructSymbol)
             End If
         Catch ex As Exception
-
+            Logerrormessage("E1", "SetSymbolProperties")
         End Try
 
     End Sub
@@ -94,7 +96,7 @@ Partial Public Class FormCustomConstructs
             ' Zero or a negative bar type counts as no connector. The stored value is then set to
             ' 0.
             If index > 0 Then
-                FormCustomConstructsChooseBarx.BTNBar1.Image = Image.FromFile(ConnectorBitmapNames(index))
+                FormCustomConstructsChooseBarx.BTNBar1.Image = LoadImageCopy(ConnectorBitmapNames(index))
                 FormCustomConstructsChooseBarx.RBNoConnector.Checked = False
                 FormCustomConstructsChooseBarx.RBChooseConnector.Checked = True
                 FormCustomConstructsChooseBarx.UPDOWNToolbox1.Value = index
@@ -106,59 +108,65 @@ Partial Public Class FormCustomConstructs
             End If
 
         Catch ex As Exception
-
+            Logerrormessage("E1", "SetConnectorProperties")
         End Try
     End Sub
+
+    Private Function LoadImageCopy(ByVal path As String) As Image
+        Using fileImage As Image = Image.FromFile(path)
+            Return New Bitmap(fileImage)
+        End Using
+    End Function
     ''' <summary>
     ''' The slot number must be set before SetSymbolProperties, because that method reads this slot.
     ''' </summary>
     Private Sub BTNSymbol2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTNSymbol2.Click
         WhichCustomConstructSymbol = 2
-        Call SetSymbolProperties()
 
         If FormCustomConstructsChooseSymbolx Is Nothing Then
             FormCustomConstructsChooseSymbolx = New FormCustomConstructsChooseSymbol()
         End If
+        Call SetSymbolProperties()
         Shownewform(FormCustomConstructsChooseSymbolx, Me)
         Call SetWindowPosSymbol()
     End Sub
 
     Private Sub BTNSymbol3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTNSymbol3.Click
         WhichCustomConstructSymbol = 3
-        Call SetSymbolProperties()
         If FormCustomConstructsChooseSymbolx Is Nothing Then
             FormCustomConstructsChooseSymbolx = New FormCustomConstructsChooseSymbol()
         End If
+        Call SetSymbolProperties()
         Shownewform(FormCustomConstructsChooseSymbolx, Me)
         Call SetWindowPosSymbol()
     End Sub
 
     Private Sub BTNSymbol4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTNSymbol4.Click
         WhichCustomConstructSymbol = 4
-        Call SetSymbolProperties()
         If FormCustomConstructsChooseSymbolx Is Nothing Then
             FormCustomConstructsChooseSymbolx = New FormCustomConstructsChooseSymbol()
         End If
+        Call SetSymbolProperties()
         Shownewform(FormCustomConstructsChooseSymbolx, Me)
         Call SetWindowPosSymbol()
     End Sub
 
     Private Sub BTNSymbol5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTNSymbol5.Click
         WhichCustomConstructSymbol = 5
-        Call SetSymbolProperties()
         If FormCustomConstructsChooseSymbolx Is Nothing Then
             FormCustomConstructsChooseSymbolx = New FormCustomConstructsChooseSymbol()
         End If
+        Call SetSymbolProperties()
         Shownewform(FormCustomConstructsChooseSymbolx, Me)
         Call SetWindowPosSymbol()
     End Sub
 
     Private Sub BTNSymbol6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTNSymbol6.Click
         WhichCustomConstructSymbol = 6
-        Call SetSymbolProperties()
         If FormCustomConstructsChooseSymbolx Is Nothing Then
             FormCustomConstructsChooseSymbolx = New FormCustomConstructsChooseSymbol()
         End If
+        Call SetSymbolProperties()
         Shownewform(FormCustomConstructsChooseSymbolx, Me)
         Me.Hide()
         Call SetWindowPosSymbol()
@@ -166,10 +174,10 @@ Partial Public Class FormCustomConstructs
 
     Private Sub BTNSymbol7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTNSymbol7.Click
         WhichCustomConstructSymbol = 7
-        Call SetSymbolProperties()
         If FormCustomConstructsChooseSymbolx Is Nothing Then
             FormCustomConstructsChooseSymbolx = New FormCustomConstructsChooseSymbol()
         End If
+        Call SetSymbolProperties()
         Shownewform(FormCustomConstructsChooseSymbolx, Me)
         Me.Hide()
         Call SetWindowPosSymbol()

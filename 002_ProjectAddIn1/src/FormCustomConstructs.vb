@@ -80,11 +80,11 @@ Partial Public Class FormCustomConstructs
     Private Sub Symbol1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BTNSymbol1.Click
 
         WhichCustomConstructSymbol = 1
-        SetSymbolProperties()
         ' The chooser is created once and then reused on later clicks.
         If FormCustomConstructsChooseSymbolx Is Nothing Then
             FormCustomConstructsChooseSymbolx = New FormCustomConstructsChooseSymbol()
         End If
+        SetSymbolProperties()
 
         Shownewform(FormCustomConstructsChooseSymbolx, Me)
         ' Positioned after Shownewform, so the offset is applied to the chooser once it has been
