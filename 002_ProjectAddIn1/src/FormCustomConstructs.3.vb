@@ -138,22 +138,24 @@ Partial Public Class FormCustomConstructs
 
         Next i
 
-        ' One Try covers every image load and all of the "none" handling. A failed load skips
-        ' every later step in this block, including hiding the unused slots and setting the date
-        ' texts, and no error is logged.
+        ' The symbol loads, the bar loads and the "none" handling each have their own Try, so a
+        ' failed load does not stop the later steps. No error is logged.
         Try
 
             ' Slot 1 is loaded into BackgroundImage, while slots 2 to 7 use Image. Image.FromFile
             ' keeps each file open until the image is disposed.
-            BTNSymbol1.BackgroundImage = Image.FromFile(MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(1)))
-            BTNSymbol2.Image = Image.FromFile(MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(2)))
-            BTNSymbol3.Image = Image.FromFile(MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(3)))
-            BTNSymbol4.Image = Image.FromFile(MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(4)))
-            BTNSymbol5.Image = Image.FromFile(MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(5)))
-            BTNSymbol6.Image = Image.FromFile(MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(6)))
-            BTNSymbol7.Image = Image.FromFile(MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(7)))
+            BTNSymbol1.BackgroundImage = LoadImageReplacing(BTNSymbol1.BackgroundImage, MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(1)))
+            BTNSymbol2.Image = LoadImageReplacing(BTNSymbol2.Image, MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(2)))
+            BTNSymbol3.Image = LoadImageReplacing(BTNSymbol3.Image, MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(3)))
+            BTNSymbol4.Image = LoadImageReplacing(BTNSymbol4.Image, MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(4)))
+            BTNSymbol5.Image = LoadImageReplacing(BTNSymbol5.Image, MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(5)))
+            BTNSymbol6.Image = LoadImageReplacing(BTNSymbol6.Image, MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(6)))
+            BTNSymbol7.Image = LoadImageReplacing(BTNSymbol7.Image, MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(7)))
+        Catch ex As Exception
 
+        End Try
 
+        Try
             ' Only bar types 1 to 31 load an image. Other nonzero values leave the button's
             ' current image in place.
             If MPCWizMain.CCBarType(1) > 0 And MPCWizMain.CCBarType(1) < 32 Then
@@ -179,6 +181,11 @@ Partial Public Class FormCustomConstructs
             If MPCWizMain.CCBarType(6) > 0 And MPCWizMain.CCBarType(6) < 32 Then
                 BTNBar6.Image = Image.FromFile(MPCWizMain.ConnectorBitmapNames(MPCWizMain.CCBarType(6)))
             End If
+        Catch ex As Exception
+
+        End Try
+
+        Try
 
 
             ' This runs after the loads above, so a bar type of 0 always ends with no image and
@@ -215,7 +222,7 @@ Partial Public Class FormCustomConstructs
             ' kept and its controls stay visible.
             If LCase(MPCWizMain.CCDateField(1)) = "none" Then
                 BTNBar1.Image = Nothing
-                BTNSymbol1.Image = Nothing
+                BTNSymbol1.BackgroundImage = Nothing
                 DateField1.Text = "none"
             Else
                 DateField1.Text = GetFullUpperCaseText(Trim(MPCWizMain.CCDateField(1)), MPCWizMain.CCDateField(1))
@@ -430,6 +437,15 @@ Partial Public Class FormCustomConstructs
 
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Loads an image from a file and disposes the image it replaces.
+    ''' </summary>
+    Private Shared Function LoadImageReplacing(ByVal oldImage As Image, ByVal fileName As String) As Image
+        Dim newImage As Image = Image.FromFile(fileName)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
+        Return newImage
+    End Function
 
     ''' <summary>
     ''' Closing the form takes the same cancel path as the Cancel button.
