@@ -13,7 +13,7 @@ Partial Public Class FormCustomConstructs
         Dim curbarheight As Integer = BTNBar1.Height
         Dim curbarwidth As Integer = BTNBar1.Width
         ' Bitmaps are sized two pixels under the symbol button height, e.g. a 34 px button gives
-        ' 32. After a template load they use the full height instead.
+        ' 32. A template load uses the same size.
         Getcustomsymbolandconnectorbitmapnames(currentheight - 2)
         Getcustomconstructsettings()
         UpdateSymbolsAndBarsCustomConstruct()
@@ -58,7 +58,7 @@ Partial Public Class FormCustomConstructs
                 Dim currentwidth As Integer = BTNSymbol1.Width
                 Dim curbarheight As Integer = BTNBar1.Height
                 Dim curbarwidth As Integer = BTNBar1.Width
-                Getcustomsymbolandconnectorbitmapnames(currentheight)
+                Getcustomsymbolandconnectorbitmapnames(currentheight - 2)
                 ' These two flags are always set together here and cleared together in the Catch,
                 ' so keep them in step.
                 IusingCustomCodedTemplate = 1
