@@ -39,10 +39,10 @@ Public Class FormCustomConstructsChooseBar
             Dim cctype As Integer
             cctype = CCBarType(WhichCustomConstructConnector)
             If cctype > 0 Then
-                ' This sets BackgroundImage rather than Image. When cctype is 1 the spinner
-                ' already holds 1, so setting its Value below raises no ValueChanged, and this
-                ' line is then the only preview.
-                BTNBar1.BackgroundImage = Image.FromFile(ConnectorBitmapNames(cctype))
+                ' This sets the preview Image. When cctype is 1 the spinner already holds 1, so
+                ' setting its Value below raises no ValueChanged, and this line is then the only
+                ' preview.
+                BTNBar1.Image = Image.FromFile(ConnectorBitmapNames(cctype))
                 RBNoConnector.Checked = False
                 RBChooseConnector.Checked = True
                 ' This raises ValueChanged, which reloads the preview, only when cctype differs
@@ -82,7 +82,7 @@ Public Class FormCustomConstructsChooseBar
                     barnumber = 1
                     UPDOWNToolbox1.Value = 1
                 End If
-                BTNBar1.Image = Image.FromFile(ConnectorBitmapNames(barnumber))
+                UPDOWNToolbox1_ValueChanged(UPDOWNToolbox1, EventArgs.Empty)
             End If
 
         Catch ex As Exception
