@@ -30,6 +30,7 @@ Public Class FormCustomConstructsChooseSymbol
         setupcombobox(CBcustomSymbolText2, FieldArrayList)
         setupcombobox(CBcustomSymbolText3, FieldArrayList)
         SymbolImage.Image = Image.FromFile(SymbolBitmapNames(CCSymShape(WhichCustomConstructSymbol)))
+        UpdownCustomSymbolShape.Value = CCSymShape(WhichCustomConstructSymbol)
         CBDateField.Text = CCDateField(WhichCustomConstructSymbol)
         If CCPercentComplete(WhichCustomConstructSymbol) = 1 Then
             CHKSetPercentComplete.Checked = True
@@ -57,9 +58,9 @@ Public Class FormCustomConstructsChooseSymbol
         CBcustomsymbolnote.Text = CCSymbolNote(WhichCustomConstructSymbol)
         CurrentSymbolLevel = CCLevel(WhichCustomConstructSymbol)
 
-        ' The sentinel 6, and any level beyond plus or minus 3, loads with the override unchecked.
+        ' The sentinel 6, and any level beyond plus or minus 5, loads with the override unchecked.
         ' Saving in that state stores 6.
-        If CurrentSymbolLevel > 3 Or CurrentSymbolLevel < -3 Then
+        If CurrentSymbolLevel > 5 Or CurrentSymbolLevel < -5 Then
             CHKoverrideLevel.Checked = False
         Else
             UpDownOverrideLevel.Value = CurrentSymbolLevel
@@ -134,7 +135,9 @@ Public Class FormCustomConstructsChooseSymbol
             ' The designer limits the spinner to 1..64. The value indexes SymbolBitmapNames
             ' directly.
             Dim intx As Integer = Convert.ToInt32(UpdownCustomSymbolShape.Value)
+            Dim oldImage As Image = SymbolImage.Image
             SymbolImage.Image = Image.FromFile(SymbolBitmapNames(intx))
+            If oldImage IsNot Nothing Then oldImage.Dispose()
             textx = OBJMilestonesTemp.gettoolboxsymbolproperty(intx, "Usage")
             textx = "Type: " & textx
             LabelSymbolType.Text = textx
