@@ -6,7 +6,7 @@ Partial Public Class FormOptionalSymbology
     Const HH_HELP_CONTEXT As Integer = &HF
     Public BSymbologyFieldsLoaded As Boolean
 
-    Private Declare Function HtmlHelp Lib "HHCtrl.ocx" Alias "HtmlHelpA" (ByVal hWndCaller As Integer, ByVal pszFile As String, ByVal uCommand As Integer, ByRef dwData As Double) As Integer
+    Private Declare Function HtmlHelp Lib "HHCtrl.ocx" Alias "HtmlHelpA" (ByVal hWndCaller As Integer, ByVal pszFile As String, ByVal uCommand As Integer, ByVal dwData As Integer) As Integer
 
     ''' <summary>
     ''' Copies the combo texts through FixedUpText into the MPCWizMain arrays, then writes every
@@ -185,6 +185,8 @@ Partial Public Class FormOptionalSymbology
         CBganttoptionalSymbolText4.Text = MPCWizMain.ganttoptionalSymbolText(4)
         CBganttoptionalSymbolText5.Text = MPCWizMain.ganttoptionalSymbolText(5)
         CBganttoptionalSymbolText6.Text = MPCWizMain.ganttoptionalSymbolText(6)
+        CBganttoptionalSymbolText7.Text = MPCWizMain.ganttoptionalSymbolText(7)
+        CBganttoptionalSymbolText8.Text = MPCWizMain.ganttoptionalSymbolText(8)
 
         ' Type values outside 1 to 31 are replaced with 10. For example, a stored 0 or 40 becomes
         ' 10.
