@@ -226,9 +226,8 @@ Public Class FormWizardAddText
 
                     If FormWizardCodedMainx Is Nothing Then FormWizardCodedMainx = New FormWizardCodedMain
                     Shownewform(FormWizardCodedMainx, Me)
-                ' Only the literal mode "else" reaches this branch. Modes with no matching case,
-                ' such as "customtemplate", only hide this form.
-                Case "else"
+                ' Any mode with no matching case, such as "customtemplate", reaches this branch.
+                Case Else
                     If FormWizardChartTypesx Is Nothing Then FormWizardChartTypesx = New FormWizardChartTypes
                     Shownewform(FormWizardChartTypesx, Me)
                     ' Hides the form and exits here, so the Hide after the Try is not reached
@@ -251,6 +250,7 @@ Public Class FormWizardAddText
 
     Private Sub NEXTBUTTON_Click(sender As Object, e As EventArgs) Handles NEXTBUTTON.Click
         Getcharttextoptions()
+        updateposition(Me)
         Try
             Getcharttextoptions()
             Select Case LCase(WhichMain)
@@ -291,11 +291,6 @@ Public Class FormWizardAddText
         Catch ex As Exception
             Logerrormessage("E1", "charttext_NextButton_Click")
         End Try
-        ' The layout options form is shown after the Select even when the branch above already
-        ' showed it or an exception was logged.
-        updateposition(Me)
-        If FormWizardScheduleLayoutOptionsx Is Nothing Then FormWizardScheduleLayoutOptionsx = New FormWizardScheduleLayoutOptions
-        Shownewform(FormWizardScheduleLayoutOptionsx, Me)
     End Sub
 
     ''' <summary>
