@@ -19,8 +19,9 @@ Public Class FormWizardChartTitle
         ' A stored value of 1 means the user typed the titles. Any other value means the titles
         ' come from the project.
         iOverrideTitle = Getregistrysettinginteger("ioverridetitle", "1")
-        ' Setting Checked raises the CheckedChanged handlers, so UpdateTitle runs here before the
-        ' text boxes are filled. The UpdateTitle call below repeats it with the filled values.
+        ' Setting Checked raises the CheckedChanged handlers, so UpdateTitle is called here before the
+        ' text boxes are filled and returns at once while the flag is False. The UpdateTitle call
+        ' below applies the filled values.
         If iOverrideTitle = 1 Then
             RBEntered.Checked = True
         Else
@@ -168,6 +169,9 @@ Public Class FormWizardChartTitle
         fnname = "UpdateTitle"
         Dim OBJMilestones
         OBJMilestones = OBJMilestonesTemp
+
+        ' Until Load has filled the text boxes there is nothing to apply.
+        If Not bFormWizardChartTitleInitialized Then Exit Sub
 
         ' For a custom template neither the chart titles nor the preview are touched.
         If WhichMain = "customtemplate" Then Exit Sub
