@@ -139,10 +139,11 @@ Public Class FormWizardChartTypes
                 majortypestring = "gantt"
                 ptemplatename = "basicgantt"
             End If
-            ' CBMinorType is only filled by AddStringsToSubTypesList, which runs after this check.
-            ' When the list is still empty, as on the first Load, this test is False. The saved
-            ' template and category are then replaced by gantt and basicgantt, and the Else branch
-            ' that would persist them is skipped.
+            ' CBMinorType is only filled by AddStringsToSubTypesList, so the list for the saved
+            ' category is built before this check. When the saved template is not in that list,
+            ' the saved template and category are replaced by gantt and basicgantt, and the Else
+            ' branch that would persist them is skipped.
+            AddStringsToSubTypesList()
             If Iscurrenttemplateinthiscategory(ptemplatename) = False Then
                 majortypestring = "gantt"
                 ptemplatename = "basicgantt"
@@ -1057,8 +1058,8 @@ Public Class FormWizardChartTypes
                     CBMajorType.Text = "Dashboard"
 
 
-                Case "graphonschedule"
-                    CBMinorType.Text = "Graph On Schedule  (timephased)"
+                Case "graphonschedule", "graphonschedule(timephased)"
+                    CBMinorType.Text = "Graph On Schedule (timephased)"
                     CBMajorType.Text = "Earned Value"
 
 
@@ -1201,7 +1202,7 @@ Public Class FormWizardChartTypes
 
                 Case "multipleprojectstodolist"
                     CBMinorType.Text = "Multiple Projects To Do List"
-                    CBMajorType.Text = "Resource"
+                    CBMajorType.Text = "Status"
 
                 Case "tasksbyresource"
                     CBMinorType.Text = "Tasks By Resource"
