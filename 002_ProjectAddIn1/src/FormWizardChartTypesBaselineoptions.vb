@@ -127,10 +127,12 @@ Public Class FormWizardChartTypesBaselineoptions
 
         ' now load the template
 
+        Dim sPreviousTemplate As String = ptemplatename
+
         Try
             If iNumberofMultBaselines > 0 Then
                 ptemplatename = "multiplebaselines"
-                ' If this throws, ptemplatename keeps the new value but neither registry setting
+                ' If this throws, ptemplatename is put back and neither registry setting
                 ' is written.
                 Call LoadTemplate2()
 
@@ -140,6 +142,7 @@ Public Class FormWizardChartTypesBaselineoptions
             End If
 
         Catch ex As Exception
+            ptemplatename = sPreviousTemplate
             Call Logerrormessage("E1", "getmultiplebaselinesettings")
 
         End Try
