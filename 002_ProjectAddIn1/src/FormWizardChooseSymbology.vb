@@ -356,7 +356,7 @@ Partial Public Class FormWizardChooseSymbology
     Private Sub FormWizardChooseSymbology_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         CommonFunctions1.bNeedToGetTemplate = True
         CommonFunctions1.bNeedToUpdatePreview = True
-        CommonFunctions1.updatepic(CommonFunctions1.FormWizardSymbologyOptionsx)
+        CommonFunctions1.updatepic(CommonFunctions1.FormWizardChooseSymbologyx)
         CBsymbology.Select()
     End Sub
     Private Sub TXTFinish_Click(sender As Object, e As EventArgs)
