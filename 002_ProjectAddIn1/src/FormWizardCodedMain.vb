@@ -786,8 +786,8 @@ Public Class FormWizardCodedMain
 
     ''' <summary>
     ''' Maps the internal lowercase name to the caption shown in the combo and sets HelpTopicName.
-    ''' birdsonthewire shares the presentation timeline topic. dynamicrollup has no case, so the
-    ''' combo keeps the internal name as its text and HelpTopicName is left unchanged.
+    ''' birdsonthewire shares the presentation timeline topic. dynamicrollup maps to its own
+    ''' caption and Dynamic Rollup topic.
     ''' </summary>
     Sub SetComboboxCaptionTextandHelpTopicsCoded()
         'start setting things up with the major type
@@ -841,7 +841,7 @@ Public Class FormWizardCodedMain
 
             Case "codedsymbolsandbars"
                 CBcodedtype.Text = "Coded Symbols and Bars"
-                HelpTopicName = "Microsoft_Project_Import_ - _Coded_Symbols_and_Bars.htm"
+                HelpTopicName = "Microsoft_Project_Import_-_Coded_Symbols_and_Bars.htm"
 
                 Exit Sub
 
@@ -863,6 +863,11 @@ Public Class FormWizardCodedMain
             Case "codedsymbolswithslips"
                 CBcodedtype.Text = "Coded Symbols With Slips"
                 HelpTopicName = "Microsoft_Project_Import_-_Coded_Symbols_With_Slips.htm"
+                Exit Sub
+
+            Case "dynamicrollup"
+                CBcodedtype.Text = "Dynamic Rollup"
+                HelpTopicName = "Microsoft_Project_Import_-_Coded_Summary_-_Dynamic_Rollup.htm"
 
 
 
