@@ -52,6 +52,7 @@ Public Class FormWizardCodedSymbolsNew
         CBSymbolDatePlacement.Text = codedsymbolsDropDown6
         CBSymbolTextPlacement.Text = codedsymbolsDropDown7
         TBcodedsymbolscolumnheading.Text = codedsymbolscolumnheading
+        CHKcodedsymbolsShowBar.CheckState = CType(codedsymbolsShowBar, CheckState)
         bCodedSymbolsInitialized = True
         CommonFunctions1.updatepic(Me)
     End Sub
