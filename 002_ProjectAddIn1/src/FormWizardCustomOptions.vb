@@ -121,7 +121,7 @@ Public Class FormWizardCustomOptions
                     key = "title3override"
                     Saveregistrysetting(key, title3override)
                 End If
-            Else
+            ElseIf RBfromproject.Checked Then
                 x.settitle1(TBFromProject1.Text)
                 x.settitle2(TBFromProject2.Text)
                 x.settitle3(valueholder)
