@@ -40,9 +40,9 @@ Public Class FormWizardDataGraph2
             MPCWizMain.numberofvaluesetsonDataGraph2 = 0
 
 
-            If Not CBcosttype4.Text = "none" Then MPCWizMain.numberofvaluesetsonDataGraph1 = MPCWizMain.numberofvaluesetsonDataGraph1 + 1
-            If Not CBcosttype5.Text = "none" Then MPCWizMain.numberofvaluesetsonDataGraph1 = MPCWizMain.numberofvaluesetsonDataGraph1 + 1
-            If Not CBcosttype6.Text = "none" Then MPCWizMain.numberofvaluesetsonDataGraph1 = MPCWizMain.numberofvaluesetsonDataGraph1 + 1
+            If Not FormWizardDataGraphsx.CBcosttype1.Text = "none" Then MPCWizMain.numberofvaluesetsonDataGraph1 = MPCWizMain.numberofvaluesetsonDataGraph1 + 1
+            If Not FormWizardDataGraphsx.CBcosttype2.Text = "none" Then MPCWizMain.numberofvaluesetsonDataGraph1 = MPCWizMain.numberofvaluesetsonDataGraph1 + 1
+            If Not FormWizardDataGraphsx.CBcosttype3.Text = "none" Then MPCWizMain.numberofvaluesetsonDataGraph1 = MPCWizMain.numberofvaluesetsonDataGraph1 + 1
 
             ' update graph2 information based on combo boxes
             If Not FormWizardDataGraph2x.CBcosttype4.Text = "none" Then MPCWizMain.numberofvaluesetsonDataGraph2 = MPCWizMain.numberofvaluesetsonDataGraph2 + 1
@@ -62,7 +62,7 @@ Public Class FormWizardDataGraph2
 
             ' Until the initialized flag is set this returns without saving or touching the
             ' template.
-            If Not bDataGraphInitialized Then Exit Sub
+            If Not bDataGraphInitialized OrElse Not bDataGraph2Initialized Then Exit Sub
 
             bNeedtoShowPreview = True
             Call Getdatagraphinfo2()
@@ -286,7 +286,7 @@ Public Class FormWizardDataGraph2
         myTemp = OBJMilestonesTemp
 
         bNeedtoShowPreview = True
-        If Not bDataGraphInitialized Then Exit Sub
+        If Not bDataGraphInitialized OrElse Not bDataGraph2Initialized Then Exit Sub
 
         ' Graph 1 settings are saved first, because slots 1 to 3 of costtype are read from that
         ' page.
