@@ -379,6 +379,7 @@ Public Class FormWizardDatagraphs
                 CHKDg1overlay.Enabled = True
                 RBGraph1bar.Enabled = True
                 RBgraph1line.Enabled = True
+                RBGraph1WideBar.Enabled = True
                 FormWizardDataGraph2x.CHKShowGraph2.Enabled = True
                 CHKgraphcum1.Enabled = True
                 CHKgraphcum2.Enabled = True
@@ -404,6 +405,7 @@ Public Class FormWizardDatagraphs
                 CBcosttype3.Enabled = False
                 RBGraph1bar.Enabled = False
                 RBgraph1line.Enabled = False
+                RBGraph1WideBar.Enabled = False
                 CHKDg1overlay.Enabled = False
 
                 CHKgraphcum1.Enabled = False
@@ -455,15 +457,15 @@ Public Class FormWizardDatagraphs
                 obj.setdatagraphproperty(2, "Height", 0)
             End If
 
-            ' This block runs after the visibility block, so the Height set here is the one graph
-            ' 1 keeps: 0.2 when overlaid on the schedule, otherwise 0.7.
+            ' This block runs after the visibility block, so while graph 1 is shown the Height set
+            ' here is the one it keeps: 0.2 when overlaid on the schedule, otherwise 0.7.
             If CHKDg1overlay.CheckState = System.Windows.Forms.CheckState.Checked Then
                 Dg1overlay = 1
                 obj.setdatagraphproperty(1, "PlotInScheduleArea", "on")
-                obj.setdatagraphproperty(1, "Height", 0.2)
+                If CHKShowGraph1.CheckState = System.Windows.Forms.CheckState.Checked Then obj.setdatagraphproperty(1, "Height", 0.2)
             Else
                 obj.setdatagraphproperty(1, "PlotInScheduleArea", "off")
-                obj.setdatagraphproperty(1, "Height", 0.7)
+                If CHKShowGraph1.CheckState = System.Windows.Forms.CheckState.Checked Then obj.setdatagraphproperty(1, "Height", 0.7)
             End If
             If RBGraph1bar.Checked Then
                 obj.setdatagraphproperty(1, "LineBar", "Bar")
@@ -539,10 +541,10 @@ Public Class FormWizardDatagraphs
             If CHKDg1overlay.CheckState = System.Windows.Forms.CheckState.Checked Then
                 Dg1overlay = 1
                 obj.setdatagraphproperty(1, "PlotInScheduleArea", "on")
-                obj.setdatagraphproperty(1, "Height", 0.2)
+                If CHKShowGraph1.CheckState = System.Windows.Forms.CheckState.Checked Then obj.setdatagraphproperty(1, "Height", 0.2)
             Else
                 obj.setdatagraphproperty(1, "PlotInScheduleArea", "off")
-                obj.setdatagraphproperty(1, "Height", 0.7)
+                If CHKShowGraph1.CheckState = System.Windows.Forms.CheckState.Checked Then obj.setdatagraphproperty(1, "Height", 0.7)
             End If
 
             tempobj = OBJMilestonesTemp
