@@ -294,7 +294,7 @@ Partial Class FormWizardScheduleLayoutOptions
         Me.CBPaperSizes.Cursor = System.Windows.Forms.Cursors.Default
         Me.CBPaperSizes.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CBPaperSizes.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.CBPaperSizes.Items.AddRange(New Object() {"Letter Size(11 by 8.5 in)", "Legal Size(14 by 8.5 in)", "Ansi B(17 by 11 in)", "Ansi C(22 by 27 in)", "Ansi D(34 by 22 in)", "Ansi E(44 by 34 in)", "A4(29.7 by 21 cm)", "A3(42 by 29.7 cm)", "A2(59.4 by 43 cm)", "A1(84.1 by 59.4 cm)", "A0(118 by 84.1 cm)", "Executive Size(10.75 by 7.25 in)"})
+        Me.CBPaperSizes.Items.AddRange(New Object() {"Letter Size(11 by 8.5 in)", "Legal Size(14 by 8.5 in)", "Ansi B(17 by 11 in)", "Ansi C(22 by 17 in)", "Ansi D(34 by 22 in)", "Ansi E(44 by 34 in)", "A4(29.7 by 21 cm)", "A3(42 by 29.7 cm)", "A2(59.4 by 42 cm)", "A1(84.1 by 59.4 cm)", "A0(118 by 84.1 cm)", "Executive Size(10.75 by 7.25 in)"})
         Me.CBPaperSizes.Location = New System.Drawing.Point(75, 38)
         Me.CBPaperSizes.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
         Me.CBPaperSizes.Name = "CBPaperSizes"
