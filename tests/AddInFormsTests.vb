@@ -128,6 +128,10 @@ Public Class AddInFormsTests
                     Assert.Equal(CStr(MPCWizMain.pagesizex) & " by " & CStr(MPCWizMain.pagesizey), picked)
                 Next
                 Assert.Equal("Letter Size(11 by 8.5 in)", page.CBPaperSizes.Items(0))
+                page.CBPaperSizes.SelectedItem = "Ansi C(22 by 17 in)"
+                Assert.Equal("17", CommonFunctions1.Getregistrysetting("pagesizey", ""))
+                page.CBPaperSizes.SelectedItem = "A2(59.4 by 42 cm)"
+                Assert.Equal("16.53", CommonFunctions1.Getregistrysetting("pagesizey", ""))
                 ' Columns of 0.96 in: 9.6 + 3 does not fit on 11 in, so the page becomes 13 in.
                 For Each c In {1, 2, 3, 4, 5, 11, 12, 13, 14, 15}
                     chart.setcolumnproperty(c, "width", "0.96")

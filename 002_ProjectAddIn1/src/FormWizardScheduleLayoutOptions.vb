@@ -146,7 +146,7 @@ Public Class FormWizardScheduleLayoutOptions
                     TBpagesizey.Text = "11.0"
                 Case "Ansi C(22 by 17 in)", "Ansi C(22 by 27 in)"
                     TBpagesizex.Text = "22.0"
-                    TBpagesizey.Text = "27.0"
+                    TBpagesizey.Text = "17.0"
                 Case "Ansi D(34 by 22 in)"
                     TBpagesizex.Text = "34.0"
                     TBpagesizey.Text = "22.0"
@@ -161,7 +161,7 @@ Public Class FormWizardScheduleLayoutOptions
                     TBpagesizey.Text = "11.69"
                 Case "A2(59.4 by 42 cm)", "A2(59.4 by 43 cm)"
                     TBpagesizex.Text = "23.38"
-                    TBpagesizey.Text = "16.93"
+                    TBpagesizey.Text = "16.53"
                 Case "A1(84.1 by 59.4 cm)"
                     TBpagesizex.Text = "33.11"
                     TBpagesizey.Text = "23.38"
@@ -241,7 +241,7 @@ Public Class FormWizardScheduleLayoutOptions
                 Li.Enabled = True
             End If
 
-            UpdownLinesPerPage.Enabled = True
+            UpdownLinesPerPage.Value = LinesPerPage
             CHKLegend.Enabled = True
             CHKSetBestFit.Enabled = True
             Call logthis("1", "initfinaloptions - iShowLegend = " & iShowLegend)
@@ -264,7 +264,7 @@ Public Class FormWizardScheduleLayoutOptions
             iShowLegend = 0
         End If
 
-        UpdownLinesPerPage.Enabled = True
+        UpdownLinesPerPage.Enabled = Li.Enabled
         bFinalOptionsInitialized = True
 
 
@@ -301,7 +301,7 @@ Public Class FormWizardScheduleLayoutOptions
                 TBpagesizey.Text = "11.0"
             Case "Ansi C(22 by 17 in)", "Ansi C(22 by 27 in)"
                 TBpagesizex.Text = "22.0"
-                TBpagesizey.Text = "27.0"
+                TBpagesizey.Text = "17.0"
             Case "Ansi D(34 by 22 in)"
                 TBpagesizex.Text = "34.0"
                 TBpagesizey.Text = "22.0"
@@ -316,7 +316,7 @@ Public Class FormWizardScheduleLayoutOptions
                 TBpagesizey.Text = "11.69"
             Case "A2(59.4 by 42 cm)", "A2(59.4 by 43 cm)"
                 TBpagesizex.Text = "23.38"
-                TBpagesizey.Text = "16.93"
+                TBpagesizey.Text = "16.53"
             Case "A1(84.1 by 59.4 cm)"
                 TBpagesizex.Text = "33.11"
                 TBpagesizey.Text = "23.38"
@@ -353,10 +353,10 @@ Public Class FormWizardScheduleLayoutOptions
         Next
 
         ' Widens the page when the ten column widths plus 3 do not fit. For example, columns
-        ' totalling 9.6 on Letter give 12.6 > 11, so the width becomes CInt(9.6) + 3 = 13. CInt
-        ' rounds halves to even, so 8.5 becomes 8.
+        ' totalling 9.6 on Letter give 12.6 > 11, so the width becomes 10 + 3 = 13. The total
+        ' is rounded up, so 8.5 becomes 9.
         If totcolwidth + 3 > pagesizexraw Then
-            itempwidth = CInt(totcolwidth) + 3
+            itempwidth = CInt(Math.Ceiling(totcolwidth)) + 3
             TBpagesizex.Text = itempwidth
             pagesizexraw = itempwidth
         End If
