@@ -39,6 +39,7 @@ Partial Public Class FormWizardStoplights
 			Picture2.Visible = False
 			PICStatusfield.Visible = False
 			
+			Setstoplightdatefields()
 			If RBCompareTwoDateColumns.Checked = True Then
 				Stoplighttype = "CompareTwoDateColumns"
 				' The other options are cleared explicitly. Their handlers then run but do
@@ -47,7 +48,6 @@ Partial Public Class FormWizardStoplights
 				RBCompareTwoNumberColumns.Checked = False
 			End If
 			
-			Setstoplightdatefields()
 			CBstoplightA.Enabled = True
 			CBstoplightB.Enabled = True
 			CBstoplightA.Text = stoplightdatefieldA
@@ -286,9 +286,9 @@ Partial Public Class FormWizardStoplights
 
     Public Sub Setstoplightdatefields()
         showmessage("Setstoplightdatefields")
-        ' The combo text is copied into the date fields only while the date option is checked, and
-        ' before both lists are reloaded with date fields.
-        If RBCompareTwoDateColumns.Checked = True Then
+        ' The combo text is copied into the date fields only while the date option is checked and
+        ' already the current type, and before both lists are reloaded with date fields.
+        If RBCompareTwoDateColumns.Checked = True AndAlso Stoplighttype = "CompareTwoDateColumns" Then
             stoplightdatefieldA = CBstoplightA.Text
             stoplightdatefieldB = CBstoplightB.Text
         End If
@@ -354,6 +354,10 @@ Partial Public Class FormWizardStoplights
                     RBCompareTwoDateColumns.Enabled = True
                     RBCompareTwoNumberColumns.Enabled = True
                     RBBasedonstatus.Enabled = True
+                    If RBSingleNumber.Checked Then Stoplighttype = "SingleNumber"
+                    If RBCompareTwoNumberColumns.Checked Then Stoplighttype = "CompareTwoNumberColumns"
+                    If RBCompareTwoDateColumns.Checked Then Stoplighttype = "CompareTwoDateColumns"
+                    If RBBasedonstatus.Checked Then Stoplighttype = "basedonstatus"
                     OBJMilestonesTemp.setcolumnproperty(nextrightcolumn, "hidden", "no")
                 Else
 
