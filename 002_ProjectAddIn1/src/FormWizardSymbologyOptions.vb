@@ -189,8 +189,8 @@ Public Class FormWizardSymbologyOptions
             ' Fires CHKcriticaltasksRed_CheckedChanged, which applies the colors through
             ' Setcriticalred before the explicit call below.
             CHKcriticaltasksRed.Checked = True
-            ganttshowcurrentdateline = SetCheckBoxValue(CHKDateLine, "DateLine")
-            ganttshowstatusline = SetCheckBoxValue(CHKStatusLine, "StatusLine")
+            ganttshowcurrentdateline = SetCheckBoxValue(CHKDateLine, "ganttshowcurrentdateline")
+            ganttshowstatusline = SetCheckBoxValue(CHKStatusLine, "ganttshowstatusline")
 
             setpercentcompleteforindividualbars = SetCheckBoxValue(CHKsetpercentcompleteforindividualbars, "setpercentcompleteforindividualbars")
 
@@ -386,9 +386,9 @@ Public Class FormWizardSymbologyOptions
 
     ''' <summary>
     ''' Does nothing unless bSymbologyOptionsInitialized is True, so Load calls it only after
-    ''' setting the flag. Each Checked assignment here fires its CheckedChanged handler, which
-    ''' updates the engine, saves the registry value and refreshes the preview. These fixed values
-    ''' replace the ones just loaded from the registry.
+    ''' setting the flag. A Checked assignment here that changes a box fires its CheckedChanged
+    ''' handler, which updates the engine, saves the registry value and refreshes the preview. The
+    ''' boxes are set from the values just loaded, except critical red, which is turned off.
     ''' </summary>
     Sub SetControlsOnorOff()
         If bSymbologyOptionsInitialized Then
@@ -404,15 +404,15 @@ Public Class FormWizardSymbologyOptions
 
             CHKcriticaltasksRed.Checked = False
 
-            CHKDateLine.Checked = True
+            CHKDateLine.Checked = (ganttshowcurrentdateline = 1)
 
-            CHKsetpercentcompleteforindividualbars.Checked = False
+            CHKsetpercentcompleteforindividualbars.Checked = (setpercentcompleteforindividualbars = 1)
 
 
-            CHKganttshowdependencies.Checked = True
+            CHKganttshowdependencies.Checked = (ganttshowdependencies = 1)
 
-            CHKStatusLine.Checked = False
-            CHKShadeSymbolsAndBars.Checked = True
+            CHKStatusLine.Checked = (ganttshowstatusline = 1)
+            CHKShadeSymbolsAndBars.Checked = (isDateSensitive = 1)
             If ptemplatename = "basicgantt6" Then
 
                 CHKganttshowdependencies.Enabled = MPCWizMain.bShowDependenciesControl
