@@ -140,6 +140,7 @@ Module MPCCodedFunctions
             For X = Y To 48
                 ListOfCodedSets(X) = ListOfCodedSets(X + 1)
             Next X
+            ListOfCodedSets(49) = ""
         Else
             ListOfCodedSets(Y) = ""
         End If
@@ -350,12 +351,11 @@ BadSet:
                 'get the settings and load them
                 instring = "currentcodedcodes"
                 tempstring = " "
-                ' A missing entry returns the blank default, and turning a blank into a number
-                ' raises an exception. The empty Catch then ends the load at that point.
+                ' A missing entry returns the blank default, which is read as a count of zero.
                 tempstring = Getregistrysetting(instring, tempstring)
                 setting = Split(tempstring, ",")
                 numberofcodedcodes = 0
-                numberofsettings = setting(0)
+                numberofsettings = SmartStringToInt(setting(0), 0)
                 If numberofsettings > 2 Then
                     For I = 1 To numberofsettings
                         codedcode(I) = LTrim$(setting(I))
@@ -377,7 +377,7 @@ BadSet:
                 tempstring = " "
                 tempstring = Getregistrysetting(instring, tempstring)
                 setting = Split(tempstring, ",")
-                numberofcodedcodes = setting(0)
+                numberofcodedcodes = SmartStringToInt(setting(0), 0)
                 If numberofcodedcodes > 2 Then
 
                     For I = 1 To numberofcodedcodes
@@ -389,7 +389,7 @@ BadSet:
                 tempstring = " "
                 tempstring = Getregistrysetting(instring, tempstring)
                 setting = Split(tempstring, ",")
-                numberofcodedcodes = setting(0)
+                numberofcodedcodes = SmartStringToInt(setting(0), 0)
                 If numberofcodedcodes > 2 Then
 
                     For I = 1 To numberofcodedcodes
@@ -401,7 +401,7 @@ BadSet:
                 tempstring = " "
                 tempstring = Getregistrysetting(instring, tempstring)
                 setting = Split(tempstring, ",")
-                numberofcodedcodes = setting(0)
+                numberofcodedcodes = SmartStringToInt(setting(0), 0)
                 If numberofcodedcodes > 2 Then
 
                     For I = 1 To numberofcodedcodes
@@ -412,7 +412,7 @@ BadSet:
                 tempstring = " "
                 tempstring = Getregistrysetting(instring, tempstring)
                 setting = Split(tempstring, ",")
-                numberofcodedcodes = setting(0)
+                numberofcodedcodes = SmartStringToInt(setting(0), 0)
                 If numberofcodedcodes > 2 Then
 
                     For I = 1 To numberofcodedcodes
@@ -424,7 +424,7 @@ BadSet:
                 tempstring = Getregistrysetting(instring, tempstring)
                 setting = Split(tempstring, ",")
                 ' The colors entry is read last, so its count is the one numberofcodedcodes keeps.
-                numberofcodedcodes = setting(0)
+                numberofcodedcodes = SmartStringToInt(setting(0), 0)
                 If numberofcodedcodes > 2 Then
 
                     For I = 1 To numberofcodedcodes
@@ -527,7 +527,7 @@ BadSet:
             End If
 
         Catch ex As Exception
-
+            Logerrormessage("E1", "CurrentCodesGetSet")
         End Try
     End Sub
 
