@@ -54,8 +54,8 @@ Public Class ScheduleFromChartTests
         Assert.Equal({"Project", "Planning", "Kickoff meeting", "Gather requirements", "Budget approved", "Preparation", "Select movers",
                       "Request quotes", "Sign contract", "Pack offices", "Move", "Move day", "Unpack and set up", "Office open"},
                      tasks.Select(Function(t) t.Name))
-        ' Each row's level as on the chart; the first row is put at level 1.
-        Assert.Equal({1, 1, 3, 3, 3, 2, 3, 4, 4, 3, 2, 3, 3, 3}, tasks.Select(Function(t) CInt(t.OutlineLevel)))
+        ' Each row's level moved up so that the chart's lowest level, 2, becomes 1.
+        Assert.Equal({1, 1, 2, 2, 2, 1, 2, 3, 3, 2, 1, 2, 2, 2}, tasks.Select(Function(t) CInt(t.OutlineLevel)))
         Dim pack As MSProject.Task = tasks(9)
         Assert.Equal(#3/20/2024#, CDate(pack.Start).Date)
         Assert.Equal(#3/27/2024#, CDate(pack.Finish).Date)

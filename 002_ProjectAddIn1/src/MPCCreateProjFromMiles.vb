@@ -570,13 +570,13 @@ NoTasks:
 
       NewTask.Estimated = "No"
       Logthis("9 CreateProjectScheduleFrommilestones", "CreateProjectSchedulefromMilestones")
-      ' When the row level is 1 to 19, the block below replaces this offset level with the raw
-      ' level. The first row is always forced to level 1.
+      ' When the offset level is 1 to 19, the block below sets it again. The first row is always
+      ' forced to level 1.
       If curlevel < 20 Then NewTask.OutlineLevel = curlevel + outlineoffset
       Try
-        If Currentrow = 1 Then curlevel = 1
-        If curlevel < 20 And curlevel > 0 Then
-          NewTask.OutlineLevel = curlevel
+        If Currentrow = 1 Then curlevel = 1 - outlineoffset
+        If curlevel + outlineoffset < 20 And curlevel + outlineoffset > 0 Then
+          NewTask.OutlineLevel = curlevel + outlineoffset
         End If
         Dim iResizerows As Object = Getregistrysettinginteger("iResizerows", "0")
         If iResizerows = 1 Then
@@ -617,6 +617,7 @@ NoTasks:
       ' stay unset.
       Try
         curlevel = OBJMilestonesTemp.getoutlinelevel(Currentrow)
+        TaskNotes = ""
         NewTask.Notes = TaskNotes
         starttaskdate = OBJMilestonesTemp.gettaskstartdate(Currentrow)
         endtaskdate = OBJMilestonesTemp.gettaskenddate(Currentrow)
@@ -624,8 +625,8 @@ NoTasks:
         baselineendtaskdate = OBJMilestonesTemp.gettaskbaselineenddate(Currentrow)
         NewTask.Start = CDate(starttaskdate)
         NewTask.Finish = CDate(endtaskdate)
-        ' Baselines are written only when the task already reports a date in BaselineStart.
-        If IsDate(NewTask.BaselineStart) Then
+        ' Baselines are written only when the row reports a baseline start date.
+        If IsDate(baselinestarttaskdate) Then
           NewTask.BaselineStart = CDate(baselinestarttaskdate)
           NewTask.BaselineFinish = CDate(baselineendtaskdate)
         End If
@@ -664,6 +665,7 @@ NoTasks:
         NewTask.PercentComplete = PercentComplete
       End If
     Next
+    MPCCreateProjFromMiles.numberofprojecttasks = numberofprojecttasks
   End Sub
 
 
@@ -773,12 +775,10 @@ NoTasks:
           taskbaselinefinishdate = OBJMilestonesTemp.gettaskbaselineenddate(Currentrow)
           NewTask.Start = CDate(taskstartdate)
           NewTask.Finish = CDate(taskfinishdate)
-          If IsDate(NewTask.BaselineStart) Then
+          If IsDate(taskbaselinestartdate) Then
             NewTask.BaselineStart = CDate(taskbaselinestartdate)
             NewTask.BaselineFinish = CDate(taskbaselinefinishdate)
           End If
-          NewTask.BaselineStart = CDate(taskbaselinestartdate)
-          NewTask.BaselineFinish = CDate(taskbaselinefinishdate)
           NewTask.OutlineLevel = curlevel
           iSetExportPercentComplete = Getregistrysettinginteger("iSetExportPercentComplete", "0")
           If iSetExportPercentComplete = 1 Then
@@ -853,6 +853,7 @@ NoTasks:
         Next cursymbol
       End If
     Next Currentrow
+    MPCCreateProjFromMiles.numberofprojecttasks = numberofprojecttasks
   End Sub
 
 
