@@ -534,6 +534,8 @@ Module MPCMilesPCAux
             ingtemp1 = ingtemp1 + 1
             If LoopCount < ingtemp1 Then Exit Sub
             CompareCodeLength = SmartStringToInt(SArray(ingtemp1), 0)
+            ingtemp1 = ingtemp1 + 1
+            If LoopCount < ingtemp1 Then Exit Sub
 
             For ingtemp3 = 16 To 30
                 codedcolor(ingtemp3) = SmartStringToInt(SArray(ingtemp1), 0)
@@ -551,7 +553,7 @@ Module MPCMilesPCAux
                 codedsymbology(ingtemp3) = SArray(ingtemp1)
 
                 ingtemp1 = ingtemp1 + 1
-                If LoopCount < ingtemp1 Then Exit Sub
+                If LoopCount < ingtemp1 And ingtemp3 < 30 Then Exit Sub
             Next
 
             ' The data-graph counts are recomputed only when the whole tag through slot 254 was
