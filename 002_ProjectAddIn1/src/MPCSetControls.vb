@@ -425,9 +425,17 @@ Module MPCSetControls
         FormWizardAddTextx.CBFinishSymbolTextLine3.Text = GetFullUpperCaseText(FinishSymbolTextLine3, (FinishSymbolTextLine3))
         ' Defaults to shown. The Case Else turns it off for any template name not listed.
         bShowCodedNextControl = True
-        ' Unlike SetControlsForBuiltIn, this method does not reset the text, note, summary-bar and
-        ' dependency flags first. Flags that no Case names keep whatever values they held before
-        ' this call.
+        ' As in SetControlsForBuiltIn, the text and note flags are reset to shown first. The
+        ' summary-bar and dependency flags are not reset; flags that no Case names keep whatever
+        ' values they held before this call.
+        bShowStartTextControl1 = True
+        bShowStartTextControl2 = True
+        bShowStartTextControl3 = True
+        bShowFinishTextControl1 = True
+        bShowFinishTextControl2 = True
+        bShowFinishTextControl3 = True
+        bShowStartNoteControl = True
+        bShowFinishNoteControl = True
         Select Case ptemplatename
             Case "codedfinishdates"
                 bShowSymbologyOptionsDialog = False
