@@ -191,7 +191,7 @@ pushend:
                 Else
                     Numberoflines = SmartStringToInt(.getnumberoflines, 1)
                     If Numberoflines > 1 Then
-                        For k = 1 To Numberoflines
+                        For k = Numberoflines To 1 Step -1
                             .deletetaskline(k)
                         Next k
                     End If

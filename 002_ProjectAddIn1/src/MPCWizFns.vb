@@ -185,9 +185,9 @@ Module MPCWizFns
                 numberofvaluesetsonDataGraph1 = 0
                 numberofvaluesetsonDataGraph2 = 0
 
-                ' These counts only tally entries that aren't "none". The loops below then take
-                ' the first N slots of each group. Example: "cost", "none", "bcws" counts 2, and
-                ' the loop uses slots 1 and 2, i.e. "cost" and "none", never slot 3.
+                ' These counts only tally entries that aren't "none". The loops below skip the
+                ' "none" slots of each group. Example: "cost", "none", "bcws" counts 2, and the
+                ' loop uses slots 1 and 3, i.e. "cost" and "bcws".
                 For vsets = 1 To 3
                     If cumutype(vsets) <> "none" Then
                         numberofvaluesetsonDataGraph1 = numberofvaluesetsonDataGraph1 + 1
@@ -242,9 +242,10 @@ Module MPCWizFns
                 If numberofvaluesetsonDataGraph1 > 0 Then
                     ' Overrides the 0.7 set above whenever the routine gets this far.
                     .setdatagraphproperty(1, "Height", 1)
-                    For counter = 1 To numberofvaluesetsonDataGraph1
-                        ndg = ndg + 1
+                    For counter = 1 To 3
                         valuesetname = cumutype(counter)
+                        If valuesetname = "none" Then Continue For
+                        ndg = ndg + 1
                         ' A missing name here jumps to nextline, so graph 2 and the Y-axis
                         ' settings below are skipped as well.
                         If valuesetname = Nothing Then GoTo nextline
@@ -275,9 +276,10 @@ Module MPCWizFns
 
                 If numberofvaluesetsonDataGraph2 > 0 Then
                     .setdatagraphproperty(2, "Height", 1)
-                    ' Graph 2 reads cumutype 4 onward; e.g. two sets use slots 4 and 5.
-                    For counter = 4 To 3 + numberofvaluesetsonDataGraph2
+                    ' Graph 2 reads cumutype 4 to 6, skipping any "none" slot.
+                    For counter = 4 To 6
                         valuesetname = cumutype(counter)
+                        If valuesetname = "none" Then Continue For
                         If valuesetname = Nothing Then
                             GoTo nextline
                         End If
@@ -288,7 +290,7 @@ Module MPCWizFns
                             .setvaluesetproperty(ndg, "Show", "ShowAverageOff")
                             .setvaluesetproperty(ndg, "Show", "UnderTasklinesOff")
                             .setvaluesetproperty(ndg, "Show", "CurrencyOn")
-                            .setvaluesetproperty(valuesetname, "Type", 1)
+                            .setvaluesetproperty(ndg, "Type", 1)
                             .setdatagraphproperty(2, "IncludeValueSet", valuesetname)
                         End If
                         hold = valuesetname 'save for re-loading the value set
@@ -308,7 +310,7 @@ Module MPCWizFns
                         End If
                         If whichdatagraphontop = 2 Then
                             .setdatagraphproperty(2, "PlotInScheduleArea", "on")
-                            .setdatagraphproperty(1, "Height", 0.4)
+                            .setdatagraphproperty(2, "Height", 0.4)
                         End If
                     End If
                 End If
@@ -1613,7 +1615,7 @@ finishup:
             Case 17
                 If pagesizey = 11.0 Then Getpagedimensionsfromsize = "Ansi B(17 by 11 in)"
             Case 22
-                If pagesizey = 27.0 Then Getpagedimensionsfromsize = "Ansi C(22 by 27 in)"
+                If pagesizey = 17.0 Then Getpagedimensionsfromsize = "Ansi C(22 by 17 in)"
             Case 34
                 If pagesizey = 22.0 Then Getpagedimensionsfromsize = "Ansi D(34 by 22 in)"
             Case 44
@@ -1623,7 +1625,7 @@ finishup:
             Case 16.53
                 If pagesizey = 11.69 Then Getpagedimensionsfromsize = "A3(42 by 29.7 cm)"
             Case 23.38
-                If pagesizey = 16.93 Then Getpagedimensionsfromsize = "A2(59.4 by 43 cm)"
+                If pagesizey = 16.53 Then Getpagedimensionsfromsize = "A2(59.4 by 42 cm)"
             Case 33.11
                 If pagesizey = 23.38 Then Getpagedimensionsfromsize = "A1(84.1 by 59.4 cm)"
             Case 46.46
@@ -1715,7 +1717,6 @@ finishup:
         sFilename = sysfolder & "help\milestoneshelp\" & HelpTopicName
 
         Try
-            Help.ShowHelp(formname, sFilename, HelpNavigator.Topic, sFilename)
             Help.ShowHelp(formname, sFilename, HelpNavigator.Topic)
             Exit Sub
         Catch ex As Exception
@@ -1770,7 +1771,7 @@ finishup:
                     ' one line.
                     nnumberoflines = SmartStringToInt(CStr(.getnumberoflines), 1)
                     If nnumberoflines > 1 Then
-                        For ipage = 1 To nnumberoflines
+                        For ipage = nnumberoflines To 1 Step -1
                             .deletetaskline(ipage)
                         Next
                     End If
