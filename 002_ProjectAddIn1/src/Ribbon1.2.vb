@@ -354,7 +354,7 @@ Public Class Ribbon1
                 If FormOpenMilestonesSchedulex Is Nothing Then getallwindows()
                 FormOpenMilestonesSchedulex.Showtheform(OBJProject, OBJMilestonesTemp)
             Catch ex As Exception
-
+                MsgBox("The Milestones schedule form could not be shown: " & ex.Message)
             End Try
 
         End If
