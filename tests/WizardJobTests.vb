@@ -130,6 +130,7 @@ Public Class WizardJobTests
         AssertPreview(symbology, "Schedulepic")
         Click(symbology.WIZNEXTBUTTON)
         AssertPreview(options, "Schedulepic")
+        options.CHKDateLine.Checked = False
         Click(options.WIZNEXTBUTTON)
         AssertPreview(columns, "Picture1")
         columns.CBcolumnleft2.Text = "Duration"
@@ -138,6 +139,7 @@ Public Class WizardJobTests
         AssertPreview(graphs, "Picture3")
         graphs.CHKShowGraph1.Checked = True
         graphs.CBcosttype1.Text = "Cost"
+        graphs.CBcosttype3.Text = "BCWS"
         Click(graphs.WIZNEXTBUTTON)
         AssertPreview(graph2, "Picture3")
         Click(graph2.WIZNEXTBUTTON)
@@ -174,10 +176,23 @@ Public Class WizardJobTests
         Assert.Equal("50%", pack.Cells(11))
         Assert.Equal("Office move", chart.gettitle1())
         Assert.Equal("on", chart.getdatagraphproperty(1, "showgraph"))
-        Assert.Equal("cost", chart.getdatagraphproperty(1, "valuesets"))
+        ' The second cost type is none, so the graph's sets are the first and the third.
+        Assert.Equal("cost|bcws", chart.getdatagraphproperty(1, "valuesets"))
         Assert.Equal("status", chart.getcolumnproperty(13, "columntag"))
         Assert.Equal("On Schedule", pack.Cells(13))
         Assert.Equal("On Schedule", chart.Settings("legend.entry.1.text1"))
+        Ribbon.PerformClose()
+
+        ' Started again, the pages show the choices made.
+        StartWizard(Function(m) m.BTNWizard)
+        Click(CommonFunctions1.FormWizardChooseSymbologyx.WIZNEXTBUTTON)
+        Assert.False(CommonFunctions1.FormWizardSymbologyOptionsx.CHKDateLine.Checked)
+        Click(CommonFunctions1.FormWizardSymbologyOptionsx.WIZNEXTBUTTON)
+        Click(CommonFunctions1.FormWizardChooseColumnsx.WIZNEXTBUTTON)
+        Click(CommonFunctions1.FormWizardDataGraphsx.WIZNEXTBUTTON)
+        Click(CommonFunctions1.FormWizardDataGraph2x.WIZNEXTBUTTON)
+        Click(CommonFunctions1.FormWizardStoplightsx.WIZNEXTBUTTON)
+        Assert.Equal("Office move", CommonFunctions1.FormWizardChartTitlex.TBtitle1override.Text)
         Ribbon.PerformClose()
     End Sub
 
