@@ -1,4 +1,0 @@
-Partial Class FormCustomConstructs
-    Inherits System.Windows.Forms.Form
-
-End Class
