@@ -1,6 +1,6 @@
 ' Stand-in for the Windows Scripting runtime's FileSystemObject (COM), created by
-' CreateObject("Scripting.FileSystemObject") in MPCResourceGraphs.6.vb: CreateTextFile, and on the
-' returned stream Write and Close, writing the file for real.
+' CreateObject("Scripting.FileSystemObject") in MPCResourceGraphs.Overallocated.vb: CreateTextFile,
+' and on the returned stream Write and Close, writing the file for real.
 Imports System.IO
 Imports System.Runtime.InteropServices
 

@@ -252,7 +252,7 @@ Public Class WizardJobTests
 
     ''' <summary>
     ''' The category and template chosen on the built-in page decide the family of chart the engine
-    ''' makes (MPCMain.2.vb's switch on ptemplatename).
+    ''' makes (MPCMain.MakeChart.vb's switch on ptemplatename).
     ''' </summary>
     <Fact>
     Public Sub BuiltInChoiceDecidesTheFamilyOfChart()
