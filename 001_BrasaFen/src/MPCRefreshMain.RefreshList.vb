@@ -80,7 +80,7 @@ Partial Module MPCRefreshMain
 
 		Dim vartask As Integer
 		Dim numberoftasks As Integer
-		Dim MilesDateXx As Integer
+		Dim answer As Integer
 		Dim numberofsymbolsinline As Integer
 
 		Dim nickname As String
@@ -146,8 +146,8 @@ Partial Module MPCRefreshMain
                         Projectx = CommonFunctions1.GetObjectForNamedFile(ObjMilestones, refreshprojectname)
                     Catch
                         Logthis2("File listed on refresh file list is missing: " & refreshprojectname, ObjMilestones)
-                        MilesDateXx = MsgBox("File listed on refresh file list is missing: " & refreshprojectname, MsgBoxStyle.OkCancel)
-                        If MilesDateXx = 2 Then
+                        answer = MsgBox("File listed on refresh file list is missing: " & refreshprojectname, MsgBoxStyle.OkCancel)
+                        If answer = 2 Then
                             Call CleanupAndEnd2(ObjMilestones)
                             GoTo oneerror
                         End If
@@ -231,12 +231,12 @@ Partial Module MPCRefreshMain
                         Logthis2(refreshoutputstring, ObjMilestones)
 
 
-                        MilesDateXx = MsgBox("Trouble opening this file: " & refreshprojectname, MsgBoxStyle.OkCancel)
+                        answer = MsgBox("Trouble opening this file: " & refreshprojectname, MsgBoxStyle.OkCancel)
 
                         ' MsgBox returns 2 for Cancel. Cancel cleans up and jumps to oneerror,
                         ' which skips the exception report, the clipboard and file output and the
                         ' results display, but still recomputes and redraws.
-                        If MilesDateXx = 2 Then
+                        If answer = 2 Then
 
                             Call CleanupAndEnd2(ObjMilestones)
                             GoTo oneerror
