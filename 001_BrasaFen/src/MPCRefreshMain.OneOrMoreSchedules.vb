@@ -182,7 +182,7 @@ Partial Module MPCRefreshMain
 
                             Logthis2("File listed on refresh file list is missing: " + refreshmultifile, ObjMilestones)
                             answer = MsgBox("File listed on refresh file list is missing: " + refreshmultifile, vbOKCancel)
-                            If answer = 2 Then
+                            If answer = MsgBoxResult.Cancel Then
                                 CleanupAndEnd(ObjProject, ObjMilestones)
                                 GoTo skipoutoutrefreshlist
                             End If
@@ -261,10 +261,9 @@ Partial Module MPCRefreshMain
                             WriteOutRefreshRecord(refreshoutputstring, ObjMilestones)
                             Logthis2(refreshoutputstring, ObjMilestones)
                             answer = MsgBox("Trouble opening this file: " + refreshmultifile, vbOKCancel)
-                            ' 2 is Cancel on a vbOKCancel box; it abandons the rest of the
-                            ' list and the obsolete-tag report, but still reaches the
-                            ' date-range recompute at the end.
-                            If answer = 2 Then
+                            ' Cancel abandons the rest of the list and the obsolete-tag report,
+                            ' but still reaches the date-range recompute at the end.
+                            If answer = MsgBoxResult.Cancel Then
                                 CleanupAndEnd(ObjProject, ObjMilestones)
                                 GoTo skipoutoutrefreshlist
                             End If

@@ -147,7 +147,7 @@ Partial Module MPCRefreshMain
                     Catch
                         Logthis2("File listed on refresh file list is missing: " & refreshprojectname, ObjMilestones)
                         answer = MsgBox("File listed on refresh file list is missing: " & refreshprojectname, MsgBoxStyle.OkCancel)
-                        If answer = 2 Then
+                        If answer = MsgBoxResult.Cancel Then
                             Call CleanupAndEnd2(ObjMilestones)
                             GoTo oneerror
                         End If
@@ -233,10 +233,10 @@ Partial Module MPCRefreshMain
 
                         answer = MsgBox("Trouble opening this file: " & refreshprojectname, MsgBoxStyle.OkCancel)
 
-                        ' MsgBox returns 2 for Cancel. Cancel cleans up and jumps to oneerror,
-                        ' which skips the exception report, the clipboard and file output and the
-                        ' results display, but still recomputes and redraws.
-                        If answer = 2 Then
+                        ' Cancel cleans up and jumps to oneerror, which skips the exception report,
+                        ' the clipboard and file output and the results display, but still
+                        ' recomputes and redraws.
+                        If answer = MsgBoxResult.Cancel Then
 
                             Call CleanupAndEnd2(ObjMilestones)
                             GoTo oneerror
