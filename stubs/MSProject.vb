@@ -339,6 +339,12 @@ Namespace Microsoft.Office.Interop.MSProject
                 Return mHoursPerDay
             End Get
         End Property
+        Friend mHoursPerWeek As Double = 40
+        Public ReadOnly Property HoursPerWeek As Double
+            Get
+                Return mHoursPerWeek
+            End Get
+        End Property
         Friend mDefaultStartTime As Object = #8:00:00 AM#
         Public ReadOnly Property DefaultStartTime As Object
             Get
@@ -459,6 +465,12 @@ Namespace Microsoft.Office.Interop.MSProject
         Default Public ReadOnly Property Item(Index As Integer) As Task
             Get
                 Return _list(Index - 1)
+            End Get
+        End Property
+
+        Public ReadOnly Property UniqueID(Index As Integer) As Task
+            Get
+                Return _list.First(Function(t) t.UniqueID = Index)
             End Get
         End Property
 

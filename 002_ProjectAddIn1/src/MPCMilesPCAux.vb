@@ -408,7 +408,7 @@ Module MPCMilesPCAux
             If LoopCount < ingtemp1 Then Exit Sub
             shadetaskrowpercent = SmartStringToInt(SArray(ingtemp1), 0)
             ingtemp1 = ingtemp1 + 1
-
+            If LoopCount < ingtemp1 Then Exit Sub
             iAddProjectSummaryBars = SmartStringToInt(SArray(ingtemp1), 0)
 
             ' From here on, ingtemp1 is advanced to the next slot before its value is read. Each
@@ -534,6 +534,8 @@ Module MPCMilesPCAux
             ingtemp1 = ingtemp1 + 1
             If LoopCount < ingtemp1 Then Exit Sub
             CompareCodeLength = SmartStringToInt(SArray(ingtemp1), 0)
+            ingtemp1 = ingtemp1 + 1
+            If LoopCount < ingtemp1 Then Exit Sub
 
             For ingtemp3 = 16 To 30
                 codedcolor(ingtemp3) = SmartStringToInt(SArray(ingtemp1), 0)
@@ -551,7 +553,7 @@ Module MPCMilesPCAux
                 codedsymbology(ingtemp3) = SArray(ingtemp1)
 
                 ingtemp1 = ingtemp1 + 1
-                If LoopCount < ingtemp1 Then Exit Sub
+                If LoopCount < ingtemp1 And ingtemp3 < 30 Then Exit Sub
             Next
 
             ' The data-graph counts are recomputed only when the whole tag through slot 254 was
@@ -1255,6 +1257,7 @@ Module MPCMilesPCAux
                 Case "fixedcostaccrual"
                     Heading1 = "Fixed Cost"
                     Heading2 = "Accrual"
+                    ColumnFormatting = 2
                 Case "flag1"
                     Heading1 = "Flag 1"
                 Case "flag2"
@@ -1443,6 +1446,7 @@ Module MPCMilesPCAux
                 Case "taskoutlinenumber", "outlinenumber"
                     Heading1 = "Outline"
                     Heading2 = "number"
+                    ColumnFormatting = 2
                 Case "overallocated"
                     Heading1 = "Overallocated"
                 Case "overtime cost", "overtimecost"

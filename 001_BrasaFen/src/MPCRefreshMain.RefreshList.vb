@@ -80,7 +80,7 @@ Partial Module MPCRefreshMain
 
 		Dim vartask As Integer
 		Dim numberoftasks As Integer
-		Dim MilesDateXx As Integer
+		Dim answer As Integer
 		Dim numberofsymbolsinline As Integer
 
 		Dim nickname As String
@@ -142,12 +142,16 @@ Partial Module MPCRefreshMain
 
                     Try
                         Logthis("opening file: " & refreshprojectname, "RefreshfromOneorMoreProjectSchedules", ObjMilestones)
-                        ' If opening fails, Projectx stays Nothing and is still passed to
-                        ' RefreshASingleMilestonesSchedule below.
+                        ' If opening fails, the file is skipped, or Cancel ends the list.
                         Projectx = CommonFunctions1.GetObjectForNamedFile(ObjMilestones, refreshprojectname)
                     Catch
                         Logthis2("File listed on refresh file list is missing: " & refreshprojectname, ObjMilestones)
-                        MilesDateXx = MsgBox("File listed on refresh file list is missing: " & refreshprojectname, MsgBoxStyle.OkCancel)
+                        answer = MsgBox("File listed on refresh file list is missing: " & refreshprojectname, MsgBoxStyle.OkCancel)
+                        If answer = MsgBoxResult.Cancel Then
+                            Call CleanupAndEnd2(ObjMilestones)
+                            GoTo oneerror
+                        End If
+                        Continue For
 
 
                     End Try
@@ -227,12 +231,12 @@ Partial Module MPCRefreshMain
                         Logthis2(refreshoutputstring, ObjMilestones)
 
 
-                        MilesDateXx = MsgBox("Trouble opening this file: " & refreshprojectname, MsgBoxStyle.OkCancel)
+                        answer = MsgBox("Trouble opening this file: " & refreshprojectname, MsgBoxStyle.OkCancel)
 
-                        ' MsgBox returns 2 for Cancel. Cancel cleans up and jumps to oneerror,
-                        ' which skips the exception report, the clipboard and file output and the
-                        ' results display, but still recomputes and redraws.
-                        If MilesDateXx = 2 Then
+                        ' Cancel cleans up and jumps to oneerror, which skips the exception report,
+                        ' the clipboard and file output and the results display, but still
+                        ' recomputes and redraws.
+                        If answer = MsgBoxResult.Cancel Then
 
                             Call CleanupAndEnd2(ObjMilestones)
                             GoTo oneerror
