@@ -602,4 +602,14 @@ Partial Public Module CommonFunctions1
         Return ntempfilename
     End Function
 
+    ''' <summary>
+    ''' Loads an image from a file and disposes the image it replaces. When the file can't be
+    ''' loaded this throws and the old image is kept.
+    ''' </summary>
+    Public Function LoadImageReplacing(ByVal oldImage As Image, ByVal fileName As String) As Image
+        Dim newImage As Image = Image.FromFile(fileName)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
+        Return newImage
+    End Function
+
 End Module

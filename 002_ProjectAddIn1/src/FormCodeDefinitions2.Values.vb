@@ -238,9 +238,7 @@ Partial Public Class FormCodeDefinitions2
             ' Image.FromFile keeps the bitmap file locked for as long as the returned image is
             ' alive. A missing file or a bad index raises here, is only logged, and leaves the
             ' previous preview on screen.
-            Dim oldImage As Image = PICComboRow1.Image
-            PICComboRow1.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If oldImage IsNot Nothing Then oldImage.Dispose()
+            PICComboRow1.Image = LoadImageReplacing(PICComboRow1.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox1_ValueChanged")
         End Try
@@ -252,9 +250,7 @@ Partial Public Class FormCodeDefinitions2
             If Not bFormCodedSelect2Initialized Then Exit Sub
             ' Row 2's preview is loaded from UPDOWNToolbox2's own value.
             Toolbox_Row = CInt(UPDOWNToolbox2.Value)
-            Dim oldImage As Image = PICComboRow2.Image
-            PICComboRow2.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If oldImage IsNot Nothing Then oldImage.Dispose()
+            PICComboRow2.Image = LoadImageReplacing(PICComboRow2.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox2_ValueChanged")
         End Try
@@ -265,9 +261,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If Not bFormCodedSelect2Initialized Then Exit Sub
             Toolbox_Row = CInt(UPDOWNToolbox3.Value)
-            Dim oldImage As Image = PICComboRow3.Image
-            PICComboRow3.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If oldImage IsNot Nothing Then oldImage.Dispose()
+            PICComboRow3.Image = LoadImageReplacing(PICComboRow3.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox3_ValueChanged")
         End Try
@@ -278,9 +272,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If Not bFormCodedSelect2Initialized Then Exit Sub
             Toolbox_Row = CInt(UPDOWNToolbox4.Value)
-            Dim oldImage As Image = PICComboRow4.Image
-            PICComboRow4.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If oldImage IsNot Nothing Then oldImage.Dispose()
+            PICComboRow4.Image = LoadImageReplacing(PICComboRow4.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox4_ValueChanged")
         End Try
@@ -291,9 +283,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If Not bFormCodedSelect2Initialized Then Exit Sub
             Toolbox_Row = CInt(UPDOWNToolbox5.Value)
-            Dim oldImage As Image = PICComboRow5.Image
-            PICComboRow5.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If oldImage IsNot Nothing Then oldImage.Dispose()
+            PICComboRow5.Image = LoadImageReplacing(PICComboRow5.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox5_ValueChanged")
         End Try
@@ -304,9 +294,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If Not bFormCodedSelect2Initialized Then Exit Sub
             Toolbox_Row = CInt(UPDOWNToolbox6.Value)
-            Dim oldImage As Image = PICComboRow6.Image
-            PICComboRow6.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If oldImage IsNot Nothing Then oldImage.Dispose()
+            PICComboRow6.Image = LoadImageReplacing(PICComboRow6.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox6_ValueChanged")
         End Try
@@ -317,9 +305,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If Not bFormCodedSelect2Initialized Then Exit Sub
             Toolbox_Row = CInt(UPDOWNToolbox7.Value)
-            Dim oldImage As Image = PICComboRow7.Image
-            PICComboRow7.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If oldImage IsNot Nothing Then oldImage.Dispose()
+            PICComboRow7.Image = LoadImageReplacing(PICComboRow7.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox7_ValueChanged")
         End Try
@@ -330,9 +316,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If Not bFormCodedSelect2Initialized Then Exit Sub
             Toolbox_Row = CInt(UPDOWNToolbox8.Value)
-            Dim oldImage As Image = PICComboRow8.Image
-            PICComboRow8.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If oldImage IsNot Nothing Then oldImage.Dispose()
+            PICComboRow8.Image = LoadImageReplacing(PICComboRow8.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox8_ValueChanged")
         End Try
@@ -343,9 +327,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If Not bFormCodedSelect2Initialized Then Exit Sub
             Toolbox_Row = CInt(UPDOWNToolbox9.Value)
-            Dim oldImage As Image = PICComboRow9.Image
-            PICComboRow9.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If oldImage IsNot Nothing Then oldImage.Dispose()
+            PICComboRow9.Image = LoadImageReplacing(PICComboRow9.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox9_ValueChanged")
         End Try
@@ -356,9 +338,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If Not bFormCodedSelect2Initialized Then Exit Sub
             Toolbox_Row = CInt(UPDOWNToolbox10.Value)
-            Dim oldImage As Image = PICComboRow10.Image
-            PICComboRow10.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If oldImage IsNot Nothing Then oldImage.Dispose()
+            PICComboRow10.Image = LoadImageReplacing(PICComboRow10.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox10_ValueChanged")
         End Try
@@ -369,9 +349,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If Not bFormCodedSelect2Initialized Then Exit Sub
             Toolbox_Row = CInt(UPDOWNToolbox11.Value)
-            Dim oldImage As Image = PICComboRow11.Image
-            PICComboRow11.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If oldImage IsNot Nothing Then oldImage.Dispose()
+            PICComboRow11.Image = LoadImageReplacing(PICComboRow11.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox11_ValueChanged")
         End Try
@@ -382,9 +360,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If Not bFormCodedSelect2Initialized Then Exit Sub
             Toolbox_Row = CInt(UPDOWNToolbox12.Value)
-            Dim oldImage As Image = PICComboRow12.Image
-            PICComboRow12.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If oldImage IsNot Nothing Then oldImage.Dispose()
+            PICComboRow12.Image = LoadImageReplacing(PICComboRow12.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox12_ValueChanged")
         End Try
@@ -395,9 +371,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If Not bFormCodedSelect2Initialized Then Exit Sub
             Toolbox_Row = CInt(UPDOWNToolbox13.Value)
-            Dim oldImage As Image = PICComboRow13.Image
-            PICComboRow13.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If oldImage IsNot Nothing Then oldImage.Dispose()
+            PICComboRow13.Image = LoadImageReplacing(PICComboRow13.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox13_ValueChanged")
         End Try
@@ -408,9 +382,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If Not bFormCodedSelect2Initialized Then Exit Sub
             Toolbox_Row = CInt(UPDOWNToolbox14.Value)
-            Dim oldImage As Image = PICComboRow14.Image
-            PICComboRow14.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If oldImage IsNot Nothing Then oldImage.Dispose()
+            PICComboRow14.Image = LoadImageReplacing(PICComboRow14.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox14_ValueChanged")
         End Try
@@ -421,9 +393,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If Not bFormCodedSelect2Initialized Then Exit Sub
             Toolbox_Row = CInt(UPDOWNToolbox15.Value)
-            Dim oldImage As Image = PICComboRow15.Image
-            PICComboRow15.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If oldImage IsNot Nothing Then oldImage.Dispose()
+            PICComboRow15.Image = LoadImageReplacing(PICComboRow15.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox15_ValueChanged")
         End Try

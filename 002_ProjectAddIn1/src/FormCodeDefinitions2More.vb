@@ -191,9 +191,7 @@ Public Class FormCodeDefinitions2More
             ' Image.FromFile keeps the file open for as long as the Image exists. A missing file
             ' or an unreadable image throws, and the catch below then leaves the previous picture
             ' in place.
-            Dim previousImage As Image = PICComboRow16.Image
-            PICComboRow16.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If previousImage IsNot Nothing Then previousImage.Dispose()
+            PICComboRow16.Image = LoadImageReplacing(PICComboRow16.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             ' The exception is logged and swallowed, so a bad preview never stops the wizard. The
             ' second argument is the text that identifies this handler in the log.
@@ -210,9 +208,7 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox17.Value)
-            Dim previousImage As Image = PICComboRow17.Image
-            PICComboRow17.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If previousImage IsNot Nothing Then previousImage.Dispose()
+            PICComboRow17.Image = LoadImageReplacing(PICComboRow17.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox17_ValueChanged")
         End Try
@@ -227,9 +223,7 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox18.Value)
-            Dim previousImage As Image = PICComboRow18.Image
-            PICComboRow18.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If previousImage IsNot Nothing Then previousImage.Dispose()
+            PICComboRow18.Image = LoadImageReplacing(PICComboRow18.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox18_ValueChanged")
         End Try
@@ -244,9 +238,7 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox19.Value)
-            Dim previousImage As Image = PICComboRow19.Image
-            PICComboRow19.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If previousImage IsNot Nothing Then previousImage.Dispose()
+            PICComboRow19.Image = LoadImageReplacing(PICComboRow19.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox19_ValueChanged")
         End Try
@@ -261,9 +253,7 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox20.Value)
-            Dim previousImage As Image = PICComboRow20.Image
-            PICComboRow20.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If previousImage IsNot Nothing Then previousImage.Dispose()
+            PICComboRow20.Image = LoadImageReplacing(PICComboRow20.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox20_ValueChanged")
         End Try
@@ -278,9 +268,7 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox21.Value)
-            Dim previousImage As Image = PICComboRow21.Image
-            PICComboRow21.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If previousImage IsNot Nothing Then previousImage.Dispose()
+            PICComboRow21.Image = LoadImageReplacing(PICComboRow21.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox21_ValueChanged")
         End Try
@@ -295,9 +283,7 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox22.Value)
-            Dim previousImage As Image = PICComboRow22.Image
-            PICComboRow22.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If previousImage IsNot Nothing Then previousImage.Dispose()
+            PICComboRow22.Image = LoadImageReplacing(PICComboRow22.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox22_ValueChanged")
         End Try
@@ -312,9 +298,7 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox23.Value)
-            Dim previousImage As Image = PICComboRow23.Image
-            PICComboRow23.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If previousImage IsNot Nothing Then previousImage.Dispose()
+            PICComboRow23.Image = LoadImageReplacing(PICComboRow23.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox23_ValueChanged")
         End Try
@@ -329,9 +313,7 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox24.Value)
-            Dim previousImage As Image = PICComboRow24.Image
-            PICComboRow24.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If previousImage IsNot Nothing Then previousImage.Dispose()
+            PICComboRow24.Image = LoadImageReplacing(PICComboRow24.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox24_ValueChanged")
         End Try
@@ -346,9 +328,7 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox25.Value)
-            Dim previousImage As Image = PICComboRow25.Image
-            PICComboRow25.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If previousImage IsNot Nothing Then previousImage.Dispose()
+            PICComboRow25.Image = LoadImageReplacing(PICComboRow25.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox25_ValueChanged")
         End Try
@@ -363,9 +343,7 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox26.Value)
-            Dim previousImage As Image = PICComboRow26.Image
-            PICComboRow26.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If previousImage IsNot Nothing Then previousImage.Dispose()
+            PICComboRow26.Image = LoadImageReplacing(PICComboRow26.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox26_ValueChanged")
         End Try
@@ -380,9 +358,7 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox27.Value)
-            Dim previousImage As Image = PICComboRow27.Image
-            PICComboRow27.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If previousImage IsNot Nothing Then previousImage.Dispose()
+            PICComboRow27.Image = LoadImageReplacing(PICComboRow27.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox27_ValueChanged")
         End Try
@@ -397,9 +373,7 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox28.Value)
-            Dim previousImage As Image = PICComboRow28.Image
-            PICComboRow28.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If previousImage IsNot Nothing Then previousImage.Dispose()
+            PICComboRow28.Image = LoadImageReplacing(PICComboRow28.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox28_ValueChanged")
         End Try
@@ -414,9 +388,7 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox29.Value)
-            Dim previousImage As Image = PICComboRow29.Image
-            PICComboRow29.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If previousImage IsNot Nothing Then previousImage.Dispose()
+            PICComboRow29.Image = LoadImageReplacing(PICComboRow29.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox29_ValueChanged")
         End Try
@@ -431,9 +403,7 @@ Public Class FormCodeDefinitions2More
                 Exit Sub
             End If
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox30.Value)
-            Dim previousImage As Image = PICComboRow30.Image
-            PICComboRow30.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
-            If previousImage IsNot Nothing Then previousImage.Dispose()
+            PICComboRow30.Image = LoadImageReplacing(PICComboRow30.Image, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Call Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox30_ValueChanged")
         End Try

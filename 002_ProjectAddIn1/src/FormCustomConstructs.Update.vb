@@ -439,15 +439,6 @@ Partial Public Class FormCustomConstructs
     End Sub
 
     ''' <summary>
-    ''' Loads an image from a file and disposes the image it replaces.
-    ''' </summary>
-    Private Shared Function LoadImageReplacing(ByVal oldImage As Image, ByVal fileName As String) As Image
-        Dim newImage As Image = Image.FromFile(fileName)
-        If oldImage IsNot Nothing Then oldImage.Dispose()
-        Return newImage
-    End Function
-
-    ''' <summary>
     ''' Closing the form takes the same cancel path as the Cancel button.
     ''' </summary>
     Private Sub FRMCustomConstructs_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
