@@ -523,12 +523,12 @@ NoTasks:
     Dim PercentComplete As Double
 
     Dim namefrommiles As String
-    Dim numberofprojecttasks As Integer = 0
+    numberofprojecttasks = 0
     Dim rowsscanned As Integer = 0
 
 
     ' The first task takes the chart's three title parts, cut to 254 characters, or "Project" when
-    ' blank. Task indexes are counted locally from this task, so Tasks(n) finds the row's task
+    ' blank. Task indexes are counted from this task, so Tasks(n) finds the row's task
     ' only while nothing else adds tasks to this project.
     namefrommiles = OBJMilestonesTemp.gettitle1() + " " + OBJMilestonesTemp.gettitle2 + " " + OBJMilestonesTemp.gettitle3
     If Len(namefrommiles) > 254 Then namefrommiles = Left(namefrommiles, 254)
@@ -665,7 +665,6 @@ NoTasks:
         NewTask.PercentComplete = PercentComplete
       End If
     Next
-    MPCCreateProjFromMiles.numberofprojecttasks = numberofprojecttasks
   End Sub
 
 
@@ -693,7 +692,6 @@ NoTasks:
     Dim baselinesymbolcount As Integer
     Dim totalBaselinesymbols As Integer
     Dim isbaselinesymbol As Boolean
-    Dim numberofprojecttasks As Integer
     Dim outlineoffset As Integer
 
     Dim namefrommiles As String
@@ -853,7 +851,6 @@ NoTasks:
         Next cursymbol
       End If
     Next Currentrow
-    MPCCreateProjFromMiles.numberofprojecttasks = numberofprojecttasks
   End Sub
 
 
