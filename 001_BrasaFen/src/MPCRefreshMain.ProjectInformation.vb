@@ -72,13 +72,7 @@ Partial Module MPCRefreshMain
                 Saveregistrysetting("msprojectversion", CStr(msprojectversion))
             Catch ex0 As Exception
                 Logerrormessage("E3", "GetProjectInformation")
-                GoTo FinishGPI
             End Try
-            GoTo FinishGPI
-ExitGPI:
-            msprojectversion = 11
-            Saveregistrysetting("msprojectversion", CStr(msprojectversion))
-FinishGPI:
             errortext = "finish"
         End With
     End Sub
@@ -275,7 +269,6 @@ g2:
         End If
         Dim symrefreshindex As Integer
         Dim x As Object
-        symrefreshindex = 0
         ' With bsymbols False the match count is still logged but no symbol is refreshed.
         If Not bsymbols Then
             GoTo exitsymbolloop
@@ -347,7 +340,6 @@ g2:
             Select Case Left(tempsymboltaskname, 4)
                 Case "base"
                     'skip the base line tasks
-                    symrefreshindex = symrefreshindex + 2
                     GoTo getnextsymbolint
             End Select
 
@@ -366,8 +358,6 @@ g2:
                 Logerrormessage("5", "Refreshfoundtasks")
                 GoTo getnextsymbolint
             End Try
-            'everything worked - update the array index and get the next refresh that matches this name
-            symrefreshindex = symrefreshindex + 2
 getnextsymbolint:
         Next
 exitsymbolloop:
