@@ -125,6 +125,10 @@ Public Class BrasaFenChartFamilyTests
             row += 1
         Next
         Assert.Equal(row, chart.Lines.Count)
+
+        ' One resource's tasks, with the finish texts' first and second lines in columns 3 and 4.
+        chart = MakeChart("singleresource", "singleresource", "projectmanager", "FinishSymbolTextLine2", "text1")
+        Assert.Equal({"Gather requirements", "PM"}, {chart.Lines(1).Cells(3), chart.Lines(1).Cells(4)})
     End Sub
 
     <Fact>

@@ -108,9 +108,9 @@ Partial Module MPCResourceGraphs
                         bGettingAssignmentData = True
                         nextstring = GetTaskValue(TS, FinishSymbolTextLine1, objProject, objMilestones)
                         objMilestones.putcell(oldrow, 3, nextstring)
-                        If FinishSymbolTextLine1 <> "none" Then
+                        If FinishSymbolTextLine2 <> "none" Then
                             bGettingAssignmentData = True
-                            nextstring = GetTaskValue(TS, FinishSymbolTextLine1, objProject, objMilestones)
+                            nextstring = GetTaskValue(TS, FinishSymbolTextLine2, objProject, objMilestones)
                             objMilestones.putcell(oldrow, 4, nextstring)
                         End If
                     End If
