@@ -215,6 +215,9 @@ Public Class WizardJobTests
         Click(titles.WIZBACKBUTTON)
         Dim page As FormWizardCustomTemplate = CommonFunctions1.FormWizardCustomTemplatex
         AssertPreview(page, "Picture3")
+        ' The options follow the template's type: a finish dates chart has no start texts.
+        Assert.False(page.CBStartSymbolTextLine1.Enabled)
+        Assert.True(page.CBFinishSymbolTextLine1.Enabled)
         Click(page.WIZFINISHBUTTON)
 
         Assert.Equal("Template title", chart.gettitle1())

@@ -253,7 +253,8 @@ actualend:
         ' template type.
         CHKColorCriticalTasksRed.Enabled = True
         Try
-            ' Get the custom template type name.
+            ' Get the custom template type name from the loaded template's expanded schedule tag.
+            p = OBJMilestonesTemp.GetExpandedScheduleTag
             Dim tempstring() As String = Split(p, ",", -1, vbBinaryCompare)
             ' The type is the fifth comma-separated field. With fewer than five fields the index
             ' throws and the type falls back to basicgantt.
