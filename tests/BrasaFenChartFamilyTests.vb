@@ -101,6 +101,19 @@ Public Class BrasaFenChartFamilyTests
                 Select(Function(t) CStr(t.UniqueID)).OrderBy(Function(t) CInt(t)).ToArray()
             Assert.Equal(tasks, Rows(chart)(row).Select(Function(t) Split(t, ",")(0)).OrderBy(Function(t) CInt(t)))
         Next
+
+        ' Dynamic rollup: a bar per owner from its tasks' first start to last finish, then the bar
+        ' of their earliest baseline start (PM: 3/4, before 3/11 and 3/14, which US dates write
+        ' before it as text) and latest baseline finish.
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            chart = MakeChart("dynamicrollup", "whichmain", "coded", "CodeFieldforDynamicRollup", "text1", "iShowBaseline", "1")
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Dim pm As MilestonesChart.ChartLine = chart.Lines.Find(Function(l) l.Cells(1) = "pm")
+        Assert.Equal({"3/4/2024", "4/4/2024", "3/4/2024", "4/1/2024"}, pm.Symbols.OrderBy(Function(s) CInt(s("symboltype"))).Select(Function(s) s("date")))
     End Sub
 
     <Fact>

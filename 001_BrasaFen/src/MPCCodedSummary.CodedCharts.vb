@@ -90,11 +90,14 @@ Partial Module MPCCodedSummary
 
 
             ' Row starts are seeded with the project finish and row finishes with the project
-            ' start. This way the min/max tests below take each row's first task dates. The Is
-            ' Nothing checks only matter for rows above 29.
+            ' start. This way the min/max tests below take each row's first task dates. Row
+            ' baselines are cleared, so the first baseline of each row is taken. The Is Nothing
+            ' checks only matter for rows above 29.
             For z = 1 To 29
                 Rowstartdates(z) = ProjectFinishDate
                 Rowfinishdates(z) = ProjectStartDate
+                Rowbaselinestartdates(z) = Nothing
+                Rowbaselinefinishdates(z) = Nothing
             Next z
 
             For z = 1 To 20
@@ -421,10 +424,10 @@ setupsectiondata:
                             If Rowbaselinestartdates(i) Is Nothing Or LCase(Rowbaselinestartdates(i)) = "na" Then
                                 Rowbaselinestartdates(i) = baselinestartdate
                             Else
-                                If baselinestartdate < Rowbaselinestartdates(i) And Not baselinestartdate Is Nothing _
-                                    And LCase(baselinestartdate) <> "na" Then
+                                If Not baselinestartdate Is Nothing AndAlso LCase(baselinestartdate) <> "na" _
+                                    AndAlso CDate(baselinestartdate) < CDate(Rowbaselinestartdates(i)) Then
                                     Rowbaselinestartdates(i) = baselinestartdate
-                                    If baselinestartdate < firstfinishdate Then
+                                    If CDate(baselinestartdate) < CDate(firstfinishdate) Then
                                         firstfinishdate = baselinestartdate
                                     End If
                                 End If
@@ -433,10 +436,10 @@ setupsectiondata:
                             If Rowbaselinefinishdates(i) Is Nothing Or LCase(Rowbaselinefinishdates(i)) = "na" Then
                                 Rowbaselinefinishdates(i) = baselinefinishdate
                             Else
-                                If baselinefinishdate > Rowbaselinefinishdates(i) And Not baselinefinishdate Is Nothing _
-                                And LCase(baselinefinishdate) <> "na" Then
+                                If Not baselinefinishdate Is Nothing AndAlso LCase(baselinefinishdate) <> "na" _
+                                AndAlso CDate(baselinefinishdate) > CDate(Rowbaselinefinishdates(i)) Then
                                     Rowbaselinefinishdates(i) = baselinefinishdate
-                                    If baselinefinishdate > lastfinishdate Then
+                                    If CDate(baselinefinishdate) > CDate(lastfinishdate) Then
                                         lastfinishdate = baselinefinishdate
                                     End If
                                 End If
