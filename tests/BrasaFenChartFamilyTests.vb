@@ -114,6 +114,13 @@ Public Class BrasaFenChartFamilyTests
         End Try
         Dim pm As MilestonesChart.ChartLine = chart.Lines.Find(Function(l) l.Cells(1) = "pm")
         Assert.Equal({"3/4/2024", "4/4/2024", "3/4/2024", "4/1/2024"}, pm.Symbols.OrderBy(Function(s) CInt(s("symboltype"))).Select(Function(s) s("date")))
+
+        ' A code set up longer than the four characters compared still takes its tasks: the
+        ' tasks named Kickoff meeting go on its row, not on a new row "kick".
+        chart = MakeChart("codedfinishdates", "whichmain", "coded", "CodeFieldforDynamicRollup", "name",
+                          "currentcodedcodes", "30,Kickoff meeting" & New String(","c, 29), "currentcodedtitles", "30,Kickoff" & New String(","c, 29))
+        Assert.Equal({"2,finish"}, Rows(chart)(chart.Lines.FindIndex(Function(l) l.Cells(1) = "Kickoff")))
+        Assert.DoesNotContain(chart.Lines, Function(l) l.Cells(1) = "kick")
     End Sub
 
     <Fact>

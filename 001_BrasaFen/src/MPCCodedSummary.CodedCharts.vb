@@ -308,8 +308,9 @@ Partial Module MPCCodedSummary
                             If IsBlank(CodeText) Then GoTo Nexti
                             If CodeText = "" Then GoTo Nexti
                             Logthis("3 - comparing: " & LCase(CodeText) & " and: " & LCase(CodedTypes(z)), Reflection.MethodInfo.GetCurrentMethod.Name, ObjMilestones)
-                            ' The match ignores case and spaces on both sides.
-                            If Replace(LCase(CodeText), " ", "") = Replace(LCase(CodedTypes(z)), " ", "") Then
+                            ' The match ignores case and spaces on both sides, and a configured code
+                            ' is cut to the compare length as the task's code is.
+                            If Replace(LCase(CodeText), " ", "") = Replace(LCase(Left(CodedTypes(z), CompareCodeLength)), " ", "") Then
                                 ' Do not add - there is a match
                                 Logthis("4 - match", Reflection.MethodInfo.GetCurrentMethod.Name, ObjMilestones)
                                 GoTo setupsectiondata
