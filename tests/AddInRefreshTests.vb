@@ -144,6 +144,26 @@ Public Class AddInRefreshTests
         Assert.DoesNotContain("Old date: 03/27/2024 17:00| New date: 04/03/2024", report)
     End Sub
 
+    <Fact>
+    Public Sub RefreshPageKeepsTheUsersChoices()
+        AddInFormsTests.KeepingTheSettings(
+            Sub()
+                ' Symbol texts refreshed from the fields named, as saved by the last refresh.
+                SaveSetting("milestones", "milespc", "refreshsymboltexttype", "2")
+                SaveSetting("milestones", "milespc", "irefreshsymboltext", "1")
+                OpenRefreshPage(BrasaFenSettingsTests.SamplePath("Simple.xml"), SavedChart("AddInChoices.mlq"))
+                Dim page As FormRefreshScreen = CommonFunctions1.FormRefreshScreenx
+                Assert.True(page.RBUpdatesymbolsusingfieldsspecified.Checked)
+                Assert.True(page.CBFinishSymbolTextLine1.Enabled)
+
+                ' Focus passing over the help button leaves the page open.
+                page.ActiveControl = page.WIZHELPBUTTON
+                page.ActiveControl = page.CBFinishSymbolTextLine1
+                Assert.True(page.Visible)
+                page.WIZCANCELBUTTON.PerformClick()
+            End Sub)
+    End Sub
+
     ''' <summary>Customize on the refresh page, the append options chosen, OK back to the refresh page.</summary>
     Private Shared Sub ChooseAppendOptions(ByVal choose As Action(Of FormAppendTaskOptions))
         CommonFunctions1.FormRefreshScreenx.BTNCustomize.PerformClick()

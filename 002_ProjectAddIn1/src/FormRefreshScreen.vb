@@ -347,10 +347,8 @@ Public Class FormRefreshScreen
         End If
         Refreshsymbolnotes = SetCheckBoxValue(CHKRefreshNotes, "refreshnotes")
 
-        ' RefreshSymbolText_CheckedChanged does not check bRefreshScreenInitialized. If this call
-        ' changes the box, that handler runs during loading too. Checking sets
-        ' RefreshSymbolTexttype to 1 and selects tag-only mode, and clearing sets 0. Either way it
-        ' replaces what the Select Case above restored from the registry.
+        ' RefreshSymbolText_CheckedChanged returns while the form is loading, so setting the box
+        ' here keeps the mode that the Select Case above restored from the registry.
         IRefreshSymbolText = SetCheckBoxValue(Me.CHKRefreshSymbolText, "iRefreshSymbolText")
         ResetDates = SetCheckBoxValue(CHKResetDates, "resetdates")
         RefreshAllColumns = SetCheckBoxValue(CHKRefreshAllColumns, "RefreshAllColumns")
@@ -435,6 +433,7 @@ Public Class FormRefreshScreen
 
 
     Private Sub RefreshSymbolText_CheckedChanged(sender As Object, e As EventArgs) Handles CHKRefreshSymbolText.CheckedChanged
+        If bRefreshScreenInitialized = False Then Return
         If CHKRefreshSymbolText.CheckState = CheckState.Checked Then
             RefreshSymbolTexttype = 1
             RBUpdateonlysymbolswithSymbolTexttags.Checked = True
@@ -1146,10 +1145,10 @@ Public Class FormRefreshScreen
     End Sub
 
     ''' <summary>
-    ''' Moving focus off the help button, by Tab or by clicking another control, runs the cancel
-    ''' path and hides the form.
+    ''' Runs the cancel path and hides the form. Not connected: focus leaving the help button, by
+    ''' Tab or by clicking another control, must not cancel the refresh.
     ''' </summary>
-    Private Sub WIZHELPBUTTON_Leave(sender As Object, e As EventArgs) Handles WIZHELPBUTTON.Leave
+    Private Sub WIZHELPBUTTON_Leave(sender As Object, e As EventArgs)
         Call HANDLECANCEL()
     End Sub
 
