@@ -145,6 +145,9 @@ Public Class WizardJobTests
         Click(graph2.WIZNEXTBUTTON)
         AssertPreview(stoplights, "Picture6")
         stoplights.CHKAddStoplightColumn.Checked = True
+        ' A number stoplight offers the number fields by their names in Project.
+        stoplights.RBSingleNumber.Checked = True
+        Assert.Contains("Baseline 1 Cost", stoplights.CBstoplightA.Items.Cast(Of String)())
         stoplights.RBBasedonstatus.Checked = True
         Click(stoplights.WIZNEXTBUTTON)
         AssertPreview(title, "Picture3")

@@ -229,7 +229,7 @@ Partial Public Module CommonFunctions1
         arr.Add("Project")
         arr.Add("Recurring")
         arr.Add("RegularWork")
-        arr.Add("Remaining  Cost")
+        arr.Add("Remaining Cost")
         arr.Add("Remaining Duration")
         arr.Add("Remaining Overtime Cost")
         arr.Add("Remaining Overtime Work")

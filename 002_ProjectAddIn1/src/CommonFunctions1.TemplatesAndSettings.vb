@@ -296,7 +296,7 @@ Again5:
 			Numberfieldlista.Add("ACWP")
 			Numberfieldlista.Add("Baseline Cost")
 			For i = 1 To 10
-				sfield = "Baseline " & Trim(Str(i)) & "Cost"
+				sfield = "Baseline " & Trim(Str(i)) & " Cost"
 				Numberfieldlista.Add(sfield)
 			Next i
 			Numberfieldlista.Add("bcwp")
@@ -315,7 +315,7 @@ Again5:
 				sfield = "Number " & Trim(Str(i))
 				Numberfieldlista.Add(sfield)
 			Next i
-			Numberfieldlista.Add("Remaining  Cost")
+			Numberfieldlista.Add("Remaining Cost")
 			Numberfieldlista.Add("Remaining Overtime Cost")
 			Numberfieldlista.Add("VAC")
 			' Enterprise cost fields come before enterprise number fields. Both name arrays are
