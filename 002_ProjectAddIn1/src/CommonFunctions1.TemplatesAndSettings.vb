@@ -320,6 +320,7 @@ Again5:
 			Numberfieldlista.Add("VAC")
 			' Enterprise cost fields come before enterprise number fields. Both name arrays are
 			' read from index 1 to their count, and a count of zero adds nothing.
+			inumberfieldcount = Numberfieldlista.Count
 			If nEnterpriseCostFields > 0 Then
 				For i = 1 To nEnterpriseCostFields
 					sfield = EnterpriseCostFieldNames(i)
