@@ -109,15 +109,22 @@ NormalExit:
 
         Logthis("0.1", "formatslidescurrentpresentation", objmilestonesP)
         ' Creation is tried twice more with pauses that scale with waitloopfactor; after the last
-        ' failure the user is told to repair PowerPoint.
-        objPowerPointApplication = CreateObject("PowerPoint.application")
+        ' failure the user is told to repair PowerPoint. A creation that throws leaves the object
+        ' Nothing, so the next try still runs.
+        Try
+            objPowerPointApplication = CreateObject("PowerPoint.application")
+        Catch ex As Exception
+        End Try
         If objPowerPointApplication Is Nothing Then
             Logthis("0.3", "formatslidescurrentpresentation", objmilestonesP)
             Waitloop(400 * waitloopfactor)
         End If
         If objPowerPointApplication Is Nothing Then
             Logthis("0.35", "formatslidescurrentpresentation", objmilestonesP)
-            objPowerPointApplication = CreateObject("PowerPoint.application")
+            Try
+                objPowerPointApplication = CreateObject("PowerPoint.application")
+            Catch ex As Exception
+            End Try
             Waitloop(400 * waitloopfactor)
         End If
         If objPowerPointApplication Is Nothing Then
