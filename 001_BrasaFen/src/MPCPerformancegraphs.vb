@@ -132,9 +132,8 @@ Module MPCPerformancegraphs
 
         With ObjMilestones
             For Each objThisTask In tasks
-                ' A Nothing task ends the whole routine rather than being skipped, so no later
-                ' task is drawn.
-                If objThisTask Is Nothing Then Exit Sub
+                ' A Nothing task (a blank row) is skipped, and the tasks after it are still drawn.
+                If objThisTask Is Nothing Then Continue For
 
                 iOutlineLevel = SmartStringToInt(objThisTask.OutlineLevel, 1)
                 ' useroutlinelevel only rises, so after the loop it holds the deepest outline
