@@ -240,10 +240,10 @@ Module MPCSummaryGraphs
         spanstructure = SmarterC1INT(totalspan / 10)
         Try
             symbolsontaskline = SmartStringToInt(ObjMilestones.getnumberofsymbolsinline(milesrow), 1)
-            ' Counts above 7 become 7, and that clamped value is both the symbol index written to
-            ' and the value returned to the caller through ByRef.
-            If symbolsontaskline > 7 Then
-                symbolsontaskline = 7
+            ' Counts above 12, the last styled case, become 12, and that clamped value is both the
+            ' symbol index written to and the value returned to the caller through ByRef.
+            If symbolsontaskline > 12 Then
+                symbolsontaskline = 12
             End If
             Select Case symbolsontaskline
                 Case 1
