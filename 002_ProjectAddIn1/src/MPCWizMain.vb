@@ -919,6 +919,8 @@ lastone:
                     End If
                     fieldname = CStr(objproject.Application.FieldConstantToFieldName(n))
                 Catch ex As System.Exception
+                    ' No name was read for this constant, so the previous one is not recorded again.
+                    fieldname = ""
                     Logerrormessage("1", "GetServerCustomEnterpriseTaskFields ")
                     Logerrormessage("unusedfieldcount: " & CStr(unusedfieldcount), " n: " & CStr(n))
                 End Try
