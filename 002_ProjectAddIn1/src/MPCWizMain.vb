@@ -419,10 +419,11 @@ Module MPCWizMain
             enterprisefieldcount = size
 
             If size > 0 Then
-                ' Fields land in slots 1 to size, one above their list position. The server scan
-                ' fills from slot 0.
+                ' Fields and their constants land in slots 1 to size, one above their list position.
+                ' The server scan fills from slot 0.
                 For i = 1 To size
                     enterprisefields(i) = FieldArray(i - 1)
+                    enterprisecontants(i) = ConstantArray(i - 1)
                 Next i
             End If
         Catch ex As System.Exception
