@@ -60,11 +60,11 @@ Public Class Ribbon1
   End Sub
 
   ''' <summary>
-  ''' This button and ObjMiles_CreateSchedule run the same routine, so changing what one does means
-  ''' giving it its own call here.
+  ''' Labelled "Update Milestones from Project Schedule": it runs the update, as ObjMiles_updatemp
+  ''' does, not ObjMiles_CreateSchedule's routine, which goes the other way.
   ''' </summary>
   Private Sub ObjMiles_CreateProjectSchedule_Click(sender As Object, e As RibbonControlEventArgs) Handles ObjMiles_CreateProjectSchedule.Click
-    CustomUI.CreateProjectScheduleFromMilestones(sender, e)
+    CustomUI.UpdateMilestones(sender, e)
   End Sub
 
   Private Sub ObjMiles_CreateSchedule_Click(sender As Object, e As RibbonControlEventArgs) Handles ObjMiles_CreateSchedule.Click
